@@ -9,7 +9,6 @@ Imports AdrecClassLibrary
 
 Partial Public MustInherit Class CBuildClass
 
-    Private Property t As System.Windows.Forms.Timer
     'CSV表示オプション
 
     ''' <summary>

@@ -184,7 +184,6 @@ Partial Public MustInherit Class CBuildClass
     ''' length in characters, and the StringBuilder needs at least that capacity, or the returned
     ''' text is cut short.
     ''' </summary>
-    <DllImport("KERNEL32.DLL", EntryPoint:="GetPrivateProfileString", CharSet:=CharSet.Auto)>
     Public Shared Function GetPrivateProfileString( _
         ByVal lpAppName As String, _
         ByVal lpKeyName As String, _
@@ -192,18 +191,19 @@ Partial Public MustInherit Class CBuildClass
         ByVal lpReturnedString As StringBuilder, _
         ByVal nSize As Integer, _
         ByVal lpFileName As String) As Integer
+        Return PrivateProfile.GetPrivateProfileString(lpAppName, lpKeyName, lpDefault, lpReturnedString, nSize, lpFileName)
     End Function
 
     ''' <summary>
     ''' No CharSet is given, so strings are marshalled as ANSI in the system code page and the A
     ''' entry point is called, unlike the read function above.
     ''' </summary>
-    <DllImport("KERNEL32.DLL", EntryPoint:="WritePrivateProfileString")>
     Public Shared Function WritePrivateProfileString( _
         ByVal lpAppName As String, _
         ByVal lpKeyName As String, _
         ByVal lpString As String, _
         ByVal lpFileName As String) As Integer
+        Return PrivateProfile.WritePrivateProfileString(lpAppName, lpKeyName, lpString, lpFileName)
     End Function
 
 

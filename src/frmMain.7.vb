@@ -590,13 +590,5 @@ Partial Public Class frmMain
 		Me.Invoke(New DelegateMeaBorn(AddressOf MeaBorn), New Object() {id})
 	End Sub
 
-#Region "delegate"
-	'レンチからの応答
-	Public Delegate Sub DelegateUsbDeviceRcv(ByVal com As Integer, ByVal ack As String)
-
-	' 期待したデータが返ってきた
-	Public Delegate Sub DelegateMeaBorn(ByVal id As Integer)
-
-#End Region
 
 End Class

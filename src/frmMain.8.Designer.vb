@@ -83,5 +83,4 @@ Partial Class frmMain
     Friend WithEvents cmbChangeMode As System.Windows.Forms.ComboBox
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
     Friend WithEvents lblInfomation As System.Windows.Forms.Label
-    Private WithEvents clsW As clsWireless
 End Class

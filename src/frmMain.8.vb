@@ -32,7 +32,6 @@ Partial Public Class frmMain
             Me.tsWriteData.Enabled = bWireless(0)
         End If
     End Sub
-    Private Delegate Sub DelegateMeaDead(ByVal id As Integer)
     ''' <summary>
     ''' 計測器使用停止コマンド
     ''' </summary>
@@ -56,7 +55,6 @@ Partial Public Class frmMain
         cM.bPrfRead = False
         cM.bPrfRead = False
     End Sub
-    Private Delegate Sub DelegateMeaGetUp(ByVal id As Integer)
     Private Sub rensato_MeaGetUpRcv(ByRef id As Integer, ByRef ack As String) Handles rensato.MeaGetUpRcv
 
         Me.Invoke(New DelegateMeaGetUp(AddressOf MeaGetUp), id)
@@ -68,7 +66,6 @@ Partial Public Class frmMain
         Me.MenuStrip1.Enabled = True
 
     End Sub
-    Private Delegate Sub DelegateMeaChange(ByVal id As Integer, ByVal ack As String)
     ''' <summary>
     ''' 計測モード変更コマンド
     ''' </summary>
@@ -107,7 +104,6 @@ Partial Public Class frmMain
         ' The form is re-enabled on both ACK and failure.
         Me.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaRead(ByVal id As Integer, ByVal ack As String)
 
     ''' <summary>
     ''' 計測器読み込みコマンド
@@ -180,7 +176,6 @@ Partial Public Class frmMain
         Me.ToolStrip1.Enabled = True
         Me.MenuStrip1.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaWrite(ByVal id As Integer, ByVal ack As String)
 
     ''' <summary>
     ''' 計測器書き込みコマンド
@@ -242,7 +237,6 @@ Partial Public Class frmMain
         Me.ToolStrip1.Enabled = True
         Me.MenuStrip1.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaDelete(ByVal id As Integer, ByVal ack As String)
 
     ''' <summary>
     ''' 計測器クリアコマンド
@@ -283,7 +277,6 @@ Partial Public Class frmMain
         Me.ToolStrip1.Enabled = True
         Me.MenuStrip1.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaMante(ByVal ack As String)
     ''' <summary>
     ''' 計測器点検モード変更コマンド
     ''' </summary>
@@ -300,7 +293,6 @@ Partial Public Class frmMain
             cM.bManteRead = False
         End If
     End Sub
-    Private Delegate Sub DelegateMeaManteRead(ByVal ack As String)
     ''' <summary>
     ''' 点検モード読み込みコマンド
     ''' </summary>
@@ -322,7 +314,6 @@ Partial Public Class frmMain
         Me.ToolStrip1.Enabled = True
         Me.MenuStrip1.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaManteWrite(ByVal ack As String)
     ''' <summary>
     ''' 計測器点検モード書き込みコマンド
     ''' </summary>
@@ -347,7 +338,6 @@ Partial Public Class frmMain
         Me.ToolStrip1.Enabled = True
         Me.MenuStrip1.Enabled = True
     End Sub
-    Private Delegate Sub DelegateMeaOut(ByVal id As Integer, ByVal ack As String)
     ''' <summary>
     ''' 計測器出力モード変更コマンド
     ''' </summary>
@@ -386,7 +376,6 @@ Partial Public Class frmMain
             Me.tMonitoring.Enabled = True
         End If
     End Sub
-    Private Delegate Sub DelegateMeaOutRead(ByVal id As Integer, ByVal cmd As Integer, ByVal stus As Integer, ByVal ack As String)
     ''' <summary>
     ''' 計測器出力読み込みコマンド
     ''' </summary>
@@ -472,7 +461,6 @@ Partial Public Class frmMain
 
         Me.lblStatus.Text = s
     End Sub
-    Private Delegate Sub DelegateMeaOnline(ByVal id As Short, ByVal cmd As Short)
     ''' <summary>
     ''' 計測器出力モードから計測モード変更コマンド
     ''' </summary>

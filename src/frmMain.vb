@@ -15,7 +15,7 @@ Partial Public Class frmMain
   ''' Upper bound 254 gives 255 flags, indices 0 to 254, one per wireless unit.
   ''' </summary>
   Public bWireless(254) As Boolean
-  Private Property clsW As New clsWireless
+  Private WithEvents clsW As New clsWireless
   Public xmlSetting As New clsXmlTemplate.xmlSetting
   Private WithEvents tMonitoring As New TimerEx2
 
