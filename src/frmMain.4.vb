@@ -180,6 +180,31 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' 出力画面をレンチ台数に合わせる（1台はt1、4/8/16台はtbMainにucOutput<台数>_<番号>を並べる）
+    ''' </summary>
+    Private Sub ChangePanel()
+        Dim n As Integer = CInt(xmlSetting.NumberOfWrench)
+
+        tabOut.TabPages.Remove(tb1)
+        tabOut.TabPages.Remove(tbMain)
+        tbMain.Controls.Clear()
+        If n = 1 Then
+            tabOut.TabPages.Insert(0, tb1)
+        Else
+            For i As Integer = 1 To n
+                Dim uc As UserControl = Activator.CreateInstance(Type.GetType("RENSATO.NET.ucOutput" & n))
+                uc.Name = "ucOutput" & n & "_" & i
+                uc.Location = New Point(((i - 1) Mod IIf(n = 16, 4, 2)) * uc.Width, ((i - 1) \ IIf(n = 16, 4, 2)) * uc.Height)
+                tbMain.Controls.Add(uc)
+                oBuild.ChangeWirelessKoumokuName(startWrenchMode, TryCast(uc, ucOutput4), TryCast(uc, ucOutput8), TryCast(uc, ucOutput16))
+                oBuild.ChangeOutputTorqueLabel(startWrenchMode, TryCast(uc, ucOutput4), TryCast(uc, ucOutput8), TryCast(uc, ucOutput16))
+            Next
+            tabOut.TabPages.Insert(0, tbMain)
+        End If
+        tabOut.SelectedIndex = 0
+    End Sub
+
 #End Region
 
 #Region " メニュー処理 "
