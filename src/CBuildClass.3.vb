@@ -5,7 +5,6 @@ Imports System.IO
 Imports System.Security.Permissions
 Imports System.Text
 Imports System.Xml.Serialization
-Imports FenverenClassLibrary.clsCommon
 Imports RENSATO.NET.frmMain
 Imports System.Data.OleDb
 

@@ -513,7 +513,7 @@ Partial Public MustInherit Class CBuildClass
     ''' Resets the single-wrench display for rensato.comID to zero and stops t, so the reset happens
     ''' once per reading until SetOnlineData1 starts the timer again.
     ''' </summary>
-    Private Sub t_Tick()
+    Private Sub t_Tick() Handles t.Tick
         Dim meaVal As String = ConvertMeaData(rensato.txtMeaData(rensato.comID))
 
         Dim strMeaDatas() As String = meaVal.Split(".")

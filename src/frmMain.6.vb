@@ -1,6 +1,3 @@
-Imports FenverenClassLibrary.clsText
-Imports FenverenClassLibrary.clsEnum
-Imports FenverenClassLibrary.clseFile
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -61,6 +58,58 @@ Partial Public Class frmMain
         ' Both timers start only after the times and interval above are set.
         tmrBackup.Enabled = True
 
+    End Sub
+
+    ''' <summary>
+    ''' 自動保存: each set time saves once a day, as at closing; autoSaveTimeRun holds the last time that ran.
+    ''' </summary>
+    Private Sub tmrAutoSave_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoSave.Tick
+        For Each saveTime As Date In New Date() {autoSaveTime1, autoSaveTime2, autoSaveTime3}
+            If saveTime = Nothing Then Continue For
+            Dim runTime As Date = Date.Today.Add(saveTime.TimeOfDay)
+            If Now >= runTime AndAlso Now < runTime.AddMinutes(1) AndAlso autoSaveTimeRun <> runTime Then
+                autoSaveTimeRun = runTime
+                If oBuild.dtSettingData.Rows.Count > 0 Then
+                    oBuild.AutoSaveCsvData(String.Format("{0}\{1}", xmlSetting.AutoSavePath, Now.ToString("yyyyMMdd HHmmss")))
+                    If oBuild.NulltoFalse(xmlSetting.AutoSaveClear) = True Then CleaOutDetail()
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' バックアップ: every BackupTime minutes the data goes to bakup.dat, as at closing.
+    ''' </summary>
+    Private Sub tmrBackup_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrBackup.Tick
+        If oBuild.dtSettingData.Rows.Count > 0 Then
+            oBuild.BackupCsvData(String.Format("{0}\bakup.dat", oBuild.SavePath))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' フリーワードの制御: while the main form is in front, the output screen's free word box keeps the focus.
+    ''' </summary>
+    Private Sub tmrActive_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrActive.Tick
+        If Form.ActiveForm Is Me AndAlso txtOutFreeWord.CanFocus AndAlso Not txtOutFreeWord.Focused Then
+            txtOutFreeWord.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 出力明細のクリア: both tables and grids, the detail boxes, the totals and the online counters.
+    ''' </summary>
+    Private Sub CleaOutDetail()
+        oBuild.dtSettingData.Rows.Clear()
+        oBuild.dtOutputData.Rows.Clear()
+        oBuild.SetDataSurce()
+        For Each txt As TextBox In New TextBox() {txtOutMeiFileName, txtOutMeiOpenDataFile, txtOutMeiWrenchType, txtDispOutMeiWrenchType, txtOutMeiWrenchName,
+                                                  txtOutMeiUnitCode, txtOutMeiShimetsukeHani, txtOutMeiTani, txtOutMeiSeiban1, txtOutMeiSeiban2, txtOutTotalCount}
+            txt.Text = ""
+        Next
+        For Each onlineOut As RensatoOnlineProperty In oBuild.rensatoOnlineOut
+            onlineOut.iAddress = CStr(0)
+            onlineOut.iNowPattrnNo = CStr(0)
+        Next
     End Sub
 
 

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports Fenveren.Datautils.FenverenUtil
 Imports System.Runtime.InteropServices
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -403,7 +402,7 @@ Partial Public Class frmMain
 
         Me.Invoke(New DelegateMeaOutReadEnd(AddressOf EndReadData), My.Resources.msgReadEnd, cmd)
     End Sub
-    Private Sub tMonitoring_Elapsed()
+    Private Sub tMonitoring_Elapsed() Handles tMonitoring.Elapsed
         ' The load times out when rensato.intRecord has not changed between two ticks. For example,
         ' 120 at one tick and 120 again 3000 ms later stops the load.
         If iNowRecordNum = rensato.intRecord Then
@@ -465,7 +464,7 @@ Partial Public Class frmMain
     ''' 計測器出力モードから計測モード変更コマンド
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub rensato_OnLineReadRcv(ByRef id As Short, ByRef cmd As Short)
+    Private Sub rensato_OnLineReadRcv(ByRef id As Short, ByRef cmd As Short) Handles rensato.OnLineReadRcv
 
         Invoke(New DelegateMeaOnline(AddressOf MeaOnline), id, cmd)
 

@@ -18,6 +18,7 @@ Partial Public Class frmMain
   Private WithEvents clsW As New clsWireless
   Public xmlSetting As New clsXmlTemplate.xmlSetting
   Private WithEvents tMonitoring As New TimerEx2
+  Private iNowRecordNum As Integer
 
 #End Region
 
