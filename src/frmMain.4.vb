@@ -202,6 +202,8 @@ Partial Public Class frmMain
             Next
             tabOut.TabPages.Insert(0, tbMain)
         End If
+        ' Selecting t2 first makes index 0 a real change, so the page put in front is shown.
+        tabOut.SelectedTab = t2
         tabOut.SelectedIndex = 0
     End Sub
 

@@ -112,7 +112,7 @@ Partial Class ucOutput4
         Me.lblWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblWrenchType.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblWrenchType.Location = New System.Drawing.Point(68, 4)
-        Me.lblWrenchType.Size = New System.Drawing.Size(130, 23)
+        Me.lblWrenchType.Size = New System.Drawing.Size(150, 23)
         Me.lblWrenchType.Name = "lblWrenchType"
         '
         'txtWrenchType
@@ -121,8 +121,8 @@ Partial Class ucOutput4
         Me.txtWrenchType.BackColor = System.Drawing.SystemColors.Control
         Me.txtWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtWrenchType.Visible = False
-        Me.txtWrenchType.Location = New System.Drawing.Point(200, 9)
-        Me.txtWrenchType.Size = New System.Drawing.Size(278, 14)
+        Me.txtWrenchType.Location = New System.Drawing.Point(220, 9)
+        Me.txtWrenchType.Size = New System.Drawing.Size(371, 14)
         Me.txtWrenchType.Name = "txtWrenchType"
         '
         'txtDispWrenchType
@@ -130,8 +130,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtDispWrenchType, "txtDispWrenchType")
         Me.txtDispWrenchType.BackColor = System.Drawing.SystemColors.Control
         Me.txtDispWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtDispWrenchType.Location = New System.Drawing.Point(200, 9)
-        Me.txtDispWrenchType.Size = New System.Drawing.Size(278, 14)
+        Me.txtDispWrenchType.Location = New System.Drawing.Point(220, 9)
+        Me.txtDispWrenchType.Size = New System.Drawing.Size(371, 14)
         Me.txtDispWrenchType.Name = "txtDispWrenchType"
         '
         'lblLowerTorque
@@ -141,7 +141,7 @@ Partial Class ucOutput4
         Me.lblLowerTorque.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblLowerTorque.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblLowerTorque.Location = New System.Drawing.Point(68, 26)
-        Me.lblLowerTorque.Size = New System.Drawing.Size(130, 23)
+        Me.lblLowerTorque.Size = New System.Drawing.Size(150, 23)
         Me.lblLowerTorque.Name = "lblLowerTorque"
         '
         'txtLowerTorque
@@ -149,8 +149,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtLowerTorque, "txtLowerTorque")
         Me.txtLowerTorque.BackColor = System.Drawing.SystemColors.Control
         Me.txtLowerTorque.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtLowerTorque.Location = New System.Drawing.Point(200, 31)
-        Me.txtLowerTorque.Size = New System.Drawing.Size(278, 14)
+        Me.txtLowerTorque.Location = New System.Drawing.Point(220, 31)
+        Me.txtLowerTorque.Size = New System.Drawing.Size(371, 14)
         Me.txtLowerTorque.Name = "txtLowerTorque"
         '
         'lblUpperTorque
@@ -160,7 +160,7 @@ Partial Class ucOutput4
         Me.lblUpperTorque.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblUpperTorque.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblUpperTorque.Location = New System.Drawing.Point(68, 48)
-        Me.lblUpperTorque.Size = New System.Drawing.Size(130, 23)
+        Me.lblUpperTorque.Size = New System.Drawing.Size(150, 23)
         Me.lblUpperTorque.Name = "lblUpperTorque"
         '
         'txtUpperTorque
@@ -168,8 +168,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtUpperTorque, "txtUpperTorque")
         Me.txtUpperTorque.BackColor = System.Drawing.SystemColors.Control
         Me.txtUpperTorque.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtUpperTorque.Location = New System.Drawing.Point(200, 53)
-        Me.txtUpperTorque.Size = New System.Drawing.Size(278, 14)
+        Me.txtUpperTorque.Location = New System.Drawing.Point(220, 53)
+        Me.txtUpperTorque.Size = New System.Drawing.Size(371, 14)
         Me.txtUpperTorque.Name = "txtUpperTorque"
         '
         'lblControlNo
@@ -179,7 +179,7 @@ Partial Class ucOutput4
         Me.lblControlNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblControlNo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblControlNo.Location = New System.Drawing.Point(68, 70)
-        Me.lblControlNo.Size = New System.Drawing.Size(130, 23)
+        Me.lblControlNo.Size = New System.Drawing.Size(150, 23)
         Me.lblControlNo.Name = "lblControlNo"
         '
         'txtControlNo
@@ -187,8 +187,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtControlNo, "txtControlNo")
         Me.txtControlNo.BackColor = System.Drawing.SystemColors.Control
         Me.txtControlNo.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtControlNo.Location = New System.Drawing.Point(200, 75)
-        Me.txtControlNo.Size = New System.Drawing.Size(278, 14)
+        Me.txtControlNo.Location = New System.Drawing.Point(220, 75)
+        Me.txtControlNo.Size = New System.Drawing.Size(371, 14)
         Me.txtControlNo.Name = "txtControlNo"
         '
         'lblTotalCount
@@ -198,7 +198,7 @@ Partial Class ucOutput4
         Me.lblTotalCount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblTotalCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblTotalCount.Location = New System.Drawing.Point(68, 92)
-        Me.lblTotalCount.Size = New System.Drawing.Size(130, 23)
+        Me.lblTotalCount.Size = New System.Drawing.Size(150, 23)
         Me.lblTotalCount.Name = "lblTotalCount"
         '
         'txtTotalCount
@@ -206,8 +206,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtTotalCount, "txtTotalCount")
         Me.txtTotalCount.BackColor = System.Drawing.SystemColors.Control
         Me.txtTotalCount.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtTotalCount.Location = New System.Drawing.Point(200, 97)
-        Me.txtTotalCount.Size = New System.Drawing.Size(278, 14)
+        Me.txtTotalCount.Location = New System.Drawing.Point(220, 97)
+        Me.txtTotalCount.Size = New System.Drawing.Size(371, 14)
         Me.txtTotalCount.Name = "txtTotalCount"
         '
         'lblOperationDate
@@ -217,7 +217,7 @@ Partial Class ucOutput4
         Me.lblOperationDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblOperationDate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblOperationDate.Location = New System.Drawing.Point(68, 114)
-        Me.lblOperationDate.Size = New System.Drawing.Size(130, 23)
+        Me.lblOperationDate.Size = New System.Drawing.Size(150, 23)
         Me.lblOperationDate.Name = "lblOperationDate"
         '
         'txtOperationDate
@@ -225,8 +225,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.txtOperationDate, "txtOperationDate")
         Me.txtOperationDate.BackColor = System.Drawing.SystemColors.Control
         Me.txtOperationDate.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtOperationDate.Location = New System.Drawing.Point(200, 119)
-        Me.txtOperationDate.Size = New System.Drawing.Size(278, 14)
+        Me.txtOperationDate.Location = New System.Drawing.Point(220, 119)
+        Me.txtOperationDate.Size = New System.Drawing.Size(371, 14)
         Me.txtOperationDate.Name = "txtOperationDate"
         '
         'Label7
@@ -234,8 +234,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label7, "Label7")
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
         Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label7.Location = New System.Drawing.Point(197, 4)
-        Me.Label7.Size = New System.Drawing.Size(284, 23)
+        Me.Label7.Location = New System.Drawing.Point(217, 4)
+        Me.Label7.Size = New System.Drawing.Size(377, 23)
         Me.Label7.Name = "Label7"
         '
         'Label1
@@ -243,8 +243,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label1, "Label1")
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label1.Location = New System.Drawing.Point(197, 26)
-        Me.Label1.Size = New System.Drawing.Size(284, 23)
+        Me.Label1.Location = New System.Drawing.Point(217, 26)
+        Me.Label1.Size = New System.Drawing.Size(377, 23)
         Me.Label1.Name = "Label1"
         '
         'Label2
@@ -252,8 +252,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label2, "Label2")
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label2.Location = New System.Drawing.Point(197, 48)
-        Me.Label2.Size = New System.Drawing.Size(284, 23)
+        Me.Label2.Location = New System.Drawing.Point(217, 48)
+        Me.Label2.Size = New System.Drawing.Size(377, 23)
         Me.Label2.Name = "Label2"
         '
         'Label4
@@ -261,8 +261,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label4, "Label4")
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
         Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label4.Location = New System.Drawing.Point(197, 70)
-        Me.Label4.Size = New System.Drawing.Size(284, 23)
+        Me.Label4.Location = New System.Drawing.Point(217, 70)
+        Me.Label4.Size = New System.Drawing.Size(377, 23)
         Me.Label4.Name = "Label4"
         '
         'Label5
@@ -270,8 +270,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label5, "Label5")
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label5.Location = New System.Drawing.Point(197, 92)
-        Me.Label5.Size = New System.Drawing.Size(284, 23)
+        Me.Label5.Location = New System.Drawing.Point(217, 92)
+        Me.Label5.Size = New System.Drawing.Size(377, 23)
         Me.Label5.Name = "Label5"
         '
         'Label6
@@ -279,8 +279,8 @@ Partial Class ucOutput4
         resources.ApplyResources(Me.Label6, "Label6")
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
         Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label6.Location = New System.Drawing.Point(197, 114)
-        Me.Label6.Size = New System.Drawing.Size(284, 23)
+        Me.Label6.Location = New System.Drawing.Point(217, 114)
+        Me.Label6.Size = New System.Drawing.Size(377, 23)
         Me.Label6.Name = "Label6"
         '
         'pnlMeaData
@@ -291,7 +291,7 @@ Partial Class ucOutput4
         Me.pnlMeaData.Controls.Add(Me.lblMeaData)
         Me.pnlMeaData.Controls.Add(Me.lblTani)
         Me.pnlMeaData.Location = New System.Drawing.Point(4, 142)
-        Me.pnlMeaData.Size = New System.Drawing.Size(478, 130)
+        Me.pnlMeaData.Size = New System.Drawing.Size(590, 107)
         Me.pnlMeaData.Name = "pnlMeaData"
         '
         'pnlAngleData
@@ -305,7 +305,7 @@ Partial Class ucOutput4
         Me.pnlAngleData.Controls.Add(Me.lblAngleTani)
         Me.pnlAngleData.Controls.Add(Me.Label11)
         Me.pnlAngleData.Location = New System.Drawing.Point(4, 142)
-        Me.pnlAngleData.Size = New System.Drawing.Size(478, 130)
+        Me.pnlAngleData.Size = New System.Drawing.Size(590, 107)
         Me.pnlAngleData.Name = "pnlAngleData"
         '
         'lblMeaData
@@ -315,7 +315,7 @@ Partial Class ucOutput4
         Me.lblMeaData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblMeaData.Font = New System.Drawing.Font("MS UI Gothic", 48F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblMeaData.Location = New System.Drawing.Point(3, 3)
-        Me.lblMeaData.Size = New System.Drawing.Size(370, 122)
+        Me.lblMeaData.Size = New System.Drawing.Size(470, 99)
         Me.lblMeaData.Name = "lblMeaData"
         '
         'lblTani
@@ -325,8 +325,8 @@ Partial Class ucOutput4
         Me.lblTani.ForeColor = System.Drawing.Color.White
         Me.lblTani.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTani.Font = New System.Drawing.Font("MS UI Gothic", 16F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblTani.Location = New System.Drawing.Point(376, 3)
-        Me.lblTani.Size = New System.Drawing.Size(96, 122)
+        Me.lblTani.Location = New System.Drawing.Point(476, 3)
+        Me.lblTani.Size = New System.Drawing.Size(106, 99)
         Me.lblTani.Name = "lblTani"
         '
         'lblAngleMeaData
@@ -336,7 +336,7 @@ Partial Class ucOutput4
         Me.lblAngleMeaData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblAngleMeaData.Font = New System.Drawing.Font("MS UI Gothic", 36F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblAngleMeaData.Location = New System.Drawing.Point(3, 3)
-        Me.lblAngleMeaData.Size = New System.Drawing.Size(200, 122)
+        Me.lblAngleMeaData.Size = New System.Drawing.Size(250, 99)
         Me.lblAngleMeaData.Name = "lblAngleMeaData"
         '
         'lblAngleRndData
@@ -345,8 +345,8 @@ Partial Class ucOutput4
         Me.lblAngleRndData.BackColor = System.Drawing.Color.White
         Me.lblAngleRndData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblAngleRndData.Font = New System.Drawing.Font("MS UI Gothic", 36F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblAngleRndData.Location = New System.Drawing.Point(279, 3)
-        Me.lblAngleRndData.Size = New System.Drawing.Size(150, 122)
+        Me.lblAngleRndData.Location = New System.Drawing.Point(339, 3)
+        Me.lblAngleRndData.Size = New System.Drawing.Size(190, 99)
         Me.lblAngleRndData.Name = "lblAngleRndData"
         '
         'lblAngleTani
@@ -356,8 +356,8 @@ Partial Class ucOutput4
         Me.lblAngleTani.ForeColor = System.Drawing.Color.White
         Me.lblAngleTani.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAngleTani.Font = New System.Drawing.Font("MS UI Gothic", 14F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblAngleTani.Location = New System.Drawing.Point(206, 3)
-        Me.lblAngleTani.Size = New System.Drawing.Size(70, 122)
+        Me.lblAngleTani.Location = New System.Drawing.Point(256, 3)
+        Me.lblAngleTani.Size = New System.Drawing.Size(80, 99)
         Me.lblAngleTani.Name = "lblAngleTani"
         '
         'Label11
@@ -367,8 +367,8 @@ Partial Class ucOutput4
         Me.Label11.ForeColor = System.Drawing.Color.White
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label11.Font = New System.Drawing.Font("MS UI Gothic", 16F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label11.Location = New System.Drawing.Point(432, 3)
-        Me.Label11.Size = New System.Drawing.Size(40, 122)
+        Me.Label11.Location = New System.Drawing.Point(532, 3)
+        Me.Label11.Size = New System.Drawing.Size(50, 99)
         Me.Label11.Name = "Label11"
         '
         'ucOutput4
@@ -378,7 +378,7 @@ Partial Class ucOutput4
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me.pnlBase)
         Me.Name = "ucOutput4"
-        Me.Size = New System.Drawing.Size(490, 280)
+        Me.Size = New System.Drawing.Size(600, 255)
         Me.pnlBase.ResumeLayout(False)
         Me.pnlBase.PerformLayout()
         Me.pnlMeaData.ResumeLayout(False)

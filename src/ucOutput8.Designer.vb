@@ -112,7 +112,7 @@ Partial Class ucOutput8
         Me.lblWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblWrenchType.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblWrenchType.Location = New System.Drawing.Point(52, 4)
-        Me.lblWrenchType.Size = New System.Drawing.Size(86, 22)
+        Me.lblWrenchType.Size = New System.Drawing.Size(96, 22)
         Me.lblWrenchType.Name = "lblWrenchType"
         '
         'txtWrenchType
@@ -121,8 +121,8 @@ Partial Class ucOutput8
         Me.txtWrenchType.BackColor = System.Drawing.SystemColors.Control
         Me.txtWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtWrenchType.Visible = False
-        Me.txtWrenchType.Location = New System.Drawing.Point(140, 8)
-        Me.txtWrenchType.Size = New System.Drawing.Size(104, 14)
+        Me.txtWrenchType.Location = New System.Drawing.Point(150, 8)
+        Me.txtWrenchType.Size = New System.Drawing.Size(144, 14)
         Me.txtWrenchType.Name = "txtWrenchType"
         '
         'txtDispWrenchType
@@ -130,8 +130,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtDispWrenchType, "txtDispWrenchType")
         Me.txtDispWrenchType.BackColor = System.Drawing.SystemColors.Control
         Me.txtDispWrenchType.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtDispWrenchType.Location = New System.Drawing.Point(140, 8)
-        Me.txtDispWrenchType.Size = New System.Drawing.Size(104, 14)
+        Me.txtDispWrenchType.Location = New System.Drawing.Point(150, 8)
+        Me.txtDispWrenchType.Size = New System.Drawing.Size(144, 14)
         Me.txtDispWrenchType.Name = "txtDispWrenchType"
         '
         'lblLowerTorque
@@ -141,7 +141,7 @@ Partial Class ucOutput8
         Me.lblLowerTorque.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblLowerTorque.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblLowerTorque.Location = New System.Drawing.Point(52, 25)
-        Me.lblLowerTorque.Size = New System.Drawing.Size(86, 22)
+        Me.lblLowerTorque.Size = New System.Drawing.Size(96, 22)
         Me.lblLowerTorque.Name = "lblLowerTorque"
         '
         'txtLowerTorque
@@ -149,8 +149,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtLowerTorque, "txtLowerTorque")
         Me.txtLowerTorque.BackColor = System.Drawing.SystemColors.Control
         Me.txtLowerTorque.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtLowerTorque.Location = New System.Drawing.Point(140, 29)
-        Me.txtLowerTorque.Size = New System.Drawing.Size(104, 14)
+        Me.txtLowerTorque.Location = New System.Drawing.Point(150, 29)
+        Me.txtLowerTorque.Size = New System.Drawing.Size(144, 14)
         Me.txtLowerTorque.Name = "txtLowerTorque"
         '
         'lblUpperTorque
@@ -160,7 +160,7 @@ Partial Class ucOutput8
         Me.lblUpperTorque.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblUpperTorque.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblUpperTorque.Location = New System.Drawing.Point(52, 46)
-        Me.lblUpperTorque.Size = New System.Drawing.Size(86, 22)
+        Me.lblUpperTorque.Size = New System.Drawing.Size(96, 22)
         Me.lblUpperTorque.Name = "lblUpperTorque"
         '
         'txtUpperTorque
@@ -168,8 +168,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtUpperTorque, "txtUpperTorque")
         Me.txtUpperTorque.BackColor = System.Drawing.SystemColors.Control
         Me.txtUpperTorque.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtUpperTorque.Location = New System.Drawing.Point(140, 50)
-        Me.txtUpperTorque.Size = New System.Drawing.Size(104, 14)
+        Me.txtUpperTorque.Location = New System.Drawing.Point(150, 50)
+        Me.txtUpperTorque.Size = New System.Drawing.Size(144, 14)
         Me.txtUpperTorque.Name = "txtUpperTorque"
         '
         'lblControlNo
@@ -178,8 +178,8 @@ Partial Class ucOutput8
         Me.lblControlNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(207, Byte), Integer), CType(CType(228, Byte), Integer))
         Me.lblControlNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblControlNo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblControlNo.Location = New System.Drawing.Point(250, 4)
-        Me.lblControlNo.Size = New System.Drawing.Size(100, 22)
+        Me.lblControlNo.Location = New System.Drawing.Point(300, 4)
+        Me.lblControlNo.Size = New System.Drawing.Size(110, 22)
         Me.lblControlNo.Name = "lblControlNo"
         '
         'txtControlNo
@@ -187,8 +187,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtControlNo, "txtControlNo")
         Me.txtControlNo.BackColor = System.Drawing.SystemColors.Control
         Me.txtControlNo.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtControlNo.Location = New System.Drawing.Point(352, 8)
-        Me.txtControlNo.Size = New System.Drawing.Size(126, 14)
+        Me.txtControlNo.Location = New System.Drawing.Point(412, 8)
+        Me.txtControlNo.Size = New System.Drawing.Size(179, 14)
         Me.txtControlNo.Name = "txtControlNo"
         '
         'lblTotalCount
@@ -197,8 +197,8 @@ Partial Class ucOutput8
         Me.lblTotalCount.BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(207, Byte), Integer), CType(CType(228, Byte), Integer))
         Me.lblTotalCount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblTotalCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblTotalCount.Location = New System.Drawing.Point(250, 25)
-        Me.lblTotalCount.Size = New System.Drawing.Size(100, 22)
+        Me.lblTotalCount.Location = New System.Drawing.Point(300, 25)
+        Me.lblTotalCount.Size = New System.Drawing.Size(110, 22)
         Me.lblTotalCount.Name = "lblTotalCount"
         '
         'txtTotalCount
@@ -206,8 +206,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtTotalCount, "txtTotalCount")
         Me.txtTotalCount.BackColor = System.Drawing.SystemColors.Control
         Me.txtTotalCount.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtTotalCount.Location = New System.Drawing.Point(352, 29)
-        Me.txtTotalCount.Size = New System.Drawing.Size(126, 14)
+        Me.txtTotalCount.Location = New System.Drawing.Point(412, 29)
+        Me.txtTotalCount.Size = New System.Drawing.Size(179, 14)
         Me.txtTotalCount.Name = "txtTotalCount"
         '
         'lblOperationDate
@@ -216,8 +216,8 @@ Partial Class ucOutput8
         Me.lblOperationDate.BackColor = System.Drawing.Color.FromArgb(CType(CType(195, Byte), Integer), CType(CType(207, Byte), Integer), CType(CType(228, Byte), Integer))
         Me.lblOperationDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblOperationDate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblOperationDate.Location = New System.Drawing.Point(250, 46)
-        Me.lblOperationDate.Size = New System.Drawing.Size(100, 22)
+        Me.lblOperationDate.Location = New System.Drawing.Point(300, 46)
+        Me.lblOperationDate.Size = New System.Drawing.Size(110, 22)
         Me.lblOperationDate.Name = "lblOperationDate"
         '
         'txtOperationDate
@@ -225,8 +225,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.txtOperationDate, "txtOperationDate")
         Me.txtOperationDate.BackColor = System.Drawing.SystemColors.Control
         Me.txtOperationDate.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtOperationDate.Location = New System.Drawing.Point(352, 50)
-        Me.txtOperationDate.Size = New System.Drawing.Size(126, 14)
+        Me.txtOperationDate.Location = New System.Drawing.Point(412, 50)
+        Me.txtOperationDate.Size = New System.Drawing.Size(179, 14)
         Me.txtOperationDate.Name = "txtOperationDate"
         '
         'Label7
@@ -234,8 +234,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label7, "Label7")
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
         Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label7.Location = New System.Drawing.Point(137, 4)
-        Me.Label7.Size = New System.Drawing.Size(110, 22)
+        Me.Label7.Location = New System.Drawing.Point(147, 4)
+        Me.Label7.Size = New System.Drawing.Size(150, 22)
         Me.Label7.Name = "Label7"
         '
         'Label1
@@ -243,8 +243,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label1, "Label1")
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label1.Location = New System.Drawing.Point(137, 25)
-        Me.Label1.Size = New System.Drawing.Size(110, 22)
+        Me.Label1.Location = New System.Drawing.Point(147, 25)
+        Me.Label1.Size = New System.Drawing.Size(150, 22)
         Me.Label1.Name = "Label1"
         '
         'Label2
@@ -252,8 +252,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label2, "Label2")
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
         Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label2.Location = New System.Drawing.Point(137, 46)
-        Me.Label2.Size = New System.Drawing.Size(110, 22)
+        Me.Label2.Location = New System.Drawing.Point(147, 46)
+        Me.Label2.Size = New System.Drawing.Size(150, 22)
         Me.Label2.Name = "Label2"
         '
         'Label4
@@ -261,8 +261,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label4, "Label4")
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
         Me.Label4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label4.Location = New System.Drawing.Point(349, 4)
-        Me.Label4.Size = New System.Drawing.Size(132, 22)
+        Me.Label4.Location = New System.Drawing.Point(409, 4)
+        Me.Label4.Size = New System.Drawing.Size(185, 22)
         Me.Label4.Name = "Label4"
         '
         'Label5
@@ -270,8 +270,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label5, "Label5")
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label5.Location = New System.Drawing.Point(349, 25)
-        Me.Label5.Size = New System.Drawing.Size(132, 22)
+        Me.Label5.Location = New System.Drawing.Point(409, 25)
+        Me.Label5.Size = New System.Drawing.Size(185, 22)
         Me.Label5.Name = "Label5"
         '
         'Label6
@@ -279,8 +279,8 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.Label6, "Label6")
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
         Me.Label6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label6.Location = New System.Drawing.Point(349, 46)
-        Me.Label6.Size = New System.Drawing.Size(132, 22)
+        Me.Label6.Location = New System.Drawing.Point(409, 46)
+        Me.Label6.Size = New System.Drawing.Size(185, 22)
         Me.Label6.Name = "Label6"
         '
         'pnlMeaData
@@ -291,7 +291,7 @@ Partial Class ucOutput8
         Me.pnlMeaData.Controls.Add(Me.lblMeaData)
         Me.pnlMeaData.Controls.Add(Me.lblTani)
         Me.pnlMeaData.Location = New System.Drawing.Point(4, 70)
-        Me.pnlMeaData.Size = New System.Drawing.Size(478, 64)
+        Me.pnlMeaData.Size = New System.Drawing.Size(590, 52)
         Me.pnlMeaData.Name = "pnlMeaData"
         '
         'pnlAngleData
@@ -305,7 +305,7 @@ Partial Class ucOutput8
         Me.pnlAngleData.Controls.Add(Me.lblAngleTani)
         Me.pnlAngleData.Controls.Add(Me.Label11)
         Me.pnlAngleData.Location = New System.Drawing.Point(4, 70)
-        Me.pnlAngleData.Size = New System.Drawing.Size(478, 64)
+        Me.pnlAngleData.Size = New System.Drawing.Size(590, 52)
         Me.pnlAngleData.Name = "pnlAngleData"
         '
         'lblMeaData
@@ -313,9 +313,9 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.lblMeaData, "lblMeaData")
         Me.lblMeaData.BackColor = System.Drawing.Color.White
         Me.lblMeaData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblMeaData.Font = New System.Drawing.Font("MS UI Gothic", 28F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lblMeaData.Font = New System.Drawing.Font("MS UI Gothic", 24F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblMeaData.Location = New System.Drawing.Point(3, 3)
-        Me.lblMeaData.Size = New System.Drawing.Size(370, 56)
+        Me.lblMeaData.Size = New System.Drawing.Size(470, 44)
         Me.lblMeaData.Name = "lblMeaData"
         '
         'lblTani
@@ -325,8 +325,8 @@ Partial Class ucOutput8
         Me.lblTani.ForeColor = System.Drawing.Color.White
         Me.lblTani.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTani.Font = New System.Drawing.Font("MS UI Gothic", 12F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblTani.Location = New System.Drawing.Point(376, 3)
-        Me.lblTani.Size = New System.Drawing.Size(96, 56)
+        Me.lblTani.Location = New System.Drawing.Point(476, 3)
+        Me.lblTani.Size = New System.Drawing.Size(106, 44)
         Me.lblTani.Name = "lblTani"
         '
         'lblAngleMeaData
@@ -334,9 +334,9 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.lblAngleMeaData, "lblAngleMeaData")
         Me.lblAngleMeaData.BackColor = System.Drawing.Color.White
         Me.lblAngleMeaData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblAngleMeaData.Font = New System.Drawing.Font("MS UI Gothic", 24F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lblAngleMeaData.Font = New System.Drawing.Font("MS UI Gothic", 20F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblAngleMeaData.Location = New System.Drawing.Point(3, 3)
-        Me.lblAngleMeaData.Size = New System.Drawing.Size(200, 56)
+        Me.lblAngleMeaData.Size = New System.Drawing.Size(250, 44)
         Me.lblAngleMeaData.Name = "lblAngleMeaData"
         '
         'lblAngleRndData
@@ -344,9 +344,9 @@ Partial Class ucOutput8
         resources.ApplyResources(Me.lblAngleRndData, "lblAngleRndData")
         Me.lblAngleRndData.BackColor = System.Drawing.Color.White
         Me.lblAngleRndData.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblAngleRndData.Font = New System.Drawing.Font("MS UI Gothic", 24F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblAngleRndData.Location = New System.Drawing.Point(279, 3)
-        Me.lblAngleRndData.Size = New System.Drawing.Size(150, 56)
+        Me.lblAngleRndData.Font = New System.Drawing.Font("MS UI Gothic", 20F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lblAngleRndData.Location = New System.Drawing.Point(339, 3)
+        Me.lblAngleRndData.Size = New System.Drawing.Size(190, 44)
         Me.lblAngleRndData.Name = "lblAngleRndData"
         '
         'lblAngleTani
@@ -356,8 +356,8 @@ Partial Class ucOutput8
         Me.lblAngleTani.ForeColor = System.Drawing.Color.White
         Me.lblAngleTani.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAngleTani.Font = New System.Drawing.Font("MS UI Gothic", 12F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblAngleTani.Location = New System.Drawing.Point(206, 3)
-        Me.lblAngleTani.Size = New System.Drawing.Size(70, 56)
+        Me.lblAngleTani.Location = New System.Drawing.Point(256, 3)
+        Me.lblAngleTani.Size = New System.Drawing.Size(80, 44)
         Me.lblAngleTani.Name = "lblAngleTani"
         '
         'Label11
@@ -367,8 +367,8 @@ Partial Class ucOutput8
         Me.Label11.ForeColor = System.Drawing.Color.White
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label11.Font = New System.Drawing.Font("MS UI Gothic", 12F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label11.Location = New System.Drawing.Point(432, 3)
-        Me.Label11.Size = New System.Drawing.Size(40, 56)
+        Me.Label11.Location = New System.Drawing.Point(532, 3)
+        Me.Label11.Size = New System.Drawing.Size(50, 44)
         Me.Label11.Name = "Label11"
         '
         'ucOutput8
@@ -378,7 +378,7 @@ Partial Class ucOutput8
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me.pnlBase)
         Me.Name = "ucOutput8"
-        Me.Size = New System.Drawing.Size(490, 140)
+        Me.Size = New System.Drawing.Size(600, 127)
         Me.pnlBase.ResumeLayout(False)
         Me.pnlBase.PerformLayout()
         Me.pnlMeaData.ResumeLayout(False)
