@@ -111,7 +111,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  clmaddress に類似しているローカライズされた文字列を検索します。
+        '''  No. に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property clmaddress() As String
             Get
@@ -120,7 +120,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  clmName に類似しているローカライズされた文字列を検索します。
+        '''  ポイント名 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property clmName() As String
             Get
@@ -129,7 +129,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  clmWorker に類似しているローカライズされた文字列を検索します。
+        '''  作業者 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property clmWorker() As String
             Get
@@ -138,7 +138,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Conecting に類似しているローカライズされた文字列を検索します。
+        '''  接続中 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Conecting() As String
             Get
@@ -147,7 +147,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ConFailure に類似しているローカライズされた文字列を検索します。
+        '''  未接続 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ConFailure() As String
             Get
@@ -156,7 +156,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Confirm に類似しているローカライズされた文字列を検索します。
+        '''  確認 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Confirm() As String
             Get
@@ -165,7 +165,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ControlNumber に類似しているローカライズされた文字列を検索します。
+        '''  管理回数 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ControlNumber() As String
             Get
@@ -174,7 +174,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  csvHedder に類似しているローカライズされた文字列を検索します。
+        '''  ,トルク に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property csvHedder() As String
             Get
@@ -183,7 +183,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  csvHedderAngle に類似しているローカライズされた文字列を検索します。
+        '''  ,トルク,角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property csvHedderAngle() As String
             Get
@@ -192,7 +192,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  csvStart に類似しているローカライズされた文字列を検索します。
+        '''  CSV出力開始 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property csvStart() As String
             Get
@@ -201,7 +201,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  csvStop に類似しているローカライズされた文字列を検索します。
+        '''  CSV出力停止 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property csvStop() As String
             Get
@@ -220,7 +220,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Err1 に類似しているローカライズされた文字列を検索します。
+        '''  プログラムは既に起動しています。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Err1() As String
             Get
@@ -229,7 +229,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Err2 に類似しているローカライズされた文字列を検索します。
+        '''  出力するデータがありません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Err2() As String
             Get
@@ -238,7 +238,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ErrOverlappedWirelessId に類似しているローカライズされた文字列を検索します。
+        '''  無線IDが重複しています。IDの順番を設定し直してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ErrOverlappedWirelessId() As String
             Get
@@ -247,7 +247,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_date に類似しているローカライズされた文字列を検索します。
+        '''  読込日時： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_date() As String
             Get
@@ -256,7 +256,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_FileName に類似しているローカライズされた文字列を検索します。
+        '''  ファイル名： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_FileName() As String
             Get
@@ -265,7 +265,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_Name に類似しているローカライズされた文字列を検索します。
+        '''  ポイント名： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_Name() As String
             Get
@@ -274,7 +274,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_Production に類似しているローカライズされた文字列を検索します。
+        '''  製造番号： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_Production() As String
             Get
@@ -283,7 +283,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_Unit に類似しているローカライズされた文字列を検索します。
+        '''  単位： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_Unit() As String
             Get
@@ -292,7 +292,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Headder_Worker に類似しているローカライズされた文字列を検索します。
+        '''  作業者： に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Headder_Worker() As String
             Get
@@ -301,7 +301,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Invalid に類似しているローカライズされた文字列を検索します。
+        '''  無効 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Invalid() As String
             Get
@@ -310,7 +310,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  lblOutTitle1 に類似しているローカライズされた文字列を検索します。
+        '''  二度締め検査記録 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property lblOutTitle1() As String
             Get
@@ -319,7 +319,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  lblOutTitle2 に類似しているローカライズされた文字列を検索します。
+        '''  ねじ締め検査記録 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property lblOutTitle2() As String
             Get
@@ -328,7 +328,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  lblOutTitle3 に類似しているローカライズされた文字列を検索します。
+        '''  トルク検査記録 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property lblOutTitle3() As String
             Get
@@ -337,7 +337,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  LowerAngle に類似しているローカライズされた文字列を検索します。
+        '''  下限角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property LowerAngle() As String
             Get
@@ -346,7 +346,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Lowertorque に類似しているローカライズされた文字列を検索します。
+        '''  下限トルク に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Lowertorque() As String
             Get
@@ -355,7 +355,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  meadata に類似しているローカライズされた文字列を検索します。
+        '''  トルク値 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property meadata() As String
             Get
@@ -364,7 +364,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgAllClearDisp に類似しているローカライズされた文字列を検索します。
+        '''  表示中のデータをすべてクリアします。よろしいですか？ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgAllClearDisp() As String
             Get
@@ -373,7 +373,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgAllMemoryWrite に類似しているローカライズされた文字列を検索します。
+        '''  無線接続ではメモリー全件の読み込みはできません。ケーブルで接続してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgAllMemoryWrite() As String
             Get
@@ -382,7 +382,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgAutoSave に類似しているローカライズされた文字列を検索します。
+        '''  データを自動保存フォルダに保存しますか？ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgAutoSave() As String
             Get
@@ -391,7 +391,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgComConnect に類似しているローカライズされた文字列を検索します。
+        '''  COM{0}に接続しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgComConnect() As String
             Get
@@ -400,7 +400,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgComDisconnect に類似しているローカライズされた文字列を検索します。
+        '''  COM{0}との接続が切れました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgComDisconnect() As String
             Get
@@ -409,7 +409,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgConnectFailure に類似しているローカライズされた文字列を検索します。
+        '''  接続に失敗しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgConnectFailure() As String
             Get
@@ -418,7 +418,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgDateCheck に類似しているローカライズされた文字列を検索します。
+        '''  設定日時が今日の日付ではありません。このまま書き込みますか？ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgDateCheck() As String
             Get
@@ -427,7 +427,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgDeleMemory に類似しているローカライズされた文字列を検索します。
+        '''  レンチのメモリーを削除します。よろしいですか？ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgDeleMemory() As String
             Get
@@ -436,7 +436,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgDeleteAngleData に類似しているローカライズされた文字列を検索します。
+        '''  角度データをクリアできませんでした。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgDeleteAngleData() As String
             Get
@@ -445,7 +445,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgDeleteFailed に類似しているローカライズされた文字列を検索します。
+        '''  メモリーを削除できませんでした。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgDeleteFailed() As String
             Get
@@ -454,7 +454,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgEnd に類似しているローカライズされた文字列を検索します。
+        '''  保存しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgEnd() As String
             Get
@@ -463,7 +463,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgGyroZero に類似しているローカライズされた文字列を検索します。
+        '''  ジャイロのゼロ点補正を外すと角度が正しく測定できないことがあります。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgGyroZero() As String
             Get
@@ -472,7 +472,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNameNotEnter に類似しているローカライズされた文字列を検索します。
+        '''  名称を入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNameNotEnter() As String
             Get
@@ -481,7 +481,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNameNotSelect に類似しているローカライズされた文字列を検索します。
+        '''  名称を選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNameNotSelect() As String
             Get
@@ -490,7 +490,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNoMemory に類似しているローカライズされた文字列を検索します。
+        '''  レンチのメモリーにデータがありません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNoMemory() As String
             Get
@@ -499,7 +499,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotConnect に類似しているローカライズされた文字列を検索します。
+        '''  レンチが接続されていません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotConnect() As String
             Get
@@ -508,7 +508,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotConnectWrench に類似しているローカライズされた文字列を検索します。
+        '''  レンチから応答がありません。レンチの電源と接続を確認してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotConnectWrench() As String
             Get
@@ -517,7 +517,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotEncription に類似しているローカライズされた文字列を検索します。
+        '''  暗号化の設定が一致しないため通信できません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotEncription() As String
             Get
@@ -526,7 +526,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotExist に類似しているローカライズされた文字列を検索します。
+        '''  保存するデータがありません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotExist() As String
             Get
@@ -535,7 +535,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotReadMainte に類似しているローカライズされた文字列を検索します。
+        '''  メンテナンスデータが読み込まれていません。先にデータを読み込んでください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotReadMainte() As String
             Get
@@ -544,7 +544,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotReadSetting に類似しているローカライズされた文字列を検索します。
+        '''  設定データが読み込まれていません。先に設定を読み込んでください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotReadSetting() As String
             Get
@@ -553,7 +553,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotSelectDeleteName に類似しているローカライズされた文字列を検索します。
+        '''  削除する名称を選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotSelectDeleteName() As String
             Get
@@ -562,7 +562,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotSelectWirelessID に類似しているローカライズされた文字列を検索します。
+        '''  レンチのIDを選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotSelectWirelessID() As String
             Get
@@ -571,7 +571,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotSettingWireless に類似しているローカライズされた文字列を検索します。
+        '''  無線通信のポートが設定されていません。接続設定でポートを設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotSettingWireless() As String
             Get
@@ -580,7 +580,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotSettingWireline に類似しているローカライズされた文字列を検索します。
+        '''  有線通信のポートが設定されていません。接続設定でポートを設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotSettingWireline() As String
             Get
@@ -589,7 +589,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgNotUseComma に類似しているローカライズされた文字列を検索します。
+        '''  名称に「,」は使用できません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgNotUseComma() As String
             Get
@@ -598,7 +598,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgPortNothing に類似しているローカライズされた文字列を検索します。
+        '''  親機のポートが設定されていません。接続設定で無線通信のポートを設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgPortNothing() As String
             Get
@@ -607,7 +607,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgReadEnd に類似しているローカライズされた文字列を検索します。
+        '''  読み込みが完了しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgReadEnd() As String
             Get
@@ -616,7 +616,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgRecieverCh に類似しているローカライズされた文字列を検索します。
+        '''  親機のチャンネルを変更しました。レンチ側のチャンネルも同じ値に設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgRecieverCh() As String
             Get
@@ -625,7 +625,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSelectFolder に類似しているローカライズされた文字列を検索します。
+        '''  保存先のフォルダを選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSelectFolder() As String
             Get
@@ -634,7 +634,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSettingChange1 に類似しているローカライズされた文字列を検索します。
+        '''  接続設定を変更します。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSettingChange1() As String
             Get
@@ -643,7 +643,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSettingChange2 に類似しているローカライズされた文字列を検索します。
+        '''  よろしいですか？ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSettingChange2() As String
             Get
@@ -652,7 +652,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSettingChangeConfirmation に類似しているローカライズされた文字列を検索します。
+        '''  設定変更の確認 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSettingChangeConfirmation() As String
             Get
@@ -661,7 +661,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSettingErr に類似しているローカライズされた文字列を検索します。
+        '''  setting.iniのBuildClassの設定が正しくありません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSettingErr() As String
             Get
@@ -670,7 +670,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgSettingReadFailed に類似しているローカライズされた文字列を検索します。
+        '''  設定データの読み込みに失敗しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgSettingReadFailed() As String
             Get
@@ -679,7 +679,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgTimeout に類似しているローカライズされた文字列を検索します。
+        '''  レンチからの応答がないため中断しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgTimeout() As String
             Get
@@ -688,7 +688,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgWorkerNameNotEnter に類似しているローカライズされた文字列を検索します。
+        '''  作業者名を入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgWorkerNameNotEnter() As String
             Get
@@ -697,7 +697,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  msgWriteEnd に類似しているローカライズされた文字列を検索します。
+        '''  書き込みが完了しました。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property msgWriteEnd() As String
             Get
@@ -706,7 +706,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  none に類似しているローカライズされた文字列を検索します。
+        '''  なし に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property none() As String
             Get
@@ -715,7 +715,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter1 に類似しているローカライズされた文字列を検索します。
+        '''  角度設定ファイル(*.ast)|*.ast に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter1() As String
             Get
@@ -724,7 +724,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter2 に類似しているローカライズされた文字列を検索します。
+        '''  設定ファイル(*.set)|*.set に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter2() As String
             Get
@@ -733,7 +733,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter3 に類似しているローカライズされた文字列を検索します。
+        '''  出力データファイル(*.dat)|*.dat に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter3() As String
             Get
@@ -742,7 +742,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter4 に類似しているローカライズされた文字列を検索します。
+        '''  CSVファイル(*.csv)|*.csv に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter4() As String
             Get
@@ -751,7 +751,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter5 に類似しているローカライズされた文字列を検索します。
+        '''  メンテナンスファイル(*.mnt)|*.mnt に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter5() As String
             Get
@@ -760,7 +760,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Filter6 に類似しているローカライズされた文字列を検索します。
+        '''  校正ファイル(*.cal)|*.cal に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Filter6() As String
             Get
@@ -769,7 +769,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ofd_Title に類似しているローカライズされた文字列を検索します。
+        '''  ファイルの選択 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ofd_Title() As String
             Get
@@ -778,7 +778,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Pattern に類似しているローカライズされた文字列を検索します。
+        '''  パターン に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Pattern() As String
             Get
@@ -787,7 +787,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Remark に類似しているローカライズされた文字列を検索します。
+        '''  備考 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Remark() As String
             Get
@@ -796,7 +796,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Rensato_RemainMemory に類似しているローカライズされた文字列を検索します。
+        '''  レンチのメモリーにデータが残っているため書き込めません。データを読み込んでから削 ... に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Rensato_RemainMemory() As String
             Get
@@ -805,7 +805,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  rnddata に類似しているローカライズされた文字列を検索します。
+        '''  角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property rnddata() As String
             Get
@@ -834,7 +834,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  second に類似しているローカライズされた文字列を検索します。
+        '''  秒 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property second() As String
             Get
@@ -843,7 +843,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  shimecnt1 に類似しているローカライズされた文字列を検索します。
+        '''  締付回数 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property shimecnt1() As String
             Get
@@ -852,7 +852,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  shimecnt2 に類似しているローカライズされた文字列を検索します。
+        '''  管理回数 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property shimecnt2() As String
             Get
@@ -861,7 +861,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  shimetime に類似しているローカライズされた文字列を検索します。
+        '''  締付日時 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property shimetime() As String
             Get
@@ -870,7 +870,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Snug に類似しているローカライズされた文字列を検索します。
+        '''  スナッグトルク に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Snug() As String
             Get
@@ -879,7 +879,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  SpecifiedAngle に類似しているローカライズされた文字列を検索します。
+        '''  指定角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property SpecifiedAngle() As String
             Get
@@ -888,7 +888,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  SpecifiedAngleSetting に類似しているローカライズされた文字列を検索します。
+        '''  指定角度の設定 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property SpecifiedAngleSetting() As String
             Get
@@ -897,7 +897,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ToleranceAngle に類似しているローカライズされた文字列を検索します。
+        '''  許容角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ToleranceAngle() As String
             Get
@@ -906,7 +906,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ToleranceAngleSetting に類似しているローカライズされた文字列を検索します。
+        '''  許容角度の設定 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ToleranceAngleSetting() As String
             Get
@@ -915,7 +915,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  tooltip1 に類似しているローカライズされた文字列を検索します。
+        '''  メンテナンスデータを変更するとレンチの動作が変わります。変更は慎重に行ってくださ ... に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property tooltip1() As String
             Get
@@ -924,7 +924,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  tooltip2 に類似しているローカライズされた文字列を検索します。
+        '''  読込でレンチのメンテナンスデータを表示し、書込で変更した内容をレンチに送信します ... に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property tooltip2() As String
             Get
@@ -933,7 +933,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  totalshimecnt に類似しているローカライズされた文字列を検索します。
+        '''  累計締付回数 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property totalshimecnt() As String
             Get
@@ -942,7 +942,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Ts_Read に類似しているローカライズされた文字列を検索します。
+        '''  読込 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Ts_Read() As String
             Get
@@ -951,7 +951,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  UpperAngle に類似しているローカライズされた文字列を検索します。
+        '''  上限角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property UpperAngle() As String
             Get
@@ -960,7 +960,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Uppertorque に類似しているローカライズされた文字列を検索します。
+        '''  上限トルク に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Uppertorque() As String
             Get
@@ -969,7 +969,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValAdvanceAlerm1 に類似しているローカライズされた文字列を検索します。
+        '''  予告アラームの設定が重複しています。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValAdvanceAlerm1() As String
             Get
@@ -978,7 +978,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  valAdvanceAlerm3 に類似しているローカライズされた文字列を検索します。
+        '''  予告アラームは小さい値から順に設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property valAdvanceAlerm3() As String
             Get
@@ -987,7 +987,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValBackupTime に類似しているローカライズされた文字列を検索します。
+        '''  バックアップ間隔 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValBackupTime() As String
             Get
@@ -996,7 +996,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValControlNumber0 に類似しているローカライズされた文字列を検索します。
+        '''  管理No.を指定する場合は計測回数に1以上を入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValControlNumber0() As String
             Get
@@ -1005,7 +1005,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Valid に類似しているローカライズされた文字列を検索します。
+        '''  有効 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Valid() As String
             Get
@@ -1014,7 +1014,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNoInput に類似しているローカライズされた文字列を検索します。
+        '''  {0}を入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNoInput() As String
             Get
@@ -1023,7 +1023,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNotSign に類似しているローカライズされた文字列を検索します。
+        '''  下限値と上限値の符号をそろえてください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNotSign() As String
             Get
@@ -1032,7 +1032,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumeric に類似しているローカライズされた文字列を検索します。
+        '''  {0}は数値で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumeric() As String
             Get
@@ -1041,7 +1041,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange0_255 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は0～255の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange0_255() As String
             Get
@@ -1050,7 +1050,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange0_6000 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は0～6000の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange0_6000() As String
             Get
@@ -1059,7 +1059,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange0_999 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は0～999の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange0_999() As String
             Get
@@ -1068,7 +1068,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange10 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は0～10の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange10() As String
             Get
@@ -1077,7 +1077,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange1_100 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は0より大きく100以下の値で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange1_100() As String
             Get
@@ -1086,7 +1086,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange1_255 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は1～255の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange1_255() As String
             Get
@@ -1095,7 +1095,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange1_6000 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は1～6000の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange1_6000() As String
             Get
@@ -1104,7 +1104,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValNumericRange1_6553 に類似しているローカライズされた文字列を検索します。
+        '''  {0}は1～6553の範囲で入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValNumericRange1_6553() As String
             Get
@@ -1113,7 +1113,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValOverRange に類似しているローカライズされた文字列を検索します。
+        '''  {0}が設定できる範囲を超えています。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValOverRange() As String
             Get
@@ -1122,7 +1122,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatten1 に類似しているローカライズされた文字列を検索します。
+        '''  パターン1を設定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatten1() As String
             Get
@@ -1131,7 +1131,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatternNo1 に類似しているローカライズされた文字列を検索します。
+        '''  管理No.の指定が正しくありません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatternNo1() As String
             Get
@@ -1140,7 +1140,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatternNo2 に類似しているローカライズされた文字列を検索します。
+        '''  1～10のうち設定済みのパターン番号を指定してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatternNo2() As String
             Get
@@ -1149,7 +1149,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatternNo3 に類似しているローカライズされた文字列を検索します。
+        '''  管理No.に自分のパターン番号は指定できません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatternNo3() As String
             Get
@@ -1158,7 +1158,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatternSetting1 に類似しているローカライズされた文字列を検索します。
+        '''  未設定のパターンの後に設定済みのパターンがあります。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatternSetting1() As String
             Get
@@ -1167,7 +1167,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValPatternSetting2 に類似しているローカライズされた文字列を検索します。
+        '''  OKを押すと未設定のパターンから後をすべて無効にします。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValPatternSetting2() As String
             Get
@@ -1176,7 +1176,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValRecieverChNotSelect に類似しているローカライズされた文字列を検索します。
+        '''  親機のチャンネルを選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValRecieverChNotSelect() As String
             Get
@@ -1185,7 +1185,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValRecieverDstIdNotInput に類似しているローカライズされた文字列を検索します。
+        '''  親機の宛先IDを入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValRecieverDstIdNotInput() As String
             Get
@@ -1194,7 +1194,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValRecieverModeNotSelect に類似しているローカライズされた文字列を検索します。
+        '''  親機のモードを選択してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValRecieverModeNotSelect() As String
             Get
@@ -1203,7 +1203,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValRecieverPanIdNotInput に類似しているローカライズされた文字列を検索します。
+        '''  親機のPAN IDを入力してください。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValRecieverPanIdNotInput() As String
             Get
@@ -1212,7 +1212,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValSpecifiedAngle に類似しているローカライズされた文字列を検索します。
+        '''  指定角度が0のため角度は判定されません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValSpecifiedAngle() As String
             Get
@@ -1221,7 +1221,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  ValToleranceAngle に類似しているローカライズされた文字列を検索します。
+        '''  許容角度が0のため角度は判定されません。 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property ValToleranceAngle() As String
             Get
@@ -1230,7 +1230,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  VersionInfo に類似しているローカライズされた文字列を検索します。
+        '''  バージョン情報 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property VersionInfo() As String
             Get
@@ -1249,7 +1249,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WindowTitle に類似しているローカライズされた文字列を検索します。
+        '''  トルクレンチ管理システム に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WindowTitle() As String
             Get
@@ -1258,7 +1258,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WindowTitleDpw に類似しているローカライズされた文字列を検索します。
+        '''  デジタルトルクレンチ管理システム に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WindowTitleDpw() As String
             Get
@@ -1267,7 +1267,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Wrench に類似しているローカライズされた文字列を検索します。
+        '''  レンチ に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property Wrench() As String
             Get
@@ -1286,7 +1286,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WrenchModeNmAngle に類似しているローカライズされた文字列を検索します。
+        '''  角度 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WrenchModeNmAngle() As String
             Get
@@ -1295,7 +1295,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WrenchModeNmNejikensa に類似しているローカライズされた文字列を検索します。
+        '''  ねじ検査 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WrenchModeNmNejikensa() As String
             Get
@@ -1304,7 +1304,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WrenchModeNmPokayoke に類似しているローカライズされた文字列を検索します。
+        '''  二度締め防止 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WrenchModeNmPokayoke() As String
             Get
@@ -1313,7 +1313,7 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  WrenchName に類似しているローカライズされた文字列を検索します。
+        '''  レンチ名 に類似しているローカライズされた文字列を検索します。
         '''</summary>
         Friend ReadOnly Property WrenchName() As String
             Get
