@@ -65,52 +65,322 @@ Namespace AdrecClassLibrary
         Public Event CalOnlineRcv()
         Public Event RndClearRcv(ByRef ack As String)
 
+        ' The wrenches: a port is the folder COM<comNo> under the working directory, each file in it
+        ' one wrench (id 0 on a cable port, its intChildID on a wireless port). A file holds lines
+        ' key=value, the keys being the field names below (arrays comma-separated, first 10 entries),
+        ' plus rec= (stored record), old= (cleared record, still in the whole memory),
+        ' live= (result given in online mode) and cal= (live calibration values); # starts a comment.
+        Private Const SetKeys As String = "txtType txtName txtCode txtAria optAuto optBuzz optCont optLock optMotr optSend optPattern intSleep intTimer intAlarm intAlmBuzz dataLow dataHi dataRnd dataRndLow dataRndHi dataCnt dataPt dataMemo"
+        Private Const ManteKeys As String = "txtModel txtModelSub txtName txtType txtTani intLowLmt intChildID intChannel intModNo intPANID intDstid intSpan intTorque intZero intAdjst optLimit optAdjst optSave optMath optErase optOnline optCouse optInjiBz optEncryption intDisp intBuzz"
+        Private Const CalKeys As String = "intSpan intTorque intZero intAdjst intSpanRnd intZeroGyro optSpeed optZero"
+        Private Const ReadKeys As String = SetKeys & " " & ManteKeys & " " & CalKeys & " txtDate txtVer intBatPower intSpanApc"
+        Private Const DateFormat As String = "yyyy/MM/dd HH:mm:ss"
+        Private ReadOnly Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+
+        Private portDir As String
+        Private ReadOnly queue As New Concurrent.BlockingCollection(Of Action)
+        Private worker As Threading.Thread
+        ' Counts mode changes; a live output stops when the mode changes again.
+        Private modeNo As Integer
+
+        Public Sub New()
+            For i = 0 To 255
+                txtMeaData(i) = "" : txtMeaRnd(i) = "" : txtOnlineType(i) = ""
+                txtOnlineModel(i) = "" : txtOnlineModelSub(i) = "" : txtOnLineTani(i) = ""
+            Next
+        End Sub
+
         Public Function PortOpen() As String
+            Dim dir As String = Path.Combine(Directory.GetCurrentDirectory(), "COM" & comNo)
+            If Not Directory.Exists(dir) Then Return "COM" & comNo & ": port not found"
+            portDir = dir
+            Send(Sub()
+                     RaiseEvent usbDeviceRcv(comNo, "OK")
+                     If Not comMode Then
+                         For Each f In Wrenches()
+                             RaiseEvent MeaBornRcv(CInt(Value(File.ReadAllLines(f), "intChildID")))
+                         Next
+                     End If
+                 End Sub)
             Return "OK"
         End Function
+
         Public Sub PortClose()
+            modeNo += 1
+            portDir = Nothing
         End Sub
+
         Public Sub SetEncryptionON()
+            optEncryption = True
+            Dim id As Integer = comID
+            Send(Sub() Save(id, "optEncryption"))
         End Sub
+
         Public Sub SetEncryptionOFF()
+            optEncryption = False
+            Dim id As Integer = comID
+            Send(Sub() Save(id, "optEncryption"))
         End Sub
+
+        ' Records are acknowledged by the handler before it goes on; nothing is answered.
         Public Sub AckSet(id As Integer, cmd As Integer, stus As Integer)
         End Sub
+
         Public Sub cmdMeaRead(Optional id As Integer = -1)
+            If id < 0 Then id = comID
+            Send(Sub()
+                     RaiseEvent MeaReadRcv(id, Load(id))
+                     Done(id)
+                 End Sub)
         End Sub
+
         Public Sub cmdMeaReadEasy(id As Integer)
+            cmdMeaRead(id)
         End Sub
+
         Public Sub cmdMeaWrite()
+            Dim id As Integer = comID
+            Dim keys As String = SetKeys & If(optDate, " txtDate", "")
+            Send(Sub()
+                     RaiseEvent MeaWriteRcv(id, Save(id, keys))
+                     Done(id)
+                 End Sub)
         End Sub
+
         Public Sub cmdMeaWriteEasy()
+            cmdMeaWrite()
         End Sub
+
         Public Sub cmdMeaChange()
+            Dim id As Integer = comID
+            modeNo += 1
+            Send(Sub() RaiseEvent MeaChangeRcv(id, Ack(id)))
         End Sub
+
         Public Sub cmdMeaClear(id As Integer)
+            Send(Sub()
+                     Dim f As String = WrenchFile(id)
+                     If f IsNot Nothing Then File.WriteAllLines(f, File.ReadAllLines(f).Select(Function(l) If(l.StartsWith("rec="), "old=" & l.Substring(4), l)))
+                     RaiseEvent MeaClearRcv(id, Ack(id))
+                     Done(id)
+                 End Sub)
         End Sub
+
         Public Sub cmdMeaSleep()
+            Dim id As Integer = comID
+            Send(Sub() If WrenchFile(id) IsNot Nothing Then RaiseEvent MeaDeadRcv(id))
         End Sub
+
         Public Sub cmdMeaGetUp()
+            Dim id As Integer = comID
+            Send(Sub() RaiseEvent MeaGetUpRcv(id, Ack(id)))
         End Sub
+
         Public Sub OutModeChange()
+            Dim id As Integer = comID
+            modeNo += 1
+            Send(Sub() RaiseEvent OutChangeRcv(id, Ack(id)))
         End Sub
+
+        ' mode 0: the stored records; 1: the whole memory, cleared records first.
         Public Sub OutRead(mode As Integer)
+            Dim id As Integer = comID
+            Send(Sub()
+                     Dim f As String = WrenchFile(id)
+                     If f Is Nothing Then Exit Sub
+                     Dim lines = File.ReadAllLines(f)
+                     Dim recs = lines.Where(Function(l) l.StartsWith("rec=") OrElse (mode = 1 AndAlso l.StartsWith("old="))).OrderBy(Function(l) l.StartsWith("rec=")).ToList()
+                     For i = 0 To recs.Count - 1
+                         Dim v = recs(i).Substring(4).Split(","c)
+                         intPt = CInt(v(0)) : intCnt = CInt(v(1))
+                         txtMeaData(id) = v(2).Trim : txtMeaRnd(id) = v(3).Trim
+                         txtDate = Date.ParseExact(v(4).Trim, DateFormat, Inv)
+                         intRecord = i + 1 : intTotal = recs.Count
+                         RaiseEvent OutReadRcv(id, 34 + mode, If(i < recs.Count - 1, 6, 0), "ACK")
+                     Next
+                 End Sub)
         End Sub
+
+        ' Each wrench gives a start (cmd 56), then its live= results (cmd 57) a little apart.
         Public Sub OnLineModeChange()
+            modeNo += 1
+            Dim m As Integer = modeNo
+            Send(Sub()
+                     For Each f In Wrenches()
+                         Dim lines = File.ReadAllLines(f)
+                         Dim id As Short = If(comMode, 0, CShort(Value(lines, "intChildID")))
+                         txtOnlineType(id) = Value(lines, "txtType") : txtOnLineTani(id) = Value(lines, "txtTani")
+                         txtOnlineModel(id) = Value(lines, "txtModel") : txtOnlineModelSub(id) = Value(lines, "txtModelSub")
+                         intOnlineBatPower(id) = Val(Value(lines, "intBatPower"))
+                         intOnlineTotal(id) = lines.Count(Function(l) l.StartsWith("rec=") OrElse l.StartsWith("old="))
+                         RaiseEvent OnLineReadRcv(id, 56S)
+                         For Each l In lines.Where(Function(x) x.StartsWith("live="))
+                             Threading.Thread.Sleep(300)
+                             If m <> modeNo Then Exit Sub
+                             Dim v = l.Substring(5).Split(","c)
+                             Dim pt As Integer = CInt(v(0))
+                             intOnlinePt(id) = pt : intOnlineCnt(id) = CInt(v(1)) : intOnlineTotal(id) += 1
+                             txtMeaData(id) = v(2).Trim : txtMeaRnd(id) = v(3).Trim
+                             meaOnlineData(id) = Single.Parse(v(2), Inv) : meaOnlineRnd(id) = Single.Parse(v(3), Inv)
+                             dataOnlineLow(id) = Item(lines, "dataLow", pt - 1) : dataOnlineHi(id) = Item(lines, "dataHi", pt - 1)
+                             dataOnlineRnd(id) = Item(lines, "dataRnd", pt - 1) : dataOnlineRndLow(id) = Item(lines, "dataRndLow", pt - 1)
+                             dataOnlineRndHi(id) = Item(lines, "dataRndHi", pt - 1) : dataOnlineCnt(id) = Item(lines, "dataCnt", pt - 1)
+                             txtOnlineDate(id) = Now
+                             RaiseEvent OnLineReadRcv(id, 57S)
+                         Next
+                     Next
+                 End Sub)
         End Sub
+
         Public Sub ManteModeChange()
+            modeNo += 1
+            Send(Sub() RaiseEvent ManteChangeRcv(Ack(comID)))
         End Sub
+
         Public Sub ManteRead(id As Integer)
+            Send(Sub() RaiseEvent ManteReadRcv(Load(id)))
         End Sub
+
         Public Sub ManteWrite()
+            Dim id As Integer = comID
+            Send(Sub() RaiseEvent ManteWriteRcv(Save(id, ManteKeys)))
         End Sub
+
+        ' After the reply the cal= lines follow a little apart as CalOnlineRcv.
         Public Sub CalModeChange()
+            modeNo += 1
+            Dim m As Integer = modeNo
+            Dim id As Integer = comID
+            Send(Sub()
+                     RaiseEvent CalChangeRcv(Ack(id))
+                     Dim f As String = WrenchFile(id)
+                     If f Is Nothing Then Exit Sub
+                     For Each l In File.ReadAllLines(f).Where(Function(x) x.StartsWith("cal="))
+                         Threading.Thread.Sleep(300)
+                         If m <> modeNo Then Exit Sub
+                         Dim v = l.Substring(4).Split(","c)
+                         meaAD = CInt(v(0)) : meaData = Single.Parse(v(1), Inv) : meaGyro = CInt(v(2))
+                         meaGyroData = Single.Parse(v(3), Inv) : meaRnd = Single.Parse(v(4), Inv) : meaTorque = Single.Parse(v(5), Inv)
+                         txtMeaData(0) = v(1).Trim : txtMeaRnd(0) = v(4).Trim
+                         RaiseEvent CalOnlineRcv()
+                     Next
+                 End Sub)
         End Sub
+
         Public Sub CalRead()
+            Dim id As Integer = comID
+            Send(Sub() RaiseEvent CalReadRcv(Load(id)))
         End Sub
+
         Public Sub CalWrite()
+            Dim id As Integer = comID
+            Send(Sub() RaiseEvent CalWriteRcv(Save(id, CalKeys)))
         End Sub
+
+        ' Clears the angle held by the wrench.
         Public Sub RndClear()
+            Dim id As Integer = comID
+            Send(Sub()
+                     If WrenchFile(id) IsNot Nothing Then meaRnd = 0 : txtMeaRnd(0) = "0"
+                     RaiseEvent RndClearRcv(Ack(id))
+                 End Sub)
         End Sub
+
+        ' Commands run one after another on the worker thread; the caller never waits.
+        Private Sub Send(a As Action)
+            If worker Is Nothing Then
+                worker = New Threading.Thread(Sub()
+                                                  For Each w In queue.GetConsumingEnumerable()
+                                                      Try
+                                                          w()
+                                                      Catch ex As Exception
+                                                          Console.Error.WriteLine(ex)
+                                                      End Try
+                                                  Next
+                                              End Sub)
+                worker.IsBackground = True
+                worker.Start()
+            End If
+            queue.Add(a)
+        End Sub
+
+        ' With AutoChangeMode the wrench goes back to measuring after an exchange, and says so.
+        Private Sub Done(id As Integer)
+            If AutoChangeMode Then RaiseEvent MeaGetUpRcv(id, Ack(id))
+        End Sub
+
+        Private Function Wrenches() As String()
+            If portDir Is Nothing OrElse Not Directory.Exists(portDir) Then Return New String() {}
+            Dim files = Directory.GetFiles(portDir)
+            Array.Sort(files)
+            Return files
+        End Function
+
+        Private Function WrenchFile(id As Integer) As String
+            If comMode Then Return Wrenches().FirstOrDefault()
+            Return Wrenches().FirstOrDefault(Function(f) Value(File.ReadAllLines(f), "intChildID") = id.ToString())
+        End Function
+
+        Private Function Ack(id As Integer) As String
+            Return If(WrenchFile(id) Is Nothing, "TOUT", "ACK")
+        End Function
+
+        Private Shared Function Value(lines As String(), key As String) As String
+            Dim l As String = lines.FirstOrDefault(Function(x) x.StartsWith(key & "="))
+            Return If(l Is Nothing, "", l.Substring(key.Length + 1).Trim)
+        End Function
+
+        Private Function Item(lines As String(), key As String, i As Integer) As Single
+            Dim v = Value(lines, key).Split(","c)
+            Return If(i >= 0 AndAlso i < v.Length AndAlso v(i) <> "", Single.Parse(v(i), Inv), 0)
+        End Function
+
+        ' Fills the fields from the wrench file; intTotal is the number of stored records.
+        Private Function Load(id As Integer) As String
+            Dim f As String = WrenchFile(id)
+            If f Is Nothing Then Return "TOUT"
+            Dim lines = File.ReadAllLines(f)
+            For Each key In ReadKeys.Split(" "c)
+                Dim fi = Me.GetType().GetField(key)
+                If Not lines.Any(Function(x) x.StartsWith(key & "=")) Then Continue For
+                Dim v = Value(lines, key)
+                If fi.FieldType.IsArray Then
+                    Dim a As Array = fi.GetValue(Me)
+                    Dim parts = v.Split(","c)
+                    For i = 0 To Math.Min(parts.Length, a.Length) - 1
+                        a.SetValue(Parse(parts(i), fi.FieldType.GetElementType()), i)
+                    Next
+                Else
+                    fi.SetValue(Me, Parse(v, fi.FieldType))
+                End If
+            Next
+            intTotal = lines.Count(Function(x) x.StartsWith("rec="))
+            Return "ACK"
+        End Function
+
+        ' Stores the fields named in keys into the wrench file.
+        Private Function Save(id As Integer, keys As String) As String
+            Dim f As String = WrenchFile(id)
+            If f Is Nothing Then Return "TOUT"
+            Dim lines = File.ReadAllLines(f).ToList()
+            For Each key In keys.Split(" "c)
+                Dim v As Object = Me.GetType().GetField(key).GetValue(Me)
+                Dim line As String = key & "=" & If(TypeOf v Is Array, String.Join(",", CType(v, Array).Cast(Of Object)().Take(10).Select(Function(x) Text(x))), Text(v))
+                Dim i As Integer = lines.FindIndex(Function(x) x.StartsWith(key & "="))
+                If i < 0 Then lines.Add(line) Else lines(i) = line
+            Next
+            File.WriteAllLines(f, lines)
+            Return "ACK"
+        End Function
+
+        Private Function Parse(s As String, t As Type) As Object
+            If t Is GetType(Date) Then Return Date.ParseExact(s.Trim, DateFormat, Inv)
+            Return Convert.ChangeType(s.Trim, t, Inv)
+        End Function
+
+        Private Function Text(v As Object) As String
+            If TypeOf v Is Date Then Return CDate(v).ToString(DateFormat, Inv)
+            Return Convert.ToString(v, Inv)
+        End Function
     End Class
 End Namespace
