@@ -34,8 +34,9 @@ Namespace AdrecClassLibrary
         Public meaAD, meaGyro As Integer
         Public meaData, meaGyroData, meaRnd, meaTorque As Single
 
-        ' Memory download: the record last delivered
-        Public intPt, intCnt, intRecord As Integer
+        ' The wrench's pattern (1 to 10, 255 for none); in a download that of the record last delivered
+        Public intPt As Integer = 255
+        Public intCnt, intRecord As Integer
 
         ' Per wrench id 0 to 255
         Public txtMeaData(255), txtMeaRnd(255) As String
@@ -73,7 +74,7 @@ Namespace AdrecClassLibrary
         Private Const SetKeys As String = "txtType txtName txtCode txtAria optAuto optBuzz optCont optLock optMotr optSend optPattern intSleep intTimer intAlarm intAlmBuzz dataLow dataHi dataRnd dataRndLow dataRndHi dataCnt dataPt dataMemo"
         Private Const ManteKeys As String = "txtModel txtModelSub txtName txtType txtTani intLowLmt intChildID intChannel intModNo intPANID intDstid intSpan intTorque intZero intAdjst optLimit optAdjst optSave optMath optErase optOnline optCouse optInjiBz optEncryption intDisp intBuzz"
         Private Const CalKeys As String = "intSpan intTorque intZero intAdjst intSpanRnd intZeroGyro optSpeed optZero"
-        Private Const ReadKeys As String = SetKeys & " " & ManteKeys & " " & CalKeys & " txtDate txtVer intBatPower intSpanApc"
+        Private Const ReadKeys As String = SetKeys & " " & ManteKeys & " " & CalKeys & " txtDate txtVer intPt intBatPower intSpanApc"
         Private Const DateFormat As String = "yyyy/MM/dd HH:mm:ss"
         Private ReadOnly Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
 

@@ -1,0 +1,173 @@
+Imports RENSATO.NET
+
+' Wrench jobs through frmMain's own handlers, with the clsAdrec stand-in's wrench files:
+' COM3/ holds one cable wrench, COM4/ two wireless wrenches (ids 1 and 2).
+Public Class WrenchTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+    Private ReadOnly cable As String = Path.Combine(dir, "COM3", "wrench.txt")
+    Private ReadOnly answer As New Timer With {.Interval = 100}
+    Private ReadOnly f As frmMain
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(dir, "COM3"))
+        Directory.CreateDirectory(Path.Combine(dir, "COM4"))
+        File.WriteAllText(Path.Combine(dir, "setting.ini"), "[setting]" & vbLf & "BuildClass=CRensato" & vbLf & "ViewPattern=PT99" & vbLf & "MainteMode=Master" & vbLf)
+        File.WriteAllText(cable, Wrench("LINE1", 1))
+        File.WriteAllText(Path.Combine(dir, "COM4", "a.txt"), Wrench("WL1", 1))
+        File.WriteAllText(Path.Combine(dir, "COM4", "b.txt"), Wrench("WL2", 2))
+        Directory.SetCurrentDirectory(dir)
+        ' Message boxes are answered with their default button (Yes / OK).
+        AddHandler answer.Tick, Sub()
+                                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
+                                        m.AcceptButton.PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        f = New frmMain()
+        f.Show()
+        f.xmlSetting.CableWrenchPortNo = "3"
+        f.xmlSetting.WirelessWrenchPortNo = "4"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Close()
+        f.Dispose()
+        answer.Dispose()
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Shared Function Wrench(name As String, id As Integer) As String
+        Return String.Join(vbLf, "# Stands in for one torque wrench (clsAdrec stand-in).", "txtType=RTW-100", "txtName=" & name,
+            "txtCode=U1", "txtAria=10-30", "txtModel=1RTW", "txtModelSub=A", "txtTani=N･m", "txtVer=1.00",
+            "txtDate=" & Now.ToString("yyyy/MM/dd HH:mm:ss"), "intPt=1", "intBatPower=3", "intChildID=" & id,
+            "dataLow=10,20", "dataHi=20,30", "dataCnt=2,2", "dataMemo=1,1", "intSpan=500", "intChannel=11", "intDisp=150",
+            "rec=1,1,15.5,0,2024/05/01 09:00:00", "rec=1,2,16.5,0,2024/05/01 09:01:00", "live=1,1,17.5,0", "cal=1200,15.2,30,0.5,12.5,15.2")
+    End Function
+
+    Private Sub WaitFor(cond As Func(Of Boolean))
+        Dim limit As Date = Now.AddSeconds(10)
+        While Not cond() AndAlso Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(cond())
+    End Sub
+
+    Private Sub Connect()
+        f.mnConnect.PerformClick()
+        WaitFor(Function() f.txtSetWrenchName.Text = "LINE1" AndAlso f.Enabled)
+    End Sub
+
+    Private Sub ConnectWireless()
+        f.mnWirelessConnect.PerformClick()
+        WaitFor(Function() f.bWireless(0) AndAlso f.bWireless(1))
+    End Sub
+
+    <Fact>
+    Public Sub J4_ConnectReadsTheSettings()
+        Connect()
+        Assert.Equal("10", CStr(f.dgvSetSettings.Rows(0).Cells("shimetukelow").Value))
+        Assert.Equal("30", CStr(f.dgvSetSettings.Rows(1).Cells("shimetukehi").Value))
+        Assert.Equal("2", f.txtSetTotalCount.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J15_ReadShowsTheWrenchAsItIsNow()
+        Connect()
+        File.WriteAllText(cable, File.ReadAllText(cable).Replace("txtName=LINE1", "txtName=LINE2"))
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtSetWrenchName.Text = "LINE2")
+    End Sub
+
+    <Fact>
+    Public Sub J18_WrittenSettingsReadBack()
+        Connect()
+        f.txtSetWrenchName.Text = "NEWNAME"
+        f.dgvSetSettings.Rows(0).Cells("shimetukehi").Value = 25
+        f.mnWriteData.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("txtName=NEWNAME"))
+        Assert.Contains("dataHi=25,30,0", File.ReadAllText(cable))
+        f.txtSetWrenchName.Text = ""
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtSetWrenchName.Text = "NEWNAME")
+    End Sub
+
+    <Fact>
+    Public Sub J19_DeleteClearsTheStoredRecords()
+        Connect()
+        f.mnDeleteData.PerformClick()
+        WaitFor(Function() Not File.ReadAllText(cable).Contains("rec="))
+        WaitFor(Function() f.txtSetTotalCount.Text = "0" AndAlso f.ToolStrip1.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub J20_SleepAndWake()
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 0
+        f.btnSleepOn.PerformClick()
+        WaitFor(Function() Not f.bWireless(0) AndAlso Not f.tsChangeMode.Enabled)
+        f.ToolStrip1.Enabled = False
+        f.btnSleepOff.PerformClick()
+        WaitFor(Function() f.ToolStrip1.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub J22_DownloadFillsTheGrids()
+        Connect()
+        f.mnOutPutOpe.PerformClick()
+        f.tabOut.SelectedTab = f.t2
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = My.Resources.msgReadEnd)
+        Assert.Equal(1, f.dgvOutSettings.Rows.Count)
+        Assert.Equal("16.5", CStr(f.dgvOutMeaData.Rows(1).Cells("meadata").Value))
+    End Sub
+
+    <Fact>
+    Public Sub J23_LiveResultArrives()
+        Connect()
+        f.mnOutPutOpe.PerformClick()
+        f.tabOut.SelectedTab = f.t1
+        f.rOnline_on.Checked = True
+        f.btnChange.PerformClick()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 1)
+        Assert.Equal("17.5", CStr(f.dgvOutMeaData.Rows(0).Cells("meadata").Value))
+    End Sub
+
+    <Fact>
+    Public Sub J31_MaintenanceReadAndWrite()
+        Connect()
+        f.mnMenteOpe.PerformClick()
+        f.mnChangeMode.PerformClick()
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtMainteModel.Text = "1RTW" AndAlso f.lblSpan.Text = "500")
+        f.txtMainteWrenchName.Text = "M2"
+        f.mnWriteData.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("txtName=M2"))
+    End Sub
+
+    <Fact>
+    Public Sub J36_J37_Calibration()
+        Connect()
+        f.tsProofreadOpe.PerformClick()
+        f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.txtPrfAd.Text = "1200")
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtPrfSpan.Text = "500")
+        f.txtPrfSpan.Text = "510"
+        f.mnWriteData.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("intSpan=510"))
+    End Sub
+
+    <Fact>
+    Public Sub J5_WirelessWrenchesAnnounceAndOneIsPicked()
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 1
+        WaitFor(Function() f.tsReadData.Enabled)
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtSetWrenchName.Text = "WL2")
+    End Sub
+
+End Class
