@@ -120,7 +120,7 @@ Public Class WrenchTests
         f.mnOutPutOpe.PerformClick()
         f.tabOut.SelectedTab = f.t2
         f.mnReadData.PerformClick()
-        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = My.Resources.msgReadEnd)
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = Global.RENSATO.NET.My.Resources.msgReadEnd)
         Assert.Equal(1, f.dgvOutSettings.Rows.Count)
         Assert.Equal("16.5", CStr(f.dgvOutMeaData.Rows(1).Cells("meadata").Value))
     End Sub
