@@ -18,6 +18,7 @@ Public Class WrenchTests
         File.WriteAllText(Path.Combine(dir, "COM4", "a.txt"), Wrench("WL1", 1))
         File.WriteAllText(Path.Combine(dir, "COM4", "b.txt"), Wrench("WL2", 2))
         Directory.SetCurrentDirectory(dir)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
         ' Message boxes are answered with their default button (Yes / OK).
         AddHandler answer.Tick, Sub()
                                     For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
@@ -120,7 +121,7 @@ Public Class WrenchTests
         f.mnOutPutOpe.PerformClick()
         f.tabOut.SelectedTab = f.t2
         f.mnReadData.PerformClick()
-        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = Global.RENSATO.NET.My.Resources.msgReadEnd)
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = RENSATO.NET.My.Resources.msgReadEnd)
         Assert.Equal(1, f.dgvOutSettings.Rows.Count)
         Assert.Equal("16.5", CStr(f.dgvOutMeaData.Rows(1).Cells("meadata").Value))
     End Sub
