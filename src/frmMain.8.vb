@@ -291,6 +291,7 @@ Partial Public Class frmMain
         Else
             cM.bManteRead = False
         End If
+        cM.ChangeMenu(Me)
     End Sub
     ''' <summary>
     ''' 点検モード読み込みコマンド

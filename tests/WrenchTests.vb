@@ -89,7 +89,8 @@ Public Class WrenchTests
         f.txtSetWrenchName.Text = "NEWNAME"
         f.dgvSetSettings.Rows(0).Cells("shimetukehi").Value = 25
         f.mnWriteData.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("txtName=NEWNAME"))
+        WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
+        Assert.Contains("txtName=NEWNAME", File.ReadAllText(cable))
         Assert.Contains("dataHi=25,30,0", File.ReadAllText(cable))
         f.txtSetWrenchName.Text = ""
         f.mnReadData.PerformClick()
@@ -142,11 +143,13 @@ Public Class WrenchTests
         Connect()
         f.mnMenteOpe.PerformClick()
         f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.mnReadData.Enabled)
         f.mnReadData.PerformClick()
         WaitFor(Function() f.txtMainteModel.Text = "1RTW" AndAlso f.lblSpan.Text = "500")
         f.txtMainteWrenchName.Text = "M2"
         f.mnWriteData.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("txtName=M2"))
+        WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
+        Assert.Contains("txtName=M2", File.ReadAllText(cable))
     End Sub
 
     <Fact>
@@ -159,7 +162,8 @@ Public Class WrenchTests
         WaitFor(Function() f.txtPrfSpan.Text = "500")
         f.txtPrfSpan.Text = "510"
         f.mnWriteData.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("intSpan=510"))
+        WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
+        Assert.Contains("intSpan=510", File.ReadAllText(cable))
     End Sub
 
     <Fact>
