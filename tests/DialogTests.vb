@@ -1,0 +1,172 @@
+Imports RENSATO.NET
+
+' The dialogs of frmMain (J7, J8, J9, J16, J26), each through its own handlers, with a frmMain
+' as owner whose build class has read its Setting.xml (kept in a folder of the test's own).
+Public Class DialogTests
+
+    Private Shared Function NewMain() As frmMain
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Path.GetTempPath(), "rensato-tests"))
+        Dim m As New frmMain()
+        m.strBuildClass = "CRensato"
+        m.oBuild = New CRensato()
+        m.oBuild.fMain = m
+        m.oBuild.SetDataSurce()
+        m.oBuild.ReadXmlFile()
+        Return m
+    End Function
+
+    ' Runs a handler and answers each message box it shows; returns their texts.
+    Private Shared Function Boxes(press As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                        f.DialogResult = answer
+                    End If
+                Next
+            End Sub
+        t.Start()
+        press()
+        t.Stop()
+        Return seen
+    End Function
+
+    Private Shared Function SavedXml(m As frmMain) As String
+        Return File.ReadAllText(CStr(m.oBuild.SettingNmPath).Replace("\", "/"))
+    End Function
+
+    <Fact>
+    Public Sub J7_ConnectionSettings()
+        Dim m = NewMain()
+        m.xmlSetting.NumberOfWrench = "1"
+        m.xmlSetting.Encryption = "False"
+        Dim f As New frmConnectionSettings
+        m.oBuild.ChangeKoumokuConnectionSettings(f)
+        f.Show(m)
+        Assert.False(f.btnOrderWrenchId.Enabled)
+        Assert.Equal({"1", "4", "8", "16"}, f.cmbWrench.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("name"))))
+        Assert.True(f.rdoEnc_False.Checked)
+        f.cmbWrenchPort.Items.Add("COM3")
+        f.cmbWrenchPort.SelectedItem = "COM3"
+        f.cmbWrench.SelectedIndex = 2
+        f.rdoEnc_True.Checked = True
+        Assert.Single(Boxes(Sub() f.btnSetting.PerformClick(), DialogResult.Yes))
+        Assert.True(f.blnReturn)
+        Assert.Equal("3", m.xmlSetting.CableWrenchPortNo)
+        Assert.Equal("8", m.xmlSetting.NumberOfWrench)
+        Assert.True(CBool(m.xmlSetting.Encryption))
+        Assert.Contains("<NumberOfWrench>8</NumberOfWrench>", SavedXml(m))
+    End Sub
+
+    <Fact>
+    Public Sub J8_WirelessIdOrder()
+        Dim m = NewMain()
+        m.xmlSetting.OrderWrenchId = "3,3,1,2,5,6,7,8,9,10,11,12,13,14,15,16"
+        Dim f As New frmWirelessId With {.intNumberOfWrench = 4, .frmOwner = m}
+        f.Show(m)
+        Assert.Equal(4, f.dgvWirelessId.Rows.Count)
+        Assert.Single(Boxes(Sub() f.btnOk.PerformClick()))
+        Assert.True(f.Visible)
+        f.btnReset.PerformClick()
+        f.dgvWirelessId.Rows(1).Cells("wirelessId").Value = "7"
+        Assert.Empty(Boxes(Sub() f.btnOk.PerformClick()))
+        Assert.Equal("1,7,3,4,5,6,7,8,9,10,11,12,13,14,15,16", m.xmlSetting.OrderWrenchId)
+        Assert.Contains("<OrderWrenchId>1,7,3,4,", SavedXml(m))
+    End Sub
+
+    <Fact>
+    Public Sub J9_Options()
+        Dim m = NewMain()
+        m.xmlSetting.ViewTime = "3"
+        m.xmlSetting.AutoSaveUmu = "False"
+        Dim f As New frmOption With {.strViewPattern = "PT3"}
+        f.Show(m)
+        Assert.Equal(2, f.cmbViewTime.SelectedIndex)
+        f.txtSnugTorque.Text = "0"
+        Assert.Single(Boxes(Sub() f.btnSetting.PerformClick()))
+        f.txtSnugTorque.Text = "30"
+        f.chkAutoSave.Checked = True
+        Assert.Single(Boxes(Sub() f.btnSetting.PerformClick()))
+        Assert.True(f.Visible)
+        f.txtAutoSavePath.Text = Path.GetTempPath()
+        f.cmbAutoSaveHour1.SelectedIndex = 9
+        f.cmbAutoSaveMinute1.SelectedIndex = 7
+        f.txtBackupHour.Text = "1"
+        f.txtBackupMinute.Text = "30"
+        f.cmbViewTime.SelectedIndex = 4
+        f.r_CSV.Checked = True
+        Assert.Empty(Boxes(Sub() f.btnSetting.PerformClick()))
+        Assert.Equal("5", m.xmlSetting.ViewTime)
+        Assert.Equal("CSV", m.xmlSetting.TransferType)
+        Assert.Equal("8", m.xmlSetting.AutoSaveHour1)
+        Assert.Equal("30", m.xmlSetting.AutoSaveMinute1)
+        Assert.Equal("90", m.xmlSetting.BackupTime)
+        Assert.Contains("<ViewTime>5</ViewTime>", SavedXml(m))
+    End Sub
+
+    <Fact>
+    Public Sub J16_PatternRow()
+        Dim m = NewMain()
+        m.txtSetWrenchType.Text = "X-50k"
+        Dim r = m.dgvSetSettings.Rows(m.dgvSetSettings.Rows.Add())
+        For Each c In {"snug", "anglelow", "anglehi", "rndlow", "rndhi", "sendpt"}
+            r.Cells(c).Value = 0
+        Next
+        r.Cells("shimetukelow").Value = 10
+        r.Cells("shimetukehi").Value = 20
+        r.Cells("shimetukekanri").Value = 1
+        r.Cells("memomode").Value = My.Resources.Valid
+        r.Selected = True
+        Dim f As New frmSetting With {.oBuild = m.oBuild, .strNo = "1", .strTabPageSelectedName = "tabPRensato"}
+        f.Show()
+        Assert.Equal("10", f.txt1.Text)
+        Assert.Equal(0, f.cmb1.SelectedIndex)
+        f.txt2.Text = "60"
+        Dim msg = Assert.Single(Boxes(Sub() f.btnOK.PerformClick()))
+        Assert.Contains(f.lbl2.Text, msg)
+        Assert.Equal(20, r.Cells("shimetukehi").Value)
+        f.txt2.Text = "40"
+        f.cmb1.SelectedIndex = 1
+        Assert.Empty(Boxes(Sub() f.btnOK.PerformClick()))
+        Assert.Equal("40", r.Cells("shimetukehi").Value)
+        Assert.Equal(My.Resources.Invalid, r.Cells("memomode").Value)
+    End Sub
+
+    <Fact>
+    Public Sub J26_PointNames()
+        Dim m = NewMain()
+        m.xmlSetting.SavePtName = "A,B"
+        m.oBuild.dtSettingData.Rows.Add(1, 0, "P1")
+        m.oBuild.dtSettingData.Rows.Add(2, 0, "P1")
+        m.oBuild.dtOutputData.Rows.Add(1, "P1")
+        m.dgvOutSettings.Rows(0).Selected = True
+        Dim f As New frmEntrySetting With {.iTab = 0}
+        f.Show(m)
+        Assert.Equal({"A", "B"}, f.lstArea.Items.Cast(Of String))
+        f.txtAreaName.Text = "C,D"
+        Assert.Single(Boxes(Sub() f.btnAdd.PerformClick()))
+        f.txtAreaName.Text = "C"
+        f.btnAdd.PerformClick()
+        f.lstArea.SelectedIndex = 0
+        f.txtAreaName.Text = "Z"
+        f.btnUpdate.PerformClick()
+        f.lstArea.SelectedIndex = 1
+        f.btnDelete.PerformClick()
+        Assert.Equal("Z,C", m.xmlSetting.SavePtName)
+        Assert.Contains("<SavePtName>Z,C</SavePtName>", SavedXml(m))
+        f.lstArea.SelectedIndex = 1
+        f.btnSetAll.PerformClick()
+        Assert.Equal({"C", "C"}, m.oBuild.dtSettingData.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
+        Assert.Equal("C", m.oBuild.dtOutputData.Rows(0)("ptno"))
+        f = New frmEntrySetting With {.iTab = 0}
+        f.Show(m)
+        f.txtAreaName.Text = "Y"
+        f.btnSet.PerformClick()
+        Assert.Equal({"Y", "C"}, m.oBuild.dtSettingData.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
+        Assert.Equal("Y", m.oBuild.dtOutputData.Rows(0)("ptno"))
+    End Sub
+
+End Class
