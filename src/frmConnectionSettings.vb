@@ -52,7 +52,8 @@ Public Class frmConnectionSettings
             cmbWrench.DataSource = dt_wrench
             cmbWrench.DisplayMember = "name"
             cmbWrench.ValueMember = "id"
-            cmbWrench.SelectedValue = frmOwner.xmlSetting.NumberOfWrench
+            ' The ids are Single and Mono matches SelectedValue by Equals, so the saved text is converted.
+            cmbWrench.SelectedValue = CSng(frmOwner.xmlSetting.NumberOfWrench)
             ' SelectedValue holds a Single, so the comparison with "1" converts at run time. A
             ' single wrench has no ID order to set.
             If cmbWrench.SelectedValue = "1" Then

@@ -251,9 +251,9 @@ Public Class frmOption
         ' partner. Picking a value while the partner is blank sets the partner to 0, so choosing
         ' hour 8 alone gives 8:00.
         If cmb.SelectedValue = -1 Then
-            cmbTo.SelectedValue = -1
+            cmbTo.SelectedValue = -1!
         ElseIf -1 < cmb.SelectedValue And cmbTo.SelectedValue = -1 Then
-            cmbTo.SelectedValue = 0
+            cmbTo.SelectedValue = 0!
         End If
     End Sub
 
@@ -273,7 +273,7 @@ Public Class frmOption
     Private Sub SetCmbHour(ByVal inCmb As ComboBox)
         Dim dtHour As New DataTable
         ' The id column is Single, so SelectedValue comes back as a number and can be compared
-        ' with -1 and with the Double from NulltoOff.
+        ' with -1 and with the Single from NulltoOff.
         dtHour.Columns.Add("id", GetType(Single))
         dtHour.Columns.Add("name", GetType(String))
         ' The -1 row is the "not set" entry. Validation, saving and NulltoOff all treat -1 as an
@@ -310,7 +310,7 @@ Public Class frmOption
     End Sub
 
     'Null変換" --> -1
-    Public Function NulltoOff(ByVal o As Object) As Double
+    Public Function NulltoOff(ByVal o As Object) As Single
         ' Nothing, DBNull and an empty string all become -1, which selects the blank row. Any
         ' other text goes through CDbl.
         If IsDBNull(o) Then Return -1

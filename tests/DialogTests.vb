@@ -43,6 +43,7 @@ Public Class DialogTests
         Dim m = NewMain()
         m.xmlSetting.NumberOfWrench = "1"
         m.xmlSetting.Encryption = "False"
+        m.xmlSetting.OrderWrenchId = "1,2,3,4,5,6,7,8,9,10,11,12,13,14,15,16"
         Dim f As New frmConnectionSettings
         m.oBuild.ChangeKoumokuConnectionSettings(f)
         f.Show(m)
@@ -71,31 +72,30 @@ Public Class DialogTests
         Assert.Single(Boxes(Sub() f.btnOk.PerformClick()))
         Assert.True(f.Visible)
         f.btnReset.PerformClick()
-        f.dgvWirelessId.Rows(1).Cells("wirelessId").Value = "7"
+        f.dgvWirelessId.Rows(1).Cells("wirelessId").Value = "20"
         Assert.Empty(Boxes(Sub() f.btnOk.PerformClick()))
-        Assert.Equal("1,7,3,4,5,6,7,8,9,10,11,12,13,14,15,16", m.xmlSetting.OrderWrenchId)
-        Assert.Contains("<OrderWrenchId>1,7,3,4,", SavedXml(m))
+        Assert.Equal("1,20,3,4,5,6,7,8,9,10,11,12,13,14,15,16", m.xmlSetting.OrderWrenchId)
+        Assert.Contains("<OrderWrenchId>1,20,3,4,", SavedXml(m))
     End Sub
 
     <Fact>
     Public Sub J9_Options()
         Dim m = NewMain()
-        m.xmlSetting.ViewTime = "3"
-        m.xmlSetting.AutoSaveUmu = "False"
+        With m.xmlSetting
+            .ViewTime = "3" : .AutoSaveUmu = "True" : .AutoSavePath = "" : .AutoSaveHour1 = "8" : .AutoSaveMinute1 = "30"
+            .AutoSaveHour2 = "" : .AutoSaveMinute2 = "" : .AutoSaveHour3 = "" : .AutoSaveMinute3 = "" : .BackupTime = "90"
+        End With
         Dim f As New frmOption With {.strViewPattern = "PT3"}
         f.Show(m)
         Assert.Equal(2, f.cmbViewTime.SelectedIndex)
+        Assert.Equal(9, f.cmbAutoSaveHour1.SelectedIndex)
+        Assert.Equal("1", f.txtBackupHour.Text)
         f.txtSnugTorque.Text = "0"
         Assert.Single(Boxes(Sub() f.btnSetting.PerformClick()))
         f.txtSnugTorque.Text = "30"
-        f.chkAutoSave.Checked = True
         Assert.Single(Boxes(Sub() f.btnSetting.PerformClick()))
         Assert.True(f.Visible)
         f.txtAutoSavePath.Text = Path.GetTempPath()
-        f.cmbAutoSaveHour1.SelectedIndex = 9
-        f.cmbAutoSaveMinute1.SelectedIndex = 7
-        f.txtBackupHour.Text = "1"
-        f.txtBackupMinute.Text = "30"
         f.cmbViewTime.SelectedIndex = 4
         f.r_CSV.Checked = True
         Assert.Empty(Boxes(Sub() f.btnSetting.PerformClick()))
@@ -118,7 +118,7 @@ Public Class DialogTests
         r.Cells("shimetukelow").Value = 10
         r.Cells("shimetukehi").Value = 20
         r.Cells("shimetukekanri").Value = 1
-        r.Cells("memomode").Value = My.Resources.Valid
+        r.Cells("memomode").Value = RENSATO.NET.My.Resources.Resources.Valid
         r.Selected = True
         Dim f As New frmSetting With {.oBuild = m.oBuild, .strNo = "1", .strTabPageSelectedName = "tabPRensato"}
         f.Show()
@@ -132,16 +132,22 @@ Public Class DialogTests
         f.cmb1.SelectedIndex = 1
         Assert.Empty(Boxes(Sub() f.btnOK.PerformClick()))
         Assert.Equal("40", r.Cells("shimetukehi").Value)
-        Assert.Equal(My.Resources.Invalid, r.Cells("memomode").Value)
+        Assert.Equal(RENSATO.NET.My.Resources.Resources.Invalid, r.Cells("memomode").Value)
     End Sub
 
     <Fact>
     Public Sub J26_PointNames()
         Dim m = NewMain()
         m.xmlSetting.SavePtName = "A,B"
-        m.oBuild.dtSettingData.Rows.Add(1, 0, "P1")
-        m.oBuild.dtSettingData.Rows.Add(2, 0, "P1")
-        m.oBuild.dtOutputData.Rows.Add(1, "P1")
+        Dim settings As DataTable = m.oBuild.dtSettingData, data As DataTable = m.oBuild.dtOutputData
+        For Each a In {1, 2}
+            Dim r = settings.NewRow()
+            r("clmAddress") = a : r("comid") = 1 : r("clmName") = "P1"
+            settings.Rows.Add(r)
+        Next
+        Dim d = data.NewRow()
+        d("address") = 1 : d("comid") = 1 : d("ptno") = "P1"
+        data.Rows.Add(d)
         m.dgvOutSettings.Rows(0).Selected = True
         Dim f As New frmEntrySetting With {.iTab = 0}
         f.Show(m)
@@ -159,14 +165,14 @@ Public Class DialogTests
         Assert.Contains("<SavePtName>Z,C</SavePtName>", SavedXml(m))
         f.lstArea.SelectedIndex = 1
         f.btnSetAll.PerformClick()
-        Assert.Equal({"C", "C"}, m.oBuild.dtSettingData.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
-        Assert.Equal("C", m.oBuild.dtOutputData.Rows(0)("ptno"))
+        Assert.Equal({"C", "C"}, settings.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
+        Assert.Equal("C", data.Rows(0)("ptno"))
         f = New frmEntrySetting With {.iTab = 0}
         f.Show(m)
         f.txtAreaName.Text = "Y"
         f.btnSet.PerformClick()
-        Assert.Equal({"Y", "C"}, m.oBuild.dtSettingData.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
-        Assert.Equal("Y", m.oBuild.dtOutputData.Rows(0)("ptno"))
+        Assert.Equal({"Y", "C"}, settings.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
+        Assert.Equal("Y", data.Rows(0)("ptno"))
     End Sub
 
 End Class
