@@ -91,7 +91,7 @@ Public Class CApc
                 'グリッドの変更
                 With .dgvOutSettings
 
-                    .Columns("clmaddress").HeaderText = "アドレス"
+                    .Columns("clmAddress").HeaderText = "アドレス"
                     .Columns("clmName").HeaderText = "名称"
                     .Columns("clmShimeLow1").HeaderText = "荷重設定値"
                     .Columns("clmShimeHi1").HeaderText = "最大荷重値"

@@ -99,7 +99,7 @@ Public Class CApc2
             With .dgvOutSettings
                 'アングルトルクの値列の項目名＆Visible
                 'トルクの項目名
-                .Columns("clmchangevalue").HeaderText = "設定変位量"
+                .Columns("clmChangeValue").HeaderText = "設定変位量"
                 'アングルトルクＨ
                 .Columns("clmShimeLow1").HeaderText = "荷重設定値"
 

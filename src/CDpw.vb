@@ -153,7 +153,7 @@ Public Class CDpw
             '　データグリッドビューのタイトル変換表示
             '********************************************************************************
             With .dgvOutSettings
-                .Columns("clmaddress").HeaderText = My.Resources.clmaddress
+                .Columns("clmAddress").HeaderText = My.Resources.clmaddress
                 .Columns("clmName").HeaderText = My.Resources.clmName
                 ' clmRnd, clmRndLow and clmRndHi are hidden here. The export methods choose their
                 ' layout from these columns' visibility and use the torque layout while the

@@ -73,7 +73,7 @@ Public Class CRensato
             With .dgvOutSettings
                 ' Columns are looked up by name. A name missing from the grid gives Nothing, and
                 ' the assignment throws.
-                .Columns("clmaddress").HeaderText = My.Resources.clmaddress
+                .Columns("clmAddress").HeaderText = My.Resources.clmaddress
                 .Columns("clmName").HeaderText = My.Resources.clmName
                 .Columns("clmRnd").HeaderText = My.Resources.Snug
                 .Columns("clmRnd").Visible = False

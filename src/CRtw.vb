@@ -78,7 +78,7 @@ Public Class CRtw
             End Select
 
             With .dgvOutSettings
-                .Columns("clmaddress").HeaderText = "アドレス"
+                .Columns("clmAddress").HeaderText = "アドレス"
                 .Columns("clmName").HeaderText = "名称"
                 .Columns("clmRnd").HeaderText = "スナグトルク値"
                 .Columns("clmRnd").Visible = False
