@@ -202,6 +202,8 @@ Partial Public Class frmMain
             Next
             tabOut.TabPages.Insert(0, tbMain)
         End If
+        ' Mono shows a re-inserted page only when the selected index changes.
+        tabOut.SelectedIndex = -1
         tabOut.SelectedIndex = 0
     End Sub
 
