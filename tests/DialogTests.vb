@@ -5,17 +5,21 @@ Imports RENSATO.NET
 Public Class DialogTests
 
     Private Shared Function NewMain() As frmMain
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Path.GetTempPath(), "rensato-tests"))
         Dim m As New frmMain()
         m.strBuildClass = "CRensato"
+        ' The build class takes its Setting.xml folder when created; the other tests keep theirs.
+        Dim data As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Path.GetTempPath(), "rensato-tests"))
         m.oBuild = New CRensato()
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", data)
         m.oBuild.fMain = m
         m.oBuild.SetDataSurce()
         m.oBuild.ReadXmlFile()
         Return m
     End Function
 
-    ' Runs a handler and answers each message box it shows; returns their texts.
+    ' Runs a handler and answers each message box it shows (Mono's MessageBoxForm keeps its text in
+    ' msgbox_text); returns their texts.
     Private Shared Function Boxes(press As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}

@@ -15,6 +15,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub J1_Start()
+        Dim cwd As String = Directory.GetCurrentDirectory()
         Dim f = Start("BuildClass=CRensato" & vbCrLf & "ViewPattern=PT3" & vbCrLf & "MainteMode=Master")
         Assert.True(f.pnlPt3.Visible)
         Assert.False(f.pnlPt2.Visible Or f.pnlPt1.Visible Or f.lblErr.Visible)
@@ -27,6 +28,7 @@ Public Class MenuTests
         Assert.False(f.btnPt1Torque.Enabled)
         Assert.False(f.pnlPt3.Visible)
         f.Close()
+        Directory.SetCurrentDirectory(cwd)
     End Sub
 
 End Class
