@@ -1,4 +1,5 @@
-' Stand-in for clsAdrec of the outside library AdrecClassLibrary, which cannot be had here.
+' Stand-in for clsAdrec of the outside library AdrecClassLibrary, and for the torque wrenches it
+' reaches, neither of which can be had here. Only the members the program uses.
 Namespace AdrecClassLibrary
     Public Class clsAdrec
         ' Connection
@@ -135,6 +136,7 @@ Namespace AdrecClassLibrary
                  End Sub)
         End Sub
 
+        ' The easy read and write carry the same fields here.
         Public Sub cmdMeaReadEasy(id As Integer)
             cmdMeaRead(id)
         End Sub
