@@ -119,9 +119,7 @@ Public Class WrenchTests
     <Fact>
     Public Sub J22_DownloadFillsTheGrids()
         Connect()
-        f.mnOutPutOpe.PerformClick()
-        f.tabOut.SelectedTab = f.t2
-        f.mnReadData.PerformClick()
+        Download()
         WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = RENSATO.NET.My.Resources.msgReadEnd)
         Assert.Equal(1, f.dgvOutSettings.Rows.Count)
         Assert.Equal("16.5", CStr(f.dgvOutMeaData.Rows(1).Cells("meadata").Value))
@@ -132,10 +130,64 @@ Public Class WrenchTests
         Connect()
         f.mnOutPutOpe.PerformClick()
         f.tabOut.SelectedTab = f.t1
+        f.xmlSetting.ViewTime = "1"
+        f.txtOutFreeWord.Text = "LOT7"
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         WaitFor(Function() f.dgvOutMeaData.Rows.Count = 1)
         Assert.Equal("17.5", CStr(f.dgvOutMeaData.Rows(0).Cells("meadata").Value))
+        Assert.Equal("LOT7", CStr(f.dgvOutMeaData.Rows(0).Cells("freeWord").Value))
+        ' After the view time the display goes back to zero on white.
+        WaitFor(Function() f.txtMeaData.Text = "0.0" AndAlso f.txtMeaData.BackColor = Drawing.Color.White)
+    End Sub
+
+    Private Sub Download()
+        f.mnOutPutOpe.PerformClick()
+        f.tabOut.SelectedTab = f.t2
+        f.mnReadData.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub J22_StalledDownloadEndsWithTimeout()
+        ' The wrench goes silent once it has taken the download command.
+        Connect()
+        AddHandler f.rensato.OutChangeRcv, Sub(ByRef id As Integer, ByRef ack As String) File.Delete(cable)
+        Download()
+        WaitFor(Function() f.lblStatus.Text = Global.RENSATO.NET.My.Resources.msgTimeout)
+        Assert.Equal(0, f.dgvOutMeaData.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J27_ClearEmptiesTheOutputScreen()
+        Connect()
+        Download()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.txtOutMeiWrenchName.Text = "LINE1")
+        f.btnOutMeiClear.PerformClick()
+        Assert.Equal(0, f.dgvOutSettings.Rows.Count)
+        Assert.Equal(0, f.dgvOutMeaData.Rows.Count)
+        Assert.Equal("", f.txtOutMeiWrenchName.Text & f.txtOutMeiOpenDataFile.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J13_AutoSaveAtItsTimeAndBackup()
+        Connect()
+        Download()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2)
+        If Now.Second > 55 Then Threading.Thread.Sleep(5000)
+        f.xmlSetting.AutoSaveUmu = True
+        f.xmlSetting.AutoSavePath = dir
+        f.xmlSetting.AutoSaveHour1 = Now.Hour
+        f.xmlSetting.AutoSaveMinute1 = Now.Minute
+        f.xmlSetting.AutoSaveClear = True
+        ' The options dialog is left with Cancel; the main form then takes up the auto-save times.
+        Dim cancel As New Timer With {.Interval = 100}
+        AddHandler cancel.Tick, Sub() Application.OpenForms.OfType(Of frmOption)().ToList().ForEach(Sub(o) o.btnCancel.PerformClick())
+        cancel.Start()
+        f.mnOption.PerformClick()
+        cancel.Dispose()
+        f.tmrBackup.Interval = 200
+        WaitFor(Function() File.Exists(Path.Combine(dir, "Adrec", "AdrecNET", "bakup.dat")))
+        WaitFor(Function() Directory.GetFiles(dir, "* *_0.dat").Length = 1 AndAlso f.dgvOutMeaData.Rows.Count = 0)
     End Sub
 
     <Fact>
