@@ -309,7 +309,7 @@ Public Class CApc2
                     For s = 0 To r - 1
                         tmpAry(s, 0) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeLow1").Value
                         tmpAry(s, 1) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeHi1").Value
-                        tmpAry(s, 2) = fMain.dgvOutSettings.Rows(s).Cells("clmWorker").Value
+                        tmpAry(s, 2) = fMain.dgvOutSettings.Rows(s).Cells("clmWorker").Value.ToString
                         ' A pattern number already seen is not written again, so the sheet
                         ' gets one column per distinct pattern, starting at B in first-seen
                         ' order. tmpAry still receives every row.

@@ -262,6 +262,26 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Mono rebuilds a grid's generated columns on each new DataSource and when the grid's handle
+    ''' is made, where .NET keeps them; a rebuilt column gets back the header, visibility and style
+    ''' its build class gave it.
+    ''' </summary>
+    Private ReadOnly dgvOutColumns As New Dictionary(Of String, DataGridViewColumn)
+
+    Private Sub dgvOut_ColumnRemoved(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles dgvOutSettings.ColumnRemoved, dgvOutMeaData.ColumnRemoved
+        dgvOutColumns(sender.Name & "." & e.Column.Name) = e.Column
+    End Sub
+
+    Private Sub dgvOut_ColumnAdded(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles dgvOutSettings.ColumnAdded, dgvOutMeaData.ColumnAdded
+        Dim col As DataGridViewColumn = Nothing
+        If dgvOutColumns.TryGetValue(sender.Name & "." & e.Column.Name, col) Then
+            e.Column.HeaderText = col.HeaderText
+            e.Column.Visible = col.Visible
+            e.Column.DefaultCellStyle = col.DefaultCellStyle
+        End If
+    End Sub
+
 #Region "計測データ一覧での分岐"
 
     Private Sub dgvOutSettings_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvOutSettings.SelectionChanged
