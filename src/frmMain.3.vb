@@ -134,15 +134,6 @@ Partial Public Class frmMain
             startWrenchMode = 999
         ElseIf strViewPattern = "PT1" Then
             startWrenchMode = 0
-        Else
-            If xmlSetting.StartWrenchMode = String.Empty Then    'フォームレイアウト関連の初期設定 20171019
-                startWrenchMode = 0
-            Else
-                ' The saved value is the Tag of the radio button checked at close, so each Tag
-                ' must hold the mode number that CInt can read back.
-                startWrenchMode = CInt(xmlSetting.StartWrenchMode)
-            End If
-
         End If
 
         Dim strOemTitle As String = String.Empty

@@ -9,6 +9,8 @@ Public Class WrenchTests
     Private ReadOnly cable As String = Path.Combine(dir, "COM3", "wrench.txt")
     Private ReadOnly answer As New Timer With {.Interval = 100}
     Private ReadOnly f As frmMain
+    Private ReadOnly seen As New List(Of String)
+    Private fileAnswer As String
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(dir, "COM3"))
@@ -19,9 +21,12 @@ Public Class WrenchTests
         File.WriteAllText(Path.Combine(dir, "COM4", "b.txt"), Wrench("WL2", 2))
         Directory.SetCurrentDirectory(dir)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
-        ' Message boxes are answered with their default button (Yes / OK).
+        ' Message boxes are answered with their default button (Yes / OK) and their texts kept in
+        ' seen (Mono's MessageBoxForm holds it in msgbox_text); a file dialog takes fileAnswer.
         AddHandler answer.Tick, Sub()
                                     For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
+                                        If m.GetType().Name = "MessageBoxForm" Then seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
+                                        If m.GetType().Name = "DialogForm" Then m.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileAnswer
                                         m.AcceptButton.PerformClick()
                                     Next
                                 End Sub
@@ -225,6 +230,123 @@ Public Class WrenchTests
         WaitFor(Function() f.tsReadData.Enabled)
         f.mnReadData.PerformClick()
         WaitFor(Function() f.txtSetWrenchName.Text = "WL2")
+    End Sub
+
+    <Fact>
+    Public Sub J6_ModeChange()
+        f.mnChangeMode.PerformClick()
+        Assert.Equal({RENSATO.NET.My.Resources.msgNotConnect}, seen)
+        Connect()
+        f.ToolStrip1.Enabled = False
+        f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.ToolStrip1.Enabled)
+        File.Delete(cable)
+        f.mnOutPutOpe.PerformClick()
+        f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.tsText.Text = RENSATO.NET.My.Resources.msgConnectFailure)
+        Assert.Equal(RENSATO.NET.My.Resources.msgNotConnectWrench, seen.Last())
+    End Sub
+
+    <Fact>
+    Public Sub J10_J11_SystemTimeAndVersion()
+        f.tsSystemTime.PerformClick()
+        Assert.InRange(CDate(f.txtSetNichiji.Text), Now.AddSeconds(-5), Now)
+        f.mnInfo.PerformClick()
+        Assert.Equal("Ver." & GetType(frmMain).Assembly.GetName().Version.ToString(), seen.Single())
+    End Sub
+
+    <Fact>
+    Public Sub J12_QuitStoresModeSavesDataAndClosesThePort()
+        Connect()
+        Download()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2)
+        f.xmlSetting.AutoSaveUmu = True
+        f.xmlSetting.AutoSavePath = dir
+        f.rdoNidojime.Checked = True
+        Dim port = f.rensato, ack As String = Nothing
+        f.mnQuit.PerformClick()
+        f.rensato = Nothing
+        Assert.Equal(RENSATO.NET.My.Resources.msgAutoSave, seen.Single())
+        Assert.True(File.Exists(Path.Combine(dir, "Adrec", "AdrecNET", "bakup.dat")))
+        Assert.Single(Directory.GetFiles(dir, "* *"))
+        Assert.Contains("<StartWrenchMode>2</StartWrenchMode>", File.ReadAllText(Path.Combine(dir, "Adrec", "AdrecNET", "Setting.xml")))
+        AddHandler port.MeaChangeRcv, Sub(ByRef id As Integer, ByRef a As String) ack = a
+        port.cmdMeaChange()
+        WaitFor(Function() ack = "TOUT")
+    End Sub
+
+    <Fact>
+    Public Sub J17_AdvanceAlarmCombos()
+        f.cmbYokoku2.SelectedIndex = 3
+        Assert.Equal(1, f.cmbYokokuPattrn2.SelectedIndex)
+        f.cmbYokoku1.SelectedIndex = 3
+        f.cmbYokoku3.SelectedIndex = 2
+        Assert.Equal({RENSATO.NET.My.Resources.ValAdvanceAlerm1, RENSATO.NET.My.Resources.valAdvanceAlerm3}, seen)
+        f.cmbYokokuPattrn2.SelectedIndex = 0
+        Assert.Equal(0, f.cmbYokoku2.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub J21_SettingsFile()
+        Connect()
+        fileAnswer = Path.Combine(dir, "a.set")
+        f.mnSave.PerformClick()
+        Assert.Equal({RENSATO.NET.My.Resources.msgEnd}, seen)
+        f.txtSetWrenchName.Text = ""
+        f.dgvSetSettings.Rows(0).Cells("shimetukehi").Value = 25
+        f.mnOpen.PerformClick()
+        Assert.Equal("LINE1", f.txtSetWrenchName.Text)
+        Assert.Equal("20", CStr(f.dgvSetSettings.Rows(0).Cells("shimetukehi").Value))
+    End Sub
+
+    <Fact>
+    Public Sub J24_OnlineCsv()
+        File.AppendAllText(cable, vbLf & "live=1,2,18.5,0" & vbLf & "live=1,3,19.5,0" & vbLf & "live=1,4,20.5,0")
+        Connect()
+        f.mnOutPutOpe.PerformClick()
+        f.tabOut.SelectedTab = f.t1
+        f.rOnline_on.Checked = True
+        f.btnChange.PerformClick()
+        fileAnswer = Path.Combine(dir, "online.csv")
+        f.btnOutCsvOutput.PerformClick()
+        Assert.Equal(RENSATO.NET.My.Resources.csvStop, f.btnOutCsvOutput.Text)
+        WaitFor(Function() File.ReadAllText(fileAnswer).Contains("20.5"))
+        f.btnOutCsvOutput.PerformClick()
+        Assert.Equal(RENSATO.NET.My.Resources.csvStart, f.btnOutCsvOutput.Text)
+        Assert.False(f.oBuild.blnOutCsvOutput)
+    End Sub
+
+    <Fact>
+    Public Sub J25_SettingsRowShowsItsReadingsColoured()
+        ' Pattern 1 takes two tightenings per address, so its third reading starts address 2.
+        File.AppendAllText(cable, vbLf & "rec=1,3,25.5,0,2024/05/01 09:02:00" & vbLf & "rec=2,1,22.5,0,2024/05/01 09:03:00")
+        Connect()
+        Download()
+        WaitFor(Function() f.dgvOutSettings.Rows.Count = 3 AndAlso f.lblStatus.Text = RENSATO.NET.My.Resources.msgReadEnd)
+        Dim colours As New List(Of Drawing.Color)
+        AddHandler f.dgvOutMeaData.CellFormatting, Sub(s, e) If f.dgvOutMeaData.Columns(e.ColumnIndex).Name = "meadata" Then colours.Add(e.CellStyle.BackColor)
+        Dim shown = Function(row As Integer)
+                        f.dgvOutSettings.CurrentCell = f.dgvOutSettings.Rows(row).Cells("clmName")
+                        colours.Clear()
+                        Return String.Join(" ", f.dgvOutMeaData.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("meadata").FormattedValue & "/" & colours.Last().Name))
+                    End Function
+        Assert.Equal("22.5/White", shown(2))
+        Assert.Equal("25.5/Pink", shown(1))
+        Assert.Equal("15.5/White 16.5/ffe9edf1", shown(0))
+    End Sub
+
+    <Fact>
+    Public Sub J28_OutputDataFile()
+        Connect()
+        Download()
+        WaitFor(Function() f.dgvOutMeaData.Rows.Count = 2 AndAlso f.lblStatus.Text = RENSATO.NET.My.Resources.msgReadEnd)
+        fileAnswer = Path.Combine(dir, "out.dat")
+        f.mnSave.PerformClick()
+        Assert.Equal({RENSATO.NET.My.Resources.msgEnd}, seen)
+        f.btnOutMeiClear.PerformClick()
+        f.mnOpen.PerformClick()
+        Assert.Equal({"15.5", "16.5"}, f.dgvOutMeaData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("meadata").Value)))
+        Assert.Equal("LINE1", f.txtOutMeiWrenchName.Text)
     End Sub
 
 End Class
