@@ -1,4 +1,5 @@
 Imports RENSATO.NET
+Imports Res = RENSATO.NET.My.Resources.Resources
 
 ' Wrench jobs through frmMain's own handlers, with the clsAdrec stand-in's wrench files:
 ' COM3/ holds one cable wrench, COM4/ two wireless wrenches (ids 1 and 2).
@@ -197,12 +198,7 @@ Public Class WrenchTests
 
     <Fact>
     Public Sub J31_MaintenanceReadAndWrite()
-        Connect()
-        f.mnMenteOpe.PerformClick()
-        f.mnChangeMode.PerformClick()
-        WaitFor(Function() f.mnReadData.Enabled)
-        f.mnReadData.PerformClick()
-        WaitFor(Function() f.txtMainteModel.Text = "1RTW" AndAlso f.lblSpan.Text = "500")
+        Mante()
         f.txtMainteWrenchName.Text = "M2"
         f.mnWriteData.PerformClick()
         WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
@@ -347,6 +343,136 @@ Public Class WrenchTests
         f.mnOpen.PerformClick()
         Assert.Equal({"15.5", "16.5"}, f.dgvOutMeaData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("meadata").Value)))
         Assert.Equal("LINE1", f.txtOutMeiWrenchName.Text)
+    End Sub
+
+    Private Sub Mante()
+        Connect()
+        f.mnMenteOpe.PerformClick()
+        f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.mnReadData.Enabled)
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtMainteModel.Text = "1RTW" AndAlso f.lblSpan.Text = "500")
+    End Sub
+
+    <Fact>
+    Public Sub J31_MaintenanceWriteIsChecked()
+        Mante()
+        f.txtMainteID.Text = "300"
+        f.mnWriteData.PerformClick()
+        Assert.Equal(String.Format(Res.ValNumericRange1_255, f.lblMainteID.Text), seen.Last())
+        f.txtMainteID.Text = "1"
+        f.cmbModNoChild.SelectedItem = "RM240"
+        f.txtPanId.Text = "7000"
+        f.mnWriteData.PerformClick()
+        Assert.Equal(String.Format(Res.ValNumericRange1_6553, f.lblPanIdWrench.Text), seen.Last())
+        Assert.DoesNotContain("intModNo=2", File.ReadAllText(cable))
+        f.txtPanId.Text = "100"
+        f.mnWriteData.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("intModNo=2"))
+    End Sub
+
+    <Fact>
+    Public Sub J32_MaintenanceFileSavedAndOpened()
+        Mante()
+        fileAnswer = Path.Combine(dir, "mante.dat")
+        f.mnSave.PerformClick()
+        Assert.Equal(Res.msgEnd, seen.Last())
+        f.txtMainteWrenchName.Text = "OTHER"
+        f.lblSpan.Text = "0"
+        f.mnOpen.PerformClick()
+        Assert.Equal("LINE1", f.txtMainteWrenchName.Text)
+        Assert.Equal("500", f.lblSpan.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J33_UnitListsWrenchTypesModuleShowsPanId()
+        Mante()
+        f.cmbMainteTani.SelectedItem = "kgf･m"
+        Assert.Equal({"DPW-1k", "DPW-2.5k", "DPW-5k", "DPW-10k", "DPW-20k", "DPW-30k"}, f.cmbMainteWrenchType.Items.Cast(Of String))
+        f.cmbModNoChild.SelectedItem = "RM240"
+        f.cmbModNoChild_SelectionChangeCommitted(f.cmbModNoChild, EventArgs.Empty)
+        Assert.True(f.txtPanId.Visible)
+        f.cmbModNoChild.SelectedItem = "AM201"
+        f.cmbModNoChild_SelectionChangeCommitted(f.cmbModNoChild, EventArgs.Empty)
+        Assert.False(f.txtPanId.Visible)
+        Assert.Equal("0", f.txtPanId.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J34_ReceiverSettingsCheckedThenSent()
+        f.mnMenteOpe.PerformClick()
+        f.btnSetChannel.PerformClick()
+        f.txtPanIdReciever.Text = "7000"
+        f.btnSetPanId.PerformClick()
+        f.btnSetDstid.PerformClick()
+        f.btnChangeMode.PerformClick()
+        f.xmlSetting.WirelessWrenchPortNo = "0"
+        f.btnReadPanId.PerformClick()
+        Assert.Equal({Res.ValRecieverChNotSelect, String.Format(Res.ValNumericRange1_6553, f.lblPanIdReciever2.Text), Res.ValRecieverDstIdNotInput, Res.ValRecieverModeNotSelect, Res.msgPortNothing}, seen)
+        ' The port can't open here: the command ends in ConnectError's text, the buttons back.
+        f.xmlSetting.WirelessWrenchPortNo = "4"
+        f.cmbMainteChReciever.SelectedIndex = 5
+        f.btnSetChannel.PerformClick()
+        WaitFor(Function() f.lblStatus.Text = Res.msgConnectFailure AndAlso f.btnSetChannel.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub J35_EncryptionOnAndOff()
+        Connect()
+        f.mnMenteOpe.PerformClick()
+        f.btnEnc_True.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("optEncryption=True"))
+        f.btnEnc_False.PerformClick()
+        WaitFor(Function() File.ReadAllText(cable).Contains("optEncryption=False"))
+    End Sub
+
+    Private Sub Proofread()
+        Connect()
+        f.tsProofreadOpe.PerformClick()
+        f.mnChangeMode.PerformClick()
+        WaitFor(Function() f.txtPrfAd.Text = "1200")
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtPrfSpan.Text = "500")
+    End Sub
+
+    <Fact>
+    Public Sub J36_CalibrationWriteIsChecked()
+        Proofread()
+        f.txtPrfSpan.Text = ""
+        f.txtPrfAdjst.Text = "300"
+        f.mnWriteData.PerformClick()
+        Assert.Equal(String.Format(Res.ValNoInput, f.lblPrfSpan.Text) & vbCrLf & String.Format(Res.ValNumericRange0_255, f.lblPrfAdjst.Text) & vbCrLf, seen.Last())
+        Assert.True(f.txtPrfSpan.Focused)
+        Assert.Contains("intSpan=500", File.ReadAllText(cable))
+    End Sub
+
+    <Fact>
+    Public Sub J38_AngleClearZeroGetGyroWarning()
+        Proofread()
+        WaitFor(Function() f.txtPrfAngle.Text = "12.5")
+        f.btnAngleViewClear.PerformClick()
+        Assert.Equal("0.0", f.txtPrfAngle.Text)
+        f.txtPrfZero.Text = ""
+        f.btnPrfGet.PerformClick()
+        Assert.Equal("1200", f.txtPrfZero.Text)
+        f.chkPrfGyroZero.Checked = True
+        seen.Clear()
+        f.chkPrfGyroZero.Checked = False
+        Assert.Equal(Res.msgGyroZero, seen.Single())
+        File.Delete(cable)
+        f.btnPrfClear.PerformClick()
+        WaitFor(Function() seen.Contains(Res.msgDeleteAngleData))
+    End Sub
+
+    <Fact>
+    Public Sub J39_CalibrationFileSavedAndOpened()
+        Proofread()
+        fileAnswer = Path.Combine(dir, "cal.dat")
+        f.mnSave.PerformClick()
+        Assert.Equal(Res.msgEnd, seen.Last())
+        f.txtPrfSpan.Text = "1"
+        f.mnOpen.PerformClick()
+        Assert.Equal("500", f.txtPrfSpan.Text)
     End Sub
 
 End Class
