@@ -7,7 +7,7 @@ Public Class ExcelButtonTests
     Implements IDisposable
 
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-    Private ReadOnly answer As New Timer With {.Interval = 100}
+    Private ReadOnly answer As Timer = AnswerBoxes()
     Private f As frmMain
 
     Public Sub New()
@@ -18,13 +18,6 @@ Public Class ExcelButtonTests
             "rec=2,1,25.5,0,2024/05/01 10:00:00", "rec=2,2,31.5,0,2024/05/01 10:01:00"))
         Directory.SetCurrentDirectory(dir)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
-        ' A message box (an export that failed) is answered with its default button.
-        AddHandler answer.Tick, Sub()
-                                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
-                                        m.AcceptButton.PerformClick()
-                                    Next
-                                End Sub
-        answer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -33,15 +26,6 @@ Public Class ExcelButtonTests
         answer.Dispose()
         Directory.SetCurrentDirectory(Path.GetTempPath())
         Directory.Delete(dir, True)
-    End Sub
-
-    Private Sub WaitFor(cond As Func(Of Boolean))
-        Dim limit As Date = Now.AddSeconds(10)
-        While Not cond() AndAlso Now < limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Assert.True(cond())
     End Sub
 
     ' The main screen of the build class, connected by cable, with both patterns downloaded.

@@ -7,19 +7,12 @@ Public Class ExcelTests
     Implements IDisposable
 
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-    Private ReadOnly answer As New Timer With {.Interval = 100}
+    Private ReadOnly answer As Timer = AnswerBoxes()
     Private f As frmMain
 
     Public Sub New()
         Directory.CreateDirectory(dir)
         Directory.SetCurrentDirectory(dir)
-        ' A message box (an export that failed) is answered with its default button.
-        AddHandler answer.Tick, Sub()
-                                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
-                                        m.AcceptButton.PerformClick()
-                                    Next
-                                End Sub
-        answer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

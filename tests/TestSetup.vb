@@ -1,2 +1,31 @@
 ' Forms and the working directory are shared by the tests, so they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module TestSupport
+
+    ' Pumps the form's messages until the condition holds, for 10 seconds at most.
+    Friend Sub WaitFor(cond As Func(Of Boolean))
+        Dim limit As Date = Now.AddSeconds(10)
+        While Not cond() AndAlso Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(cond())
+    End Sub
+
+    ' A started timer that answers modal boxes with their default button (Yes / OK), keeping message
+    ' texts in seen (Mono's MessageBoxForm holds it in msgbox_text); a file dialog takes fileAnswer.
+    Friend Function AnswerBoxes(Optional seen As List(Of String) = Nothing, Optional fileAnswer As Func(Of String) = Nothing) As Timer
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
+                                        If seen IsNot Nothing AndAlso m.GetType().Name = "MessageBoxForm" Then seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
+                                        If fileAnswer IsNot Nothing AndAlso m.GetType().Name = "DialogForm" Then m.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileAnswer()
+                                        m.AcceptButton.PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        Return answer
+    End Function
+
+End Module

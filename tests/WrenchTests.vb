@@ -8,7 +8,7 @@ Public Class WrenchTests
 
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
     Private ReadOnly cable As String = Path.Combine(dir, "COM3", "wrench.txt")
-    Private ReadOnly answer As New Timer With {.Interval = 100}
+    Private ReadOnly answer As Timer
     Private ReadOnly f As frmMain
     Private ReadOnly seen As New List(Of String)
     Private fileAnswer As String
@@ -22,16 +22,7 @@ Public Class WrenchTests
         File.WriteAllText(Path.Combine(dir, "COM4", "b.txt"), Wrench("WL2", 2))
         Directory.SetCurrentDirectory(dir)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
-        ' Message boxes are answered with their default button (Yes / OK) and their texts kept in
-        ' seen (Mono's MessageBoxForm holds it in msgbox_text); a file dialog takes fileAnswer.
-        AddHandler answer.Tick, Sub()
-                                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.AcceptButton IsNot Nothing).ToList()
-                                        If m.GetType().Name = "MessageBoxForm" Then seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m))
-                                        If m.GetType().Name = "DialogForm" Then m.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileAnswer
-                                        m.AcceptButton.PerformClick()
-                                    Next
-                                End Sub
-        answer.Start()
+        answer = AnswerBoxes(seen, Function() fileAnswer)
         f = New frmMain()
         f.Show()
         f.xmlSetting.CableWrenchPortNo = "3"
@@ -53,15 +44,6 @@ Public Class WrenchTests
             "dataLow=10,20", "dataHi=20,30", "dataCnt=2,2", "dataMemo=1,1", "intSpan=500", "intChannel=11", "intDisp=150",
             "rec=1,1,15.5,0,2024/05/01 09:00:00", "rec=1,2,16.5,0,2024/05/01 09:01:00", "live=1,1,17.5,0", "cal=1200,15.2,30,0.5,12.5,15.2")
     End Function
-
-    Private Sub WaitFor(cond As Func(Of Boolean))
-        Dim limit As Date = Now.AddSeconds(10)
-        While Not cond() AndAlso Now < limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Assert.True(cond())
-    End Sub
 
     Private Sub Connect()
         f.mnConnect.PerformClick()
