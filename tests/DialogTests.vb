@@ -1,5 +1,3 @@
-Imports RENSATO.NET
-
 ' The dialogs of frmMain (J7, J8, J9, J16, J26), each through its own handlers, with a frmMain
 ' as owner whose build class has read its Setting.xml (kept in a folder of the test's own).
 Public Class DialogTests

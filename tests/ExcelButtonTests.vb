@@ -1,5 +1,4 @@
 Imports ClosedXML.Excel
-Imports RENSATO.NET
 
 ' J29 as the user runs it: download the memory of the clsAdrec stand-in's cable wrench (COM3/), then
 ' press the Excel button, which hands the grids to the build class's export.

@@ -1,5 +1,4 @@
 Imports ClosedXML.Excel
-Imports RENSATO.NET
 
 ' Excel exports (J29, J30) through the build classes' own methods; the Excel stand-in saves each
 ' workbook, which is opened here with ClosedXML.

@@ -1,5 +1,3 @@
-Imports RENSATO.NET
-
 ' frmMain opened as frmMenu opens it, then its four screens through the program's own menu handlers.
 Public Class FrmMainTests
 

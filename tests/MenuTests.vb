@@ -1,5 +1,3 @@
-Imports RENSATO.NET
-
 ' J1 to J3: frmMenu's start with a setting.ini in the working directory, its buttons through its own handlers.
 Public Class MenuTests
 

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports RENSATO.NET
 
 ' J23: the output screen for 1, 4, 8 or 16 wrenches, and the live results shown in it.
 Public Class OutputPanelTests

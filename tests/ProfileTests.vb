@@ -1,5 +1,3 @@
-Imports RENSATO.NET
-
 ' The stand-in for the Windows profile functions, through CBuildClass's own declarations.
 Public Class ProfileTests
 

@@ -1,4 +1,3 @@
-Imports RENSATO.NET
 Imports Res = RENSATO.NET.My.Resources.Resources
 
 ' Wrench jobs through frmMain's own handlers, with the clsAdrec stand-in's wrench files:
