@@ -128,6 +128,23 @@ Public Class WrenchTests
         WaitFor(Function() f.txtMeaData.Text = "0.0" AndAlso f.txtMeaData.BackColor = Drawing.Color.White)
     End Sub
 
+    <Fact>
+    Public Sub J23_LiveResultsOfWirelessWrenchesInTheirSlots()
+        f.xmlSetting.NumberOfWrench = "4"
+        f.xmlSetting.OrderWrenchId = "2,1,3,4"
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 0
+        WaitFor(Function() f.tsReadData.Enabled)
+        f.mnOutPutOpe.PerformClick()
+        f.rOnline_on.Checked = True
+        f.btnChange.PerformClick()
+        Dim slot = Function(i As Integer) CType(f.tbMain.Controls.Find("ucOutput4_" & i, True)(0), ucOutput4)
+        WaitFor(Function() slot(1).lblMeaData.Text = "17.5" AndAlso slot(2).lblMeaData.Text = "17.5")
+        Assert.Equal("2", slot(1).lblWrenchId.Text)
+        Assert.Equal("1", slot(2).lblWrenchId.Text)
+        Assert.Equal(f.oBuild.dispOutputColorNormal, slot(1).lblMeaData.BackColor)
+    End Sub
+
     Private Sub Download()
         f.mnOutPutOpe.PerformClick()
         f.tabOut.SelectedTab = f.t2

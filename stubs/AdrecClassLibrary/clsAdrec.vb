@@ -216,6 +216,10 @@ Namespace AdrecClassLibrary
                          txtOnlineModel(id) = Value(lines, "txtModel") : txtOnlineModelSub(id) = Value(lines, "txtModelSub")
                          intOnlineBatPower(id) = Val(Value(lines, "intBatPower"))
                          intOnlineTotal(id) = lines.Count(Function(l) l.StartsWith("rec=") OrElse l.StartsWith("old="))
+                         ' The start frame carries no tightening yet: its reading is zero.
+                         txtMeaData(id) = "0" : txtMeaRnd(id) = "0"
+                         ' The program takes comID as the wrench that sent the online frame.
+                         comID = id
                          RaiseEvent OnLineReadRcv(id, 56S)
                          For Each l In lines.Where(Function(x) x.StartsWith("live="))
                              Threading.Thread.Sleep(300)
@@ -229,6 +233,7 @@ Namespace AdrecClassLibrary
                              dataOnlineRnd(id) = Item(lines, "dataRnd", pt - 1) : dataOnlineRndLow(id) = Item(lines, "dataRndLow", pt - 1)
                              dataOnlineRndHi(id) = Item(lines, "dataRndHi", pt - 1) : dataOnlineCnt(id) = Item(lines, "dataCnt", pt - 1)
                              txtOnlineDate(id) = Now
+                             comID = id
                              RaiseEvent OnLineReadRcv(id, 57S)
                          Next
                      Next
