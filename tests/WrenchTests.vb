@@ -132,6 +132,7 @@ Public Class WrenchTests
     Public Sub J23_LiveResultsOfWirelessWrenchesInTheirSlots()
         f.xmlSetting.NumberOfWrench = "4"
         f.xmlSetting.OrderWrenchId = "2,1,3,4"
+        f.xmlSetting.ViewTime = "1"
         ConnectWireless()
         f.cmbID.SelectedIndex = 0
         WaitFor(Function() f.tsReadData.Enabled)
@@ -143,6 +144,8 @@ Public Class WrenchTests
         Assert.Equal("2", slot(1).lblWrenchId.Text)
         Assert.Equal("1", slot(2).lblWrenchId.Text)
         Assert.Equal(f.oBuild.dispOutputColorNormal, slot(1).lblMeaData.BackColor)
+        ' After the view time each slot goes back to zero.
+        WaitFor(Function() slot(1).lblMeaData.Text = "0.0" AndAlso slot(2).lblMeaData.Text = "0.0")
     End Sub
 
     Private Sub Download()
