@@ -13,6 +13,13 @@ Friend Module TestSupport
         Assert.True(cond())
     End Sub
 
+    ' Reads a file that the program or the wrench stand-in may be writing at the same moment.
+    Friend Function ReadShared(path As String) As String
+        Using r As New StreamReader(New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return r.ReadToEnd()
+        End Using
+    End Function
+
     ' A started timer that answers modal boxes with their default button (Yes / OK), keeping message
     ' texts in seen (Mono's MessageBoxForm holds it in msgbox_text); a file dialog takes fileAnswer.
     Friend Function AnswerBoxes(Optional seen As List(Of String) = Nothing, Optional fileAnswer As Func(Of String) = Nothing) As Timer

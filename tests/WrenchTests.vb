@@ -65,7 +65,7 @@ Public Class WrenchTests
     <Fact>
     Public Sub J15_ReadShowsTheWrenchAsItIsNow()
         Connect()
-        File.WriteAllText(cable, File.ReadAllText(cable).Replace("txtName=LINE1", "txtName=LINE2"))
+        File.WriteAllText(cable, ReadShared(cable).Replace("txtName=LINE1", "txtName=LINE2"))
         f.mnReadData.PerformClick()
         WaitFor(Function() f.txtSetWrenchName.Text = "LINE2")
     End Sub
@@ -77,8 +77,8 @@ Public Class WrenchTests
         f.dgvSetSettings.Rows(0).Cells("shimetukehi").Value = 25
         f.mnWriteData.PerformClick()
         WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
-        Assert.Contains("txtName=NEWNAME", File.ReadAllText(cable))
-        Assert.Contains("dataHi=25,30,0", File.ReadAllText(cable))
+        Assert.Contains("txtName=NEWNAME", ReadShared(cable))
+        Assert.Contains("dataHi=25,30,0", ReadShared(cable))
         f.txtSetWrenchName.Text = ""
         f.mnReadData.PerformClick()
         WaitFor(Function() f.txtSetWrenchName.Text = "NEWNAME")
@@ -88,7 +88,7 @@ Public Class WrenchTests
     Public Sub J19_DeleteClearsTheStoredRecords()
         Connect()
         f.mnDeleteData.PerformClick()
-        WaitFor(Function() Not File.ReadAllText(cable).Contains("rec="))
+        WaitFor(Function() Not ReadShared(cable).Contains("rec="))
         WaitFor(Function() f.txtSetTotalCount.Text = "0" AndAlso f.ToolStrip1.Enabled)
     End Sub
 
@@ -203,7 +203,7 @@ Public Class WrenchTests
         f.txtMainteWrenchName.Text = "M2"
         f.mnWriteData.PerformClick()
         WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
-        Assert.Contains("txtName=M2", File.ReadAllText(cable))
+        Assert.Contains("txtName=M2", ReadShared(cable))
     End Sub
 
     <Fact>
@@ -217,7 +217,7 @@ Public Class WrenchTests
         f.txtPrfSpan.Text = "510"
         f.mnWriteData.PerformClick()
         WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
-        Assert.Contains("intSpan=510", File.ReadAllText(cable))
+        Assert.Contains("intSpan=510", ReadShared(cable))
     End Sub
 
     <Fact>
@@ -307,7 +307,7 @@ Public Class WrenchTests
         fileAnswer = Path.Combine(dir, "online.csv")
         f.btnOutCsvOutput.PerformClick()
         Assert.Equal(RENSATO.NET.My.Resources.csvStop, f.btnOutCsvOutput.Text)
-        WaitFor(Function() File.ReadAllText(fileAnswer).Contains("20.5"))
+        WaitFor(Function() ReadShared(fileAnswer).Contains("20.5"))
         f.btnOutCsvOutput.PerformClick()
         Assert.Equal(RENSATO.NET.My.Resources.csvStart, f.btnOutCsvOutput.Text)
         Assert.False(f.oBuild.blnOutCsvOutput)
@@ -366,10 +366,10 @@ Public Class WrenchTests
         f.txtPanId.Text = "7000"
         f.mnWriteData.PerformClick()
         Assert.Equal(String.Format(Res.ValNumericRange1_6553, f.lblPanIdWrench.Text), seen.Last())
-        Assert.DoesNotContain("intModNo=2", File.ReadAllText(cable))
+        Assert.DoesNotContain("intModNo=2", ReadShared(cable))
         f.txtPanId.Text = "100"
         f.mnWriteData.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("intModNo=2"))
+        WaitFor(Function() ReadShared(cable).Contains("intModNo=2"))
     End Sub
 
     <Fact>
@@ -422,9 +422,9 @@ Public Class WrenchTests
         Connect()
         f.mnMenteOpe.PerformClick()
         f.btnEnc_True.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("optEncryption=True"))
+        WaitFor(Function() ReadShared(cable).Contains("optEncryption=True"))
         f.btnEnc_False.PerformClick()
-        WaitFor(Function() File.ReadAllText(cable).Contains("optEncryption=False"))
+        WaitFor(Function() ReadShared(cable).Contains("optEncryption=False"))
     End Sub
 
     Private Sub Proofread()
@@ -444,7 +444,7 @@ Public Class WrenchTests
         f.mnWriteData.PerformClick()
         Assert.Equal(String.Format(Res.ValNoInput, f.lblPrfSpan.Text) & vbCrLf & String.Format(Res.ValNumericRange0_255, f.lblPrfAdjst.Text) & vbCrLf, seen.Last())
         Assert.True(f.txtPrfSpan.Focused)
-        Assert.Contains("intSpan=500", File.ReadAllText(cable))
+        Assert.Contains("intSpan=500", ReadShared(cable))
     End Sub
 
     <Fact>
