@@ -192,10 +192,11 @@ Partial Public Class frmMain
         If n = 1 Then
             tabOut.TabPages.Insert(0, tb1)
         Else
+            Dim columns As Integer = If(n = 16, 4, 2)
             For i As Integer = 1 To n
                 Dim uc As UserControl = Activator.CreateInstance(Type.GetType("RENSATO.NET.ucOutput" & n))
                 uc.Name = "ucOutput" & n & "_" & i
-                uc.Location = New Point(((i - 1) Mod IIf(n = 16, 4, 2)) * uc.Width, ((i - 1) \ IIf(n = 16, 4, 2)) * uc.Height)
+                uc.Location = New Point(((i - 1) Mod columns) * uc.Width, ((i - 1) \ columns) * uc.Height)
                 tbMain.Controls.Add(uc)
                 oBuild.ChangeWirelessKoumokuName(startWrenchMode, TryCast(uc, ucOutput4), TryCast(uc, ucOutput8), TryCast(uc, ucOutput16))
                 oBuild.ChangeOutputTorqueLabel(startWrenchMode, TryCast(uc, ucOutput4), TryCast(uc, ucOutput8), TryCast(uc, ucOutput16))
