@@ -334,8 +334,8 @@ Partial Public MustInherit Class CBuildClass
                             Case Else
                                 ' The check is reversed from the angle tab. A nonzero dataRnd
                                 ' marks angle data, which this tab does not show, so that point is
-                                ' displayed as zeros.
-                                If rensato.dataRnd(i) <> 0 Then
+                                ' displayed as zeros; CApc2 keeps it, showing dataRnd in snug.
+                                If rensato.dataRnd(i) <> 0 And fMain.strBuildClass <> "CApc2" Then
                                     .dgvSetSettings.Rows(indx - 1).Cells("No").Value = ptArray(i)
                                     .dgvSetSettings.Rows(indx - 1).Cells("snug").Value = 0
                                     .dgvSetSettings.Rows(indx - 1).Cells("anglelow").Value = 0
@@ -350,7 +350,7 @@ Partial Public MustInherit Class CBuildClass
                                     .dgvSetSettings.Rows(indx - 1).Cells("memomode").Value = My.Resources.Invalid
                                 Else
                                     .dgvSetSettings.Rows(indx - 1).Cells("No").Value = ptArray(i) 'Pt名称変更反映
-                                    .dgvSetSettings.Rows(indx - 1).Cells("snug").Value = 0
+                                    .dgvSetSettings.Rows(indx - 1).Cells("snug").Value = IIf(fMain.strBuildClass = "CApc2", rensato.dataRnd(i), 0)
                                     .dgvSetSettings.Rows(indx - 1).Cells("anglelow").Value = 0
                                     .dgvSetSettings.Rows(indx - 1).Cells("anglehi").Value = 0
                                     .dgvSetSettings.Rows(indx - 1).Cells("rndlow").Value =
@@ -579,7 +579,8 @@ Partial Public MustInherit Class CBuildClass
 
                                 '締付けモード用
                             Case "tabPRensato"
-                                rensato.dataRnd(Index6) = 0
+                                ' CApc2 keeps its displacement (snug) in dataRnd.
+                                rensato.dataRnd(Index6) = IIf(fMain.strBuildClass = "CApc2", CSng(.dgvSetSettings.Rows(Index6).Cells("snug").Value), 0)
                                 rensato.dataRndLow(Index6) = 0
                                 rensato.dataRndHi(Index6) = 0
 
@@ -588,7 +589,7 @@ Partial Public MustInherit Class CBuildClass
                                 rensato.dataHi(Index6) =
                                                CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukehi").Value)
 
-                                .dgvSetSettings.Rows(Index6).Cells("snug").Value = 0
+                                .dgvSetSettings.Rows(Index6).Cells("snug").Value = rensato.dataRnd(Index6)
                                 .dgvSetSettings.Rows(Index6).Cells("rndlow").Value = 0
                                 .dgvSetSettings.Rows(Index6).Cells("rndhi").Value = 0
                                 .dgvSetSettings.Rows(Index6).Cells("anglelow").Value = 0

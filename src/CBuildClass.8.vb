@@ -313,10 +313,6 @@ Partial Public MustInherit Class CBuildClass
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub AllClear()
-        ' This local variable hides the fMain field and uses the default form instance; setting it
-        ' to Nothing at the end releases only this local reference.
-        Dim fMain As frmMain
-        fMain = My.Forms.frmMain
         ' Both tables are emptied before SetDataSurce so the grids are rebound to empty data.
         dtSettingData.Rows.Clear()
         dtOutputData.Rows.Clear()
@@ -345,7 +341,6 @@ Partial Public MustInherit Class CBuildClass
         fMain.txtOutMeiSeiban2.Text = ""
         ' メンテナンスを初期化
         fMain.txtMainteWrenchName.Text = ""
-        fMain = Nothing
 
     End Sub
 

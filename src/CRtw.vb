@@ -411,6 +411,8 @@ Public Class CRtw
                 For i = 0 To k - 1
                     ' Every block reads dgvOutMeaData as it stands after row i is selected; the
                     ' name, limits and worker come from row i.
+                    ' Mono keeps the earlier rows selected and raises no SelectionChanged for a selected row.
+                    fMain.dgvOutSettings.ClearSelection()
                     fMain.dgvOutSettings.Rows(i).Selected = True
                     iZokusei = 1
                     For j = 0 To fMain.dgvOutMeaData.RowCount - 1
@@ -500,6 +502,8 @@ Public Class CRtw
                 End With
                 '-----------sheet created----------------
                 For i = 0 To k - 1
+                    ' Mono keeps the earlier rows selected and raises no SelectionChanged for a selected row.
+                    fMain.dgvOutSettings.ClearSelection()
                     fMain.dgvOutSettings.Rows(i).Selected = True
                     iZokusei = 1
                     For j = 0 To fMain.dgvOutMeaData.RowCount - 1
@@ -573,6 +577,8 @@ Public Class CRtw
                     sw.WriteLine("DATA No.,TORQUE[Nm],DATE[YYYY/MM/DD],Remark_1,JUDGE,RANGE_LOW,RANGE_HIGH")
                     '-----------sheet created----------------
                     For i = 0 To k - 1
+                        ' Mono keeps the earlier rows selected and raises no SelectionChanged for a selected row.
+                        fMain.dgvOutSettings.ClearSelection()
                         fMain.dgvOutSettings.Rows(i).Selected = True
                         iZokusei = 1
                         With fMain.dgvOutMeaData

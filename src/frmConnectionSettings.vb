@@ -98,6 +98,7 @@ Public Class frmConnectionSettings
                     MsgBox(My.Resources.ErrOverlappedWirelessId)
                     Dim frm As New frmWirelessId
                     frm.intNumberOfWrench = cmbWrench.SelectedValue
+                    frm.frmOwner = frmOwner
                     frm.ShowDialog()
                     frm.Dispose()
                     Exit Sub

@@ -29,6 +29,8 @@ Public Class frmEntrySetting
                 tSetting.TabPages.RemoveAt(tbIndex.tbWorker)
             Case tbIndex.tbWorker
                 tSetting.TabPages.RemoveAt(tbIndex.tbPtName)
+                ' Mono leaves the remaining page hidden once the selected page is removed.
+                tSetting.TabPages(0).Show()
                 btnSetAll.Visible = False
 
                 Dim frmMain As frmMain = TryCast(Me.Owner, frmMain)

@@ -202,6 +202,8 @@ Partial Public Class frmMain
                 oBuild.ChangeOutputTorqueLabel(startWrenchMode, TryCast(uc, ucOutput4), TryCast(uc, ucOutput8), TryCast(uc, ucOutput16))
             Next
             tabOut.TabPages.Insert(0, tbMain)
+            ' t1 holds the online group, so it stays, after t2 as CMode.ChangeOutTab's index 2.
+            tabOut.TabPages.Add(tb1)
         End If
         ' Selecting t2 first makes index 0 a real change, so the page put in front is shown.
         tabOut.SelectedTab = t2

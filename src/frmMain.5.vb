@@ -70,6 +70,8 @@ Partial Public Class frmMain
     Private Sub dgvSettings_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvSetSettings.CellClick
         ' RowIndex is -1 for the header row.
         If e.RowIndex < 0 Then Return
+        ' Mono raises CellClick before it moves the selection to the clicked row.
+        dgvSetSettings.CurrentCell = dgvSetSettings.Rows(e.RowIndex).Cells(e.ColumnIndex)
 
         'あらかじめ行選択の処理を行っておかないと、セルエディットできない
         If dgvSetSettings.SelectedRows.Count > 0 Then
@@ -232,6 +234,8 @@ Partial Public Class frmMain
     ''' <summary>出力データの条件設定変更時</summary>
     Private Sub dgvOutSettings_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvOutSettings.CellClick
         If e.RowIndex < 0 Then Return
+        ' Mono raises CellClick before it moves the selection to the clicked row.
+        dgvOutSettings.CurrentCell = dgvOutSettings.Rows(e.RowIndex).Cells(e.ColumnIndex)
 
         If CBool(xmlSetting.FreeWordUmu) Then
             'タイマー最中ならタイマー停止（値反映が重いため)

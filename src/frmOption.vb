@@ -99,7 +99,7 @@ Public Class frmOption
             ' At least one of the three daily times must be set. A slot is empty when its hour is
             ' -1.
             If cmbAutoSaveHour1.SelectedValue = -1 And cmbAutoSaveHour2.SelectedValue = -1 And cmbAutoSaveHour3.SelectedValue = -1 Then
-                MsgBox(String.Format(My.Resources.Resources.ValNoInput, lblBackupTime.Text))
+                MsgBox(String.Format(My.Resources.Resources.ValNoInput, Label4.Text))
                 cmbAutoSaveHour1.Focus()
                 Exit Sub
             End If

@@ -64,6 +64,31 @@ Public Class DialogTests
         Assert.Contains("<NumberOfWrench>8</NumberOfWrench>", SavedXml(m))
     End Sub
 
+    ' A duplicate among the IDs of the new count reopens the ID dialog; once it is saved, the settings can be.
+    <Fact>
+    Public Sub J7_J8_DuplicateIdsReopenTheIdDialog()
+        Dim m = NewMain()
+        m.xmlSetting.NumberOfWrench = "4"
+        m.xmlSetting.OrderWrenchId = "5,1,3,4,5,6,7,8,9,10,11,12,13,14,15,16"
+        Dim f As New frmConnectionSettings
+        m.oBuild.ChangeKoumokuConnectionSettings(f)
+        f.Show(m)
+        f.cmbWrench.SelectedValue = CSng(8)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmWirelessId)().ToList()
+                                   d.btnReset.PerformClick()
+                                   d.btnOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Assert.Equal({RENSATO.NET.My.Resources.Resources.ErrOverlappedWirelessId}, Boxes(Sub() f.btnSetting.PerformClick()))
+        t.Dispose()
+        Assert.StartsWith("1,2,3,4,5,6,7,8,", m.xmlSetting.OrderWrenchId)
+        Assert.Single(Boxes(Sub() f.btnSetting.PerformClick(), DialogResult.Yes))
+        Assert.Equal("8", m.xmlSetting.NumberOfWrench)
+    End Sub
+
     <Fact>
     Public Sub J8_WirelessIdOrder()
         Dim m = NewMain()
@@ -175,6 +200,29 @@ Public Class DialogTests
         f.btnSet.PerformClick()
         Assert.Equal({"Y", "C"}, settings.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmName"))))
         Assert.Equal("Y", data.Rows(0)("ptno"))
+    End Sub
+
+    <Fact>
+    Public Sub J26_WorkerOfTheClickedRow()
+        Dim m = NewMain()
+        Dim settings As DataTable = m.oBuild.dtSettingData
+        settings.Rows.Add(1, 0, "P1", 0, 0, 0, 10, 20, 1, "W1", "1", 1, "")
+        settings.Rows.Add(2, 0, "P2", 0, 0, 0, 10, 20, 1, "W2", "2", 1, "")
+        m.dgvOutSettings.Rows(0).Selected = True
+        Dim shown As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmEntrySetting)().ToList()
+                                   shown = f.txtWorker.Text & " " & f.txtWorker.Visible & " " & f.btnSetAll.Visible
+                                   f.txtWorker.Text = "SATO"
+                                   f.btnSet.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        ClickCell(m.dgvOutSettings, "clmWorker", 1)
+        t.Dispose()
+        Assert.Equal("W2 True False", shown)
+        Assert.Equal({"W1", "SATO"}, settings.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmWorker"))))
     End Sub
 
 End Class

@@ -106,6 +106,25 @@ Public Class ExcelTests
         Assert.Equal(New Object() {"PT01", 10.0, 50.0, "W1"}, {ws.Cell(first, 4).Value, ws.Cell(first, 6).Value, ws.Cell(first, 7).Value, ws.Cell(first, 8).Value})
     End Sub
 
+    ' Each block holds its own row's readings, also on a second export and after the user picked PT02.
+    <Fact>
+    Public Sub RtwBlocksHoldTheirOwnReadings()
+        Open("CRtw", True)
+        f.oBuild.dtSettingData.Rows.Add(2, 0, "PT02", 0, 0, 0, 10, 20, 2, "W2", "2", 0, "")
+        f.oBuild.dtOutputData.Rows.Add(2, "PT02", 25, 0, New Date(2024, 5, 1, 10, 0, 0), 1, 0, 4, 0, "PT02", "")
+        f.dgvOutSettings.Rows(1).Selected = True
+        For Each book In {"Book1", "Book2"}
+            f.oBuild.WriteExcelFormat()
+            Dim ws = New XLWorkbook(Path.Combine(dir, "Excel", book & ".xlsx")).Worksheet(1)
+            Assert.Equal(New Object() {55.0, 5.0, 20.0, "", 25.0, "FAIL"}, Enumerable.Range(6, 5).Select(Function(r) ws.Cell(r, 2).Value).Concat({ws.Cell(10, 5).Value}))
+        Next
+        f.txtOutMeiSeiban1.Text = "A"
+        f.txtOutMeiSeiban2.Text = "1"
+        f.oBuild.WriteDassenCsvFormat(dir)
+        Dim csv = File.ReadAllLines(Path.Combine(dir, "-A-1.csv"), Encoding.GetEncoding("shift_jis"))
+        Assert.Equal({"55", "5", "20", "25"}, csv.Skip(4).Select(Function(l) l.Split(","c)(1)))
+    End Sub
+
     ' Load tests: 良 when the reading reaches the set value (10), 否 filled; merged, bordered cells.
     <Theory>
     <InlineData("CApc", 16)>

@@ -49,7 +49,8 @@ Public Class OutputPanelTests
                     Continue For
                 End If
                 Assert.Same(f.tbMain, f.tabOut.SelectedTab)
-                Assert.False(f.tabOut.TabPages.Contains(f.t1))
+                ' The online group stays reachable beside the panels.
+                Assert.True(f.tabOut.TabPages.Contains(f.t1))
                 Assert.Equal(n, f.tbMain.Controls.Count)
                 Dim last As Control = f.tbMain.Controls.Find("ucOutput" & n & "_" & n, True)(0)
                 Assert.Equal("ucOutput" & n, last.GetType().Name)

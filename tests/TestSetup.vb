@@ -20,6 +20,11 @@ Friend Module TestSupport
         End Using
     End Function
 
+    ' A click on a grid cell as Mono delivers it: CellClick is raised before the selection moves.
+    Friend Sub ClickCell(grid As DataGridView, column As String, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+    End Sub
+
     ' A started timer that answers modal boxes with their default button (Yes / OK), keeping message
     ' texts in seen (Mono's MessageBoxForm holds it in msgbox_text); a file dialog takes fileAnswer.
     Friend Function AnswerBoxes(Optional seen As List(Of String) = Nothing, Optional fileAnswer As Func(Of String) = Nothing) As Timer

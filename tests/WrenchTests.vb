@@ -8,20 +8,25 @@ Public Class WrenchTests
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
     Private ReadOnly cable As String = Path.Combine(dir, "COM3", "wrench.txt")
     Private ReadOnly answer As Timer
-    Private ReadOnly f As frmMain
+    Private f As frmMain
     Private ReadOnly seen As New List(Of String)
     Private fileAnswer As String
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(dir, "COM3"))
         Directory.CreateDirectory(Path.Combine(dir, "COM4"))
-        File.WriteAllText(Path.Combine(dir, "setting.ini"), "[setting]" & vbLf & "BuildClass=CRensato" & vbLf & "ViewPattern=PT99" & vbLf & "MainteMode=Master" & vbLf)
         File.WriteAllText(cable, Wrench("LINE1", 1))
         File.WriteAllText(Path.Combine(dir, "COM4", "a.txt"), Wrench("WL1", 1))
         File.WriteAllText(Path.Combine(dir, "COM4", "b.txt"), Wrench("WL2", 2))
         Directory.SetCurrentDirectory(dir)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
         answer = AnswerBoxes(seen, Function() fileAnswer)
+        Open("CRensato")
+    End Sub
+
+    ' The master screen of the build class, its ports those of the stand-in.
+    Private Sub Open(buildClass As String)
+        File.WriteAllText(Path.Combine(dir, "setting.ini"), "[setting]" & vbLf & "BuildClass=" & buildClass & vbLf & "ViewPattern=PT99" & vbLf & "MainteMode=Master" & vbLf)
         f = New frmMain()
         f.Show()
         f.xmlSetting.CableWrenchPortNo = "3"
@@ -85,6 +90,40 @@ Public Class WrenchTests
     End Sub
 
     <Fact>
+    Public Sub J16_TheClickedRowIsEdited()
+        Connect()
+        Dim shown As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmSetting)().ToList()
+                                   shown = d.Text & " " & d.txt2.Text
+                                   d.txt1.Text = "30" : d.txt2.Text = "40"
+                                   d.btnOK.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        ClickCell(f.dgvSetSettings, "shimetukelow", 2)
+        t.Dispose()
+        Assert.Equal("パターン3 設定 0", shown)
+        Assert.Equal({"10", "20", "30", "40"}, {0, 2}.SelectMany(Function(i) {CStr(f.dgvSetSettings.Rows(i).Cells("shimetukelow").Value), CStr(f.dgvSetSettings.Rows(i).Cells("shimetukehi").Value)}))
+    End Sub
+
+    ' CApc2 keeps its displacement (dataRnd) in the torque tab's 設定変位値.
+    <Fact>
+    Public Sub J15_J18_Apc2Displacement()
+        File.AppendAllText(cable, vbLf & "dataRnd=3,4")
+        f.Close()
+        Open("CApc2")
+        Connect()
+        Assert.Equal({"3", "4"}, {0, 1}.Select(Function(i) CStr(f.dgvSetSettings.Rows(i).Cells("snug").Value)))
+        Assert.Equal("20", CStr(f.dgvSetSettings.Rows(1).Cells("shimetukelow").Value))
+        f.dgvSetSettings.Rows(0).Cells("snug").Value = 5
+        f.mnWriteData.PerformClick()
+        WaitFor(Function() f.lblStatus.Text = RENSATO.NET.My.Resources.msgWriteEnd)
+        Assert.Contains("dataRnd=5,4,0", ReadShared(cable))
+    End Sub
+
+    <Fact>
     Public Sub J19_DeleteClearsTheStoredRecords()
         Connect()
         f.mnDeleteData.PerformClick()
@@ -137,6 +176,8 @@ Public Class WrenchTests
         f.cmbID.SelectedIndex = 0
         WaitFor(Function() f.tsReadData.Enabled)
         f.mnOutPutOpe.PerformClick()
+        ' The online group is pressed on the page of tabOut that shows it, as the user finds it.
+        f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(f.btnChange))
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         Dim slot = Function(i As Integer) CType(f.tbMain.Controls.Find("ucOutput4_" & i, True)(0), ucOutput4)
@@ -344,6 +385,10 @@ Public Class WrenchTests
         f.mnOpen.PerformClick()
         Assert.Equal({"15.5", "16.5"}, f.dgvOutMeaData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("meadata").Value)))
         Assert.Equal("LINE1", f.txtOutMeiWrenchName.Text)
+        ' Connecting again clears the opened file before the wrench's data comes in.
+        Connect()
+        Assert.Equal("", f.txtOutMeiOpenDataFile.Text & f.txtOutOperationDate.Text)
+        Assert.Equal(0, f.dgvOutMeaData.Rows.Count)
     End Sub
 
     Private Sub Mante()
