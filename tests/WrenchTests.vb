@@ -139,7 +139,7 @@ Public Class WrenchTests
         WaitFor(Function() Not f.bWireless(0) AndAlso Not f.tsChangeMode.Enabled)
         f.ToolStrip1.Enabled = False
         f.btnSleepOff.PerformClick()
-        WaitFor(Function() f.ToolStrip1.Enabled)
+        WaitFor(Function() f.ToolStrip1.Enabled AndAlso f.tsReadData.Enabled)
     End Sub
 
     <Fact>

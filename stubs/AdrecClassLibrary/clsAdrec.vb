@@ -169,14 +169,18 @@ Namespace AdrecClassLibrary
                  End Sub)
         End Sub
 
+        ' Only a wireless wrench says that it sleeps (MeaDeadRcv); awake again, it announces itself.
         Public Sub cmdMeaSleep()
             Dim id As Integer = comID
-            Send(Sub() If WrenchFile(id) IsNot Nothing Then RaiseEvent MeaDeadRcv(id))
+            Send(Sub() If Not comMode AndAlso WrenchFile(id) IsNot Nothing Then RaiseEvent MeaDeadRcv(id))
         End Sub
 
         Public Sub cmdMeaGetUp()
             Dim id As Integer = comID
-            Send(Sub() RaiseEvent MeaGetUpRcv(id, Ack(id)))
+            Send(Sub()
+                     RaiseEvent MeaGetUpRcv(id, Ack(id))
+                     If Not comMode AndAlso WrenchFile(id) IsNot Nothing Then RaiseEvent MeaBornRcv(id)
+                 End Sub)
         End Sub
 
         Public Sub OutModeChange()
@@ -216,8 +220,10 @@ Namespace AdrecClassLibrary
                          txtOnlineModel(id) = Value(lines, "txtModel") : txtOnlineModelSub(id) = Value(lines, "txtModelSub")
                          intOnlineBatPower(id) = Val(Value(lines, "intBatPower"))
                          intOnlineTotal(id) = lines.Count(Function(l) l.StartsWith("rec=") OrElse l.StartsWith("old="))
-                         ' The start frame carries no tightening yet: its reading is zero.
+                         ' The start frame carries no tightening yet: its reading is zero, its limits
+                         ' those of the wrench's current pattern.
                          txtMeaData(id) = "0" : txtMeaRnd(id) = "0"
+                         Limits(lines, id, CInt(Val(Value(lines, "intPt"))))
                          ' The program takes comID as the wrench that sent the online frame.
                          comID = id
                          RaiseEvent OnLineReadRcv(id, 56S)
@@ -229,15 +235,20 @@ Namespace AdrecClassLibrary
                              intOnlinePt(id) = pt : intOnlineCnt(id) = CInt(v(1)) : intOnlineTotal(id) += 1
                              txtMeaData(id) = v(2).Trim : txtMeaRnd(id) = v(3).Trim
                              meaOnlineData(id) = Single.Parse(v(2), Inv) : meaOnlineRnd(id) = Single.Parse(v(3), Inv)
-                             dataOnlineLow(id) = Item(lines, "dataLow", pt - 1) : dataOnlineHi(id) = Item(lines, "dataHi", pt - 1)
-                             dataOnlineRnd(id) = Item(lines, "dataRnd", pt - 1) : dataOnlineRndLow(id) = Item(lines, "dataRndLow", pt - 1)
-                             dataOnlineRndHi(id) = Item(lines, "dataRndHi", pt - 1) : dataOnlineCnt(id) = Item(lines, "dataCnt", pt - 1)
+                             Limits(lines, id, pt)
                              txtOnlineDate(id) = Now
                              comID = id
                              RaiseEvent OnLineReadRcv(id, 57S)
                          Next
                      Next
                  End Sub)
+        End Sub
+
+        ' The limits of pattern pt (1 to 10) of the wrench file, as an online frame carries them.
+        Private Sub Limits(lines As String(), id As Integer, pt As Integer)
+            dataOnlineLow(id) = Item(lines, "dataLow", pt - 1) : dataOnlineHi(id) = Item(lines, "dataHi", pt - 1)
+            dataOnlineRnd(id) = Item(lines, "dataRnd", pt - 1) : dataOnlineRndLow(id) = Item(lines, "dataRndLow", pt - 1)
+            dataOnlineRndHi(id) = Item(lines, "dataRndHi", pt - 1) : dataOnlineCnt(id) = Item(lines, "dataCnt", pt - 1)
         End Sub
 
         Public Sub ManteModeChange()
@@ -343,20 +354,20 @@ Namespace AdrecClassLibrary
             Return If(i >= 0 AndAlso i < v.Length AndAlso v(i) <> "", Single.Parse(v(i), Inv), 0)
         End Function
 
-        ' Fills the fields from the wrench file; intTotal is the number of stored records.
+        ' Fills every field from the wrench file, a field or entry it lacks with its empty value, as a
+        ' wrench answers them all; intTotal is the number of stored records.
         Private Function Load(id As Integer) As String
             Dim f As String = WrenchFile(id)
             If f Is Nothing Then Return "TOUT"
             Dim lines = File.ReadAllLines(f)
             For Each key In ReadKeys.Split(" "c)
                 Dim fi = Me.GetType().GetField(key)
-                If Not lines.Any(Function(x) x.StartsWith(key & "=")) Then Continue For
                 Dim v = Value(lines, key)
                 If fi.FieldType.IsArray Then
                     Dim a As Array = fi.GetValue(Me)
                     Dim parts = v.Split(","c)
-                    For i = 0 To Math.Min(parts.Length, a.Length) - 1
-                        a.SetValue(Parse(parts(i), fi.FieldType.GetElementType()), i)
+                    For i = 0 To a.Length - 1
+                        a.SetValue(Parse(If(i < parts.Length, parts(i), ""), fi.FieldType.GetElementType()), i)
                     Next
                 Else
                     fi.SetValue(Me, Parse(v, fi.FieldType))
@@ -382,6 +393,7 @@ Namespace AdrecClassLibrary
         End Function
 
         Private Function Parse(s As String, t As Type) As Object
+            If s.Trim = "" Then Return If(t Is GetType(String), "", Activator.CreateInstance(t))
             If t Is GetType(Date) Then Return Date.ParseExact(s.Trim, DateFormat, Inv)
             Return Convert.ChangeType(s.Trim, t, Inv)
         End Function
