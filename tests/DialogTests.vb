@@ -210,17 +210,12 @@ Public Class DialogTests
         settings.Rows.Add(2, 0, "P2", 0, 0, 0, 10, 20, 1, "W2", "2", 1, "")
         m.dgvOutSettings.Rows(0).Selected = True
         Dim shown As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.OfType(Of frmEntrySetting)().ToList()
-                                   shown = f.txtWorker.Text & " " & f.txtWorker.Visible & " " & f.btnSetAll.Visible
-                                   f.txtWorker.Text = "SATO"
-                                   f.btnSet.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        ClickCell(m.dgvOutSettings, "clmWorker", 1)
-        t.Dispose()
+        ClickCell(Of frmEntrySetting)(m.dgvOutSettings, "clmWorker", 1,
+                                      Sub(f)
+                                          shown = f.txtWorker.Text & " " & f.txtWorker.Visible & " " & f.btnSetAll.Visible
+                                          f.txtWorker.Text = "SATO"
+                                          f.btnSet.PerformClick()
+                                      End Sub)
         Assert.Equal("W2 True False", shown)
         Assert.Equal({"W1", "SATO"}, settings.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("clmWorker"))))
     End Sub

@@ -123,6 +123,8 @@ Public Class ExcelTests
         f.oBuild.WriteDassenCsvFormat(dir)
         Dim csv = File.ReadAllLines(Path.Combine(dir, "-A-1.csv"), Encoding.GetEncoding("shift_jis"))
         Assert.Equal({"55", "5", "20", "25"}, csv.Skip(4).Select(Function(l) l.Split(","c)(1)))
+        ' Dates as the Japanese culture writes them (test.sh runs in it).
+        Assert.Equal("2024/05/01", csv(4).Split(","c)(2))
     End Sub
 
     ' Load tests: 良 when the reading reaches the set value (10), 否 filled; merged, bordered cells.

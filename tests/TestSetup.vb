@@ -20,9 +20,14 @@ Friend Module TestSupport
         End Using
     End Function
 
-    ' A click on a grid cell as Mono delivers it: CellClick is raised before the selection moves.
-    Friend Sub ClickCell(grid As DataGridView, column As String, row As Integer)
+    ' A click on a grid cell as Mono delivers it (CellClick is raised before the selection moves); the
+    ' dialog of type T that it opens is handled by answer.
+    Friend Sub ClickCell(Of T As Form)(grid As DataGridView, column As String, row As Integer, answer As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub() Application.OpenForms.OfType(Of T)().ToList().ForEach(answer)
+        tm.Start()
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, row)})
+        tm.Dispose()
     End Sub
 
     ' A started timer that answers modal boxes with their default button (Yes / OK), keeping message

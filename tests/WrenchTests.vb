@@ -93,17 +93,12 @@ Public Class WrenchTests
     Public Sub J16_TheClickedRowIsEdited()
         Connect()
         Dim shown As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmSetting)().ToList()
-                                   shown = d.Text & " " & d.txt2.Text
-                                   d.txt1.Text = "30" : d.txt2.Text = "40"
-                                   d.btnOK.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        ClickCell(f.dgvSetSettings, "shimetukelow", 2)
-        t.Dispose()
+        ClickCell(Of frmSetting)(f.dgvSetSettings, "shimetukelow", 2,
+                                 Sub(d)
+                                     shown = d.Text & " " & d.txt2.Text
+                                     d.txt1.Text = "30" : d.txt2.Text = "40"
+                                     d.btnOK.PerformClick()
+                                 End Sub)
         Assert.Equal("パターン3 設定 0", shown)
         Assert.Equal({"10", "20", "30", "40"}, {0, 2}.SelectMany(Function(i) {CStr(f.dgvSetSettings.Rows(i).Cells("shimetukelow").Value), CStr(f.dgvSetSettings.Rows(i).Cells("shimetukehi").Value)}))
     End Sub
