@@ -92,6 +92,7 @@ Partial Public MustInherit Class CBuildClass
 
     Public Sub OutPutDataInsert(ByVal id As Integer)
         Dim MenCode As Integer
+        MenCode = ConfWrenchMode(id)
 
         Dim r As DataRow
         r = dtOutputData.NewRow
@@ -130,7 +131,6 @@ Partial Public MustInherit Class CBuildClass
             End Using
         End If
 
-        MenCode = ConfWrenchMode(id)
         Dim strArray() As String = Split(fMain.xmlSetting.PtName, ",")
         ' The views follow the connection picked in cmbID. An empty selection filters on comid 0.
         dtOutputDataView.RowFilter = String.Format("comid = {0}", IIf(fMain.cmbID.Text = "", 0, fMain.cmbID.Text))

@@ -186,6 +186,8 @@ Partial Public Class frmMain
     Private Sub ChangePanel()
         Dim n As Integer = CInt(xmlSetting.NumberOfWrench)
 
+        ' Mono re-enters tabOut with its old SelectedIndex when a removed page holds the focus.
+        ActiveControl = tabOut
         tabOut.TabPages.Remove(tb1)
         tabOut.TabPages.Remove(tbMain)
         tbMain.Controls.Clear()

@@ -40,8 +40,13 @@ Public Class OutputPanelTests
     Public Sub ConnectionDialogArrangesTheOutputPanel()
         Using f As frmMain = OpenMain()
             f.mnOutPutOpe.PerformClick()
-            For Each n As Integer In {4, 8, 16, 1}
+            ' Each change is made with the online or the memory page selected and a control on it focused.
+            For Each n As Integer In {4, 8, 16, 1, 4, 8}
+                Dim used As Control = If(n Mod 8 = 0, f.btnOutMeiClear, f.btnChange)
+                f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(used))
+                used.Focus()
                 SetWrenchCount(f, n)
+                Assert.True(f.Visible)
                 Assert.True(f.tabOut.SelectedTab.Visible)
                 If n = 1 Then
                     Assert.Same(f.t1, f.tabOut.SelectedTab)

@@ -334,16 +334,26 @@ Public Class WrenchTests
 
     <Fact>
     Public Sub J24_OnlineCsv()
-        File.AppendAllText(cable, vbLf & "live=1,2,18.5,0" & vbLf & "live=1,3,19.5,0" & vbLf & "live=1,4,20.5,0")
-        Connect()
+        ' Wireless wrench 1 runs an angle pattern (dataRnd set), wrench 2 a torque pattern.
+        File.AppendAllText(Path.Combine(dir, "COM4", "a.txt"), vbLf & "dataRnd=30,0" & vbLf & "live=1,2,18.5,31")
+        f.xmlSetting.NumberOfWrench = "4"
+        f.xmlSetting.ViewTime = "0.3"
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 0
+        WaitFor(Function() f.tsReadData.Enabled)
         f.mnOutPutOpe.PerformClick()
-        f.tabOut.SelectedTab = f.t1
+        f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(f.btnChange))
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         fileAnswer = Path.Combine(dir, "online.csv")
         f.btnOutCsvOutput.PerformClick()
         Assert.Equal(RENSATO.NET.My.Resources.csvStop, f.btnOutCsvOutput.Text)
-        WaitFor(Function() ReadShared(fileAnswer).Contains("20.5"))
+        ' Wrench 2's torque row comes last.
+        Dim torqueRow As New Text.RegularExpressions.Regex("^\d\d:\d\d:\d\d\.\d\d,17\.5\r?$", Text.RegularExpressions.RegexOptions.Multiline)
+        WaitFor(Function() torqueRow.IsMatch(ReadShared(fileAnswer)))
+        Assert.Matches("(?m)^\d\d:\d\d:\d\d\.\d\d,18\.5,31\r?$", ReadShared(fileAnswer))
+        ' The slots' one-shot timers reset them before the form closes.
+        WaitFor(Function() f.tbMain.Controls.OfType(Of ucOutput4).All(Function(u) u.lblMeaData.BackColor = Drawing.Color.White))
         f.btnOutCsvOutput.PerformClick()
         Assert.Equal(RENSATO.NET.My.Resources.csvStart, f.btnOutCsvOutput.Text)
         Assert.False(f.oBuild.blnOutCsvOutput)
