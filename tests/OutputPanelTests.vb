@@ -43,7 +43,7 @@ Public Class OutputPanelTests
             ' Each change is made with the online or the memory page selected and a control on it focused.
             For Each n As Integer In {4, 8, 16, 1, 4, 8}
                 Dim used As Control = If(n Mod 8 = 0, f.btnOutMeiClear, f.btnChange)
-                f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(used))
+                SelectPageOf(f.tabOut, used)
                 used.Focus()
                 SetWrenchCount(f, n)
                 Assert.True(f.Visible)

@@ -20,6 +20,11 @@ Friend Module TestSupport
         End Using
     End Function
 
+    ' Selects the page of tabs that holds c, as the user finds it.
+    Friend Sub SelectPageOf(tabs As TabControl, c As Control)
+        tabs.SelectedTab = tabs.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(c))
+    End Sub
+
     ' A click on a grid cell as Mono delivers it (CellClick is raised before the selection moves); the
     ' dialog of type T that it opens is handled by answer.
     Friend Sub ClickCell(Of T As Form)(grid As DataGridView, column As String, row As Integer, answer As Action(Of T))

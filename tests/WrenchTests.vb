@@ -172,7 +172,7 @@ Public Class WrenchTests
         WaitFor(Function() f.tsReadData.Enabled)
         f.mnOutPutOpe.PerformClick()
         ' The online group is pressed on the page of tabOut that shows it, as the user finds it.
-        f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(f.btnChange))
+        SelectPageOf(f.tabOut, f.btnChange)
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         Dim slot = Function(i As Integer) CType(f.tbMain.Controls.Find("ucOutput4_" & i, True)(0), ucOutput4)
@@ -342,15 +342,14 @@ Public Class WrenchTests
         f.cmbID.SelectedIndex = 0
         WaitFor(Function() f.tsReadData.Enabled)
         f.mnOutPutOpe.PerformClick()
-        f.tabOut.SelectedTab = f.tabOut.TabPages.Cast(Of TabPage).Single(Function(p) p.Contains(f.btnChange))
+        SelectPageOf(f.tabOut, f.btnChange)
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         fileAnswer = Path.Combine(dir, "online.csv")
         f.btnOutCsvOutput.PerformClick()
         Assert.Equal(RENSATO.NET.My.Resources.csvStop, f.btnOutCsvOutput.Text)
         ' Wrench 2's torque row comes last.
-        Dim torqueRow As New Text.RegularExpressions.Regex("^\d\d:\d\d:\d\d\.\d\d,17\.5\r?$", Text.RegularExpressions.RegexOptions.Multiline)
-        WaitFor(Function() torqueRow.IsMatch(ReadShared(fileAnswer)))
+        WaitFor(Function() Text.RegularExpressions.Regex.IsMatch(ReadShared(fileAnswer), "(?m)^\d\d:\d\d:\d\d\.\d\d,17\.5\r?$"))
         Assert.Matches("(?m)^\d\d:\d\d:\d\d\.\d\d,18\.5,31\r?$", ReadShared(fileAnswer))
         ' The slots' one-shot timers reset them before the form closes.
         WaitFor(Function() f.tbMain.Controls.OfType(Of ucOutput4).All(Function(u) u.lblMeaData.BackColor = Drawing.Color.White))
