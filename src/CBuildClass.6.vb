@@ -107,13 +107,12 @@ Partial Public MustInherit Class CBuildClass
 
                         Dim ptOld As Date
                         ptOld = timeStartTime
-                        ' timeStartTime moves to now on every write. "hh" is a 12-hour clock, so
-                        ' 13:05:07.25 is written as "01:05:07.25".
+                        ' timeStartTime moves to now on every write, written on the 24-hour clock.
                         timeStartTime = DateTime.Now
                         tsPt = timeStartTime - ptOld
 
                         objWriter.WriteLine(String.Format("{0},{1},{2}",
-                                        timeStartTime.ToString("hh:mm:ss.ff"),
+                                        timeStartTime.ToString("HH:mm:ss.ff"),
                                          rensato.meaOnlineData(id),
                                          rensato.meaOnlineRnd(id)))
 
@@ -125,7 +124,7 @@ Partial Public MustInherit Class CBuildClass
                         tsPt = timeStartTime - ptOld
 
                         objWriter.WriteLine(String.Format("{0},{1}",
-                                                             timeStartTime.ToString("hh:mm:ss.ff"),
+                                                             timeStartTime.ToString("HH:mm:ss.ff"),
                                                               rensato.meaOnlineData(id)))
                 End Select
             End Using
@@ -190,7 +189,7 @@ Partial Public MustInherit Class CBuildClass
             r.Item("address") = rensatoOnlineOut(id).iAddress
             ' A pattern value of 255 means no pattern. The pattern columns stay DBNull, and the
             ' CSV writes them as blanks.
-            If rensato.intPt < 255 Then
+            If rensato.intOnlinePt(id) < 255 Then
                 r.Item("ptno") = strArray(rensato.intOnlinePt(id))
                 r.Item("pt") = strArray(rensato.intOnlinePt(id))
                 r.Item("shimecnt2") = rensato.dataOnlineCnt(id)
@@ -200,7 +199,7 @@ Partial Public MustInherit Class CBuildClass
             r.Item("rnddata") = ConvertRndData(rensato.txtMeaRnd(id))
             ' A year of 1800 leaves shimetime DBNull, which SetStreamWriter writes as an empty
             ' field.
-            If rensato.txtDate.ToString("yyyy") <> "1800" Then
+            If rensato.txtOnlineDate(id).ToString("yyyy") <> "1800" Then
                 r.Item("shimetime") = rensato.txtOnlineDate(id)
             End If
             r.Item("shimecnt1") = rensato.intOnlineCnt(id)

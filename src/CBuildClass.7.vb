@@ -240,10 +240,10 @@ Partial Public MustInherit Class CBuildClass
                                     drw("shimecnt2") = strshime(6)
                                     drw("totalshimecnt") = strshime(7)
                                     drw("pt") = strshime(8)
-                                    ' freeWord is the last field and may be missing, in which case
-                                    ' it is left unset.
+                                    ' freeWord is the last field, commas and all, and may be missing,
+                                    ' in which case it is left unset.
                                     If strshime.Length >= 10 Then
-                                        drw("freeWord") = strshime(9)
+                                        drw("freeWord") = String.Join(",", strshime, 9, strshime.Length - 9)
                                     End If
                                 Case Else
                                     drw("shimetime") = strshime(3)
@@ -252,7 +252,7 @@ Partial Public MustInherit Class CBuildClass
                                     drw("totalshimecnt") = strshime(6)
                                     drw("pt") = strshime(7)
                                     If strshime.Length >= 9 Then
-                                        drw("freeWord") = strshime(8)
+                                        drw("freeWord") = String.Join(",", strshime, 8, strshime.Length - 8)
                                     End If
                             End Select
 
@@ -492,8 +492,8 @@ Partial Public MustInherit Class CBuildClass
                         sFocus = ",txt2"
                     End If
                 End If
-            Case "tabPNidojime", "tabPNidojime"
-                ' On the second-tightening tab, txt6 is an angle that may be 0.
+            Case "tabPNidojime", "tabPNejiKensa"
+                ' On the second-tightening and screw-inspection tabs, txt6 is an angle that may be 0.
                 If Not CheckAngle(f.txt6.Text, 0, f.lbl6.Text, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt6"

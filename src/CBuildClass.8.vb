@@ -71,7 +71,7 @@ Partial Public MustInherit Class CBuildClass
             For k As Integer = 1 To .dgvSetSettings.Rows.Count
                 If .dgvSetSettings.Rows(k - 1).Cells("sendpt").Value <> 0 Then
                     ' Only sendpt values 1 to 10 pass; 0 means nothing is set and skips the row.
-                    If 10 < .dgvSetSettings.Rows(k - 1).Cells("sendpt").Value Then
+                    If 10 < .dgvSetSettings.Rows(k - 1).Cells("sendpt").Value OrElse .dgvSetSettings.Rows(k - 1).Cells("sendpt").Value < 0 Then
                         MsgBox(My.Resources.ValPatternNo1 & vbCrLf & My.Resources.ValPatternNo2, MsgBoxStyle.OkOnly)
                         Return True
                     End If
@@ -99,12 +99,10 @@ Partial Public MustInherit Class CBuildClass
                 ' Comparing long date strings ignores the time of day, so any time on today's date
                 ' passes without a prompt.
                 If inputDate.ToLongDateString <> today.ToLongDateString Then
-                    If MsgBox(My.Resources.msgDateCheck, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                        ' Confirming a date other than today returns success here at once, so the
-                        ' advance-alarm checks below are not reached on that path.
-                        Return False
+                    ' Confirming a date other than today goes on to the advance-alarm checks below.
+                    If MsgBox(My.Resources.msgDateCheck, MsgBoxStyle.OkCancel) <> MsgBoxResult.Ok Then
+                        Return True
                     End If
-                    Return True
                 End If
             End If
 
@@ -149,9 +147,8 @@ Partial Public MustInherit Class CBuildClass
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function validationManteData() As Boolean
-        ' txtMainteID must already hold an integer, since CInt throws on other text; only the
-        ' upper bound 255 is checked here.
-        If 255 < CInt(fMain.txtMainteID.Text) Then
+        ' txtMainteID must hold a number from 1 to 255.
+        If Not IsNumeric(fMain.txtMainteID.Text) OrElse CInt(fMain.txtMainteID.Text) <= 0 OrElse 255 < CInt(fMain.txtMainteID.Text) Then
             MsgBox(String.Format(My.Resources.ValNumericRange1_255, fMain.lblMainteID.Text), MsgBoxStyle.OkOnly)
             fMain.txtMainteID.Focus()
             Return True

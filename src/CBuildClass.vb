@@ -337,7 +337,7 @@ Partial Public MustInherit Class CBuildClass
             Catch ex As Exception
                 'xmlの初期値で作り直して読み込み直す
                 SetDefaultXmlFile()
-                SaveXmlFile()
+                If Not SaveXmlFile() Then Return False
                 Return ReadXmlFile()
             End Try
 

@@ -238,10 +238,7 @@ Public Class CMode
                     .tsWriteData.Enabled = False          'データ書込
                     .mnWriteData.Enabled = False          'データ書込
 
-                    ' This test is looser than the "OK" tests elsewhere: any value but "NG",
-                    ' including an unset Nothing, takes the connected branch on the maintenance
-                    ' screen.
-                    If bConnect <> "NG" Then
+                    If bConnect = "OK" Then
 
                         'トルクレンチモード変更制御
                         If .startWrenchMode = 999 Then
@@ -304,9 +301,8 @@ Public Class CMode
                     .tsExcel.Enabled = False              'エクセル出力
                     .mnExcel.Enabled = False              'エクセル出力
                     .tsDassenCsv.Enabled = False     '抜線データ出力
+                    .mnDassenCsv.Enabled = False     '抜線データ出力
 
-
-                    ' Unlike the maintenance case this needs exactly "OK".
                     If bConnect = "OK" Then
                         .tsChangeMode.Enabled = True        'トルクレンチモード変更
                         .mnChangeMode.Enabled = True        'トルクレンチモード変更

@@ -52,6 +52,7 @@ Partial Public Class frmMain
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show(My.Resources.Err1)
             Application.Exit()
+            Exit Sub
         End If
 
         Dim strFolderPath As String
@@ -76,6 +77,7 @@ Partial Public Class frmMain
         If strBuildClass <> "CRensato" And strBuildClass <> "CDpw" And strBuildClass <> "CRtw" And strBuildClass <> "CApc" And strBuildClass <> "CApc2" Then
             MessageBox.Show(My.Resources.msgSettingErr, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Application.Exit()
+            Exit Sub
 
         End If
 
@@ -417,6 +419,7 @@ Partial Public Class frmMain
                 End If
 
         End Select
+        ofd.Dispose()
 
         If xmlSetting.FreeWordUmu = True Then    'フォームレイアウト関連の初期設定 20171019
             tmrActive.Enabled = True    'フリーワードの制御

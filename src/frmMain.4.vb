@@ -24,7 +24,7 @@ Partial Public Class frmMain
                 If Not (cM.bRead) Then
                     MsgBox(My.Resources.msgNotReadSetting)
                     'フリーワード表示時に検出したため、処理追加
-                    Exit Sub
+                    Exit Select
                 End If
 
                 Dim objSave As New SaveFileDialog
@@ -52,7 +52,7 @@ Partial Public Class frmMain
             Case "output"
                 If dgvOutMeaData.Rows.Count = 0 Then
                     MsgBox(My.Resources.msgNotExist, , assemblyName)
-                    Exit Sub
+                    Exit Select
                 End If
 
                 Dim objSaveOut As New SaveFileDialog

@@ -164,17 +164,15 @@ Partial Public Class frmMain
 
         '前後の予告設定との兼ね合い
         Dim iYokokuNo As Integer = Integer.Parse(cmb.Name.Last)
-        ' For slot 1 this looks up "cmbYokoku0" and gets Nothing. It is only used inside the guard
-        ' below, which starts at slot 2.
+        ' For slot 1 this looks up "cmbYokoku0" and gets Nothing, so slot 1 has no front check.
         frontCmb = TryCast(gYokoku.Controls("cmbYokoku" & iYokokuNo - 1), ComboBox)
 
-        ' Both order checks run only for slots 2 and up. Slot 1 is only checked when slot 2
-        ' changes.
-        If 2 <= iYokokuNo Then
+        ' Each slot is checked against the slot before it and the slot after it.
+        If 1 <= iYokokuNo Then
             If cmb.SelectedIndex = 0 Then Exit Sub
             ' Slots must not decrease from front to back. Equal values were already caught as
             ' duplicates. An empty front slot (0) lets any value pass.
-            If cmb.SelectedIndex < frontCmb.SelectedIndex Then
+            If frontCmb IsNot Nothing AndAlso cmb.SelectedIndex < frontCmb.SelectedIndex Then
                 MsgBox(My.Resources.valAdvanceAlerm3)
                 Exit Sub
             End If
@@ -245,8 +243,8 @@ Partial Public Class frmMain
         '出力設定画面
         Dim frm As New frmEntrySetting
 
-        ' Only the name and worker columns open the dialog. Clicks on other columns still stop and
-        ' restart the timer.
+        ' Only the name and worker columns open the dialog; other columns dispose it unshown. Clicks
+        ' on them still stop and restart the timer.
         Select Case e.ColumnIndex
             Case dgvOutSettings.Columns("clmName").Index
                 frm.iTab = 0
@@ -256,6 +254,8 @@ Partial Public Class frmMain
             Case dgvOutSettings.Columns("clmWorker").Index
                 frm.iTab = 1
                 frm.ShowDialog(Me)
+                frm.Dispose()
+            Case Else
                 frm.Dispose()
         End Select
 

@@ -126,7 +126,7 @@ Partial Public Class frmMain
 
         If cmbMainteChReciever.SelectedIndex = -1 Then
             MsgBox(My.Resources.ValRecieverChNotSelect)
-            cmbChangeMode.Focus()
+            cmbMainteChReciever.Focus()
             Exit Sub
         End If
 

@@ -160,6 +160,11 @@ Public Class DialogTests
         Assert.Empty(Boxes(Sub() f.btnOK.PerformClick()))
         Assert.Equal("40", r.Cells("shimetukehi").Value)
         Assert.Equal(RENSATO.NET.My.Resources.Resources.Invalid, r.Cells("memomode").Value)
+        ' The screw-inspection tab checks its torques too.
+        Dim k As New frmSetting With {.oBuild = m.oBuild, .strNo = "1", .strTabPageSelectedName = "tabPNejiKensa"}
+        k.Show()
+        k.txt2.Text = "60"
+        Assert.Contains(k.lbl2.Text, Assert.Single(Boxes(Sub() k.btnOK.PerformClick())))
     End Sub
 
     <Fact>

@@ -89,6 +89,18 @@ Public Class WrenchTests
         WaitFor(Function() f.txtSetWrenchName.Text = "NEWNAME")
     End Sub
 
+    ' A date other than today, once confirmed, still leaves the advance alarms to be checked.
+    <Fact>
+    Public Sub J18_ConfirmedDateStillChecksTheAlarms()
+        Connect()
+        f.cmbYokoku1.SelectedIndex = 3
+        f.cmbYokoku2.SelectedIndex = 3
+        f.txtSetNichiji.Text = Now.AddDays(-1).ToString()
+        seen.Clear()
+        f.mnWriteData.PerformClick()
+        Assert.Equal({Res.msgDateCheck, Res.ValAdvanceAlerm1}, seen)
+    End Sub
+
     <Fact>
     Public Sub J16_TheClickedRowIsEdited()
         Connect()
@@ -153,10 +165,15 @@ Public Class WrenchTests
         f.tabOut.SelectedTab = f.t1
         f.xmlSetting.ViewTime = "1"
         f.txtOutFreeWord.Text = "LOT7"
+        ' The reading keeps its own pattern and time, whatever the last read left in intPt and txtDate.
+        f.rensato.intPt = 255
+        f.rensato.txtDate = New Date(1800, 1, 1)
         f.rOnline_on.Checked = True
         f.btnChange.PerformClick()
         WaitFor(Function() f.dgvOutMeaData.Rows.Count = 1)
         Assert.Equal("17.5", CStr(f.dgvOutMeaData.Rows(0).Cells("meadata").Value))
+        Assert.IsType(Of Date)(f.dgvOutMeaData.Rows(0).Cells("shimetime").Value)
+        Assert.IsType(Of String)(f.dgvOutMeaData.Rows(0).Cells("ptno").Value)
         Assert.Equal("LOT7", CStr(f.dgvOutMeaData.Rows(0).Cells("freeWord").Value))
         ' After the view time the display goes back to zero on white.
         WaitFor(Function() f.txtMeaData.Text = "0.0" AndAlso f.txtMeaData.BackColor = Drawing.Color.White)
@@ -321,6 +338,18 @@ Public Class WrenchTests
 
     <Fact>
     Public Sub J21_SettingsFile()
+        ' A save that stops on its message before a read, or with no output data, leaves the
+        ' free-word timer running.
+        f.xmlSetting.FreeWordUmu = True
+        f.tmrActive.Enabled = True
+        f.mnOutPutOpe.PerformClick()
+        f.tabOut.SelectedTab = f.t2
+        f.mnSave.PerformClick()
+        f.mnSettingOpe.PerformClick()
+        f.mnSave.PerformClick()
+        Assert.Equal({RENSATO.NET.My.Resources.msgNotExist, RENSATO.NET.My.Resources.msgNotReadSetting}, seen)
+        Assert.True(f.tmrActive.Enabled)
+        seen.Clear()
         Connect()
         fileAnswer = Path.Combine(dir, "a.set")
         f.mnSave.PerformClick()
@@ -407,9 +436,11 @@ Public Class WrenchTests
     <Fact>
     Public Sub J31_MaintenanceWriteIsChecked()
         Mante()
-        f.txtMainteID.Text = "300"
-        f.mnWriteData.PerformClick()
-        Assert.Equal(String.Format(Res.ValNumericRange1_255, f.lblMainteID.Text), seen.Last())
+        For Each id In {"300", "0", "x"}
+            f.txtMainteID.Text = id
+            f.mnWriteData.PerformClick()
+            Assert.Equal(String.Format(Res.ValNumericRange1_255, f.lblMainteID.Text), seen.Last())
+        Next
         f.txtMainteID.Text = "1"
         f.cmbModNoChild.SelectedItem = "RM240"
         f.txtPanId.Text = "7000"
