@@ -564,6 +564,7 @@ Public Class CDpw
                                 ' The reading block starts at row k + intHeadderLen, directly
                                 ' below the last header row: k+14 here, k+13 in the torque layout.
                                 intHeadderLen = 15
+                                intDtOutputDataRowLen = 18
                             Case Else
                                 .Cells(k + 4, 1).Value = fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText & "："
                                 .Cells(k + 4, 2).Value = fMain.dgvOutSettings.Rows(m).Cells("clmShimeLow1").Value.ToString
@@ -586,6 +587,7 @@ Public Class CDpw
                                 .Cells(k + 13, 1).Value = My.Resources.Headder_Worker
                                 .Cells(k + 13, 2).Value = fMain.dgvOutSettings.Rows(m).Cells("clmWorker").Value
                                 intHeadderLen = 14
+                                intDtOutputDataRowLen = 17
                         End Select
 
                         '********************************************************************************
@@ -704,9 +706,8 @@ Public Class CDpw
                         ' Moves k past this settings row's output. With a second value it moves 19
                         ' rows: the last used row is k+19, so the next header starts right below
                         ' it. Without one it moves 18 rows: the last used row is k+17, so one row
-                        ' stays empty. intDtOutputDataRowLen is only set inside the reading loop,
-                        ' so a row with no readings reuses the previous row's value, or 0 for the
-                        ' first row.
+                        ' stays empty. intDtOutputDataRowLen is set with the header, so a row with
+                        ' no readings moves k just as far.
                         k += intDtOutputDataRowLen + 1
                     End With
                 Next
@@ -828,12 +829,14 @@ Public Class CDpw
                                 ' readings start at k+14. Without one, the header ends at k+12 and
                                 ' readings start at k+13.
                                 intHeadderLen = 14
+                                intDtOutputDataRowLen = 13
                             Case Else
                                 .Cells(k + 9, 1).Value = fMain.dgvOutSettings.Rows(m).Cells("clmShimeLow1").Value.ToString
                                 .Cells(k + 10, 1).Value = fMain.dgvOutSettings.Rows(m).Cells("clmShimeHi1").Value.ToString
                                 .Cells(k + 11, 1).Value = fMain.dgvOutSettings.Rows(m).Cells("clmShimeCnt").Value
                                 .Cells(k + 12, 1).Value = fMain.dgvOutSettings.Rows(m).Cells("clmWorker").Value
                                 intHeadderLen = 13
+                                intDtOutputDataRowLen = 12
                         End Select
 
                         '********************************************************************************
@@ -880,9 +883,8 @@ Public Class CDpw
                         Next
                         ' Example with a second value and three readings: the readings fill k0+14
                         ' to k0+16, and k reaches k0+3. Adding 14 gives k0+17, so the next header
-                        ' starts at k0+18 after one empty row. With no readings,
-                        ' intDtOutputDataRowLen keeps the previous row's value, or 0 for the
-                        ' first.
+                        ' starts at k0+18 after one empty row. With no readings it starts at
+                        ' k0+15.
                         k += intDtOutputDataRowLen + 1
                     End With
                 Next

@@ -470,6 +470,7 @@ Public Class CRensato
                                 ' that decided the mode). Every later header row shifts down by
                                 ' one, and data starts at itemCount 15 instead of 14.
                                 itemCount = 15
+                                dataItemCount = 18
                             Case Else
                                 .Cells(columnCnt + 4, 1).Value = fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText & "："
                                 .Cells(columnCnt + 4, 2).Value = fMain.dgvOutSettings.Rows(dispRow).Cells("clmShimeLow1").Value.ToString
@@ -502,6 +503,7 @@ Public Class CRensato
                                 .Cells(columnCnt + 13, 2).Value = fMain.dgvOutSettings.Rows(dispRow).Cells("clmWorker").Value
 
                                 itemCount = 14
+                                dataItemCount = 17
 
                         End Select
 
@@ -658,9 +660,8 @@ Public Class CRensato
                     ' The next settings row starts dataItemCount + 1 rows below this block's first
                     ' data row. In torque mode: header rows 1–13, data rows 14–17, next header at
                     ' row 19, with row 18 blank. In the angle-type modes: header rows 1–14, data
-                    ' rows 15–19, next header directly at row 20. If no record matched,
-                    ' dataItemCount keeps the previous settings row's value (0 on the first), and
-                    ' test is written as an empty caption.
+                    ' rows 15–19, next header directly at row 20. dataItemCount is set with the
+                    ' header, so a settings row with no record keeps the same block height.
                     columnCnt = columnCnt + (dataItemCount + 1)
 
                 Next dispRow
@@ -769,6 +770,7 @@ Public Class CRensato
                                 ' with the angle value), and data starts on the row right after
                                 ' it.
                                 itemCount = 14
+                                dataItemCount = 13
                             Case Else
                                 .Cells(columnCnt + 9, 1).Value = fMain.dgvOutSettings.Rows(dispRow).Cells("clmShimeLow1").Value.ToString
                                 .Cells(columnCnt + 10, 1).Value = fMain.dgvOutSettings.Rows(dispRow).Cells("clmShimeHi1").Value.ToString
@@ -776,6 +778,7 @@ Public Class CRensato
                                 .Cells(columnCnt + 12, 1).Value = fMain.dgvOutSettings.Rows(dispRow).Cells("clmWorker").Value
 
                                 itemCount = 13
+                                dataItemCount = 12
                         End Select
                     End With
 
@@ -831,7 +834,7 @@ Public Class CRensato
                     ' The next settings block starts dataItemCount + 1 rows on. Example in torque
                     ' mode with 5 records: header rows 1–12, records in rows 13–17, columnCnt
                     ' becomes 5 + 13 = 18, and the next header starts at row 19, leaving row 18
-                    ' blank.
+                    ' blank. With no records the next header starts at row 14, after one blank row.
                     columnCnt = columnCnt + (dataItemCount + 1)
 
                 Next dispRow

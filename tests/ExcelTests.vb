@@ -80,6 +80,19 @@ Public Class ExcelTests
         Assert.Equal(New Date(2024, 5, 1, 9, 1, 0), ws.Cell(13, 3).Value)
     End Sub
 
+    ' A first settings row without readings keeps its whole block: the next row's header starts below it.
+    <Theory>
+    <InlineData(True, 2, 12, 30, 33)>
+    <InlineData(False, 1, 8, 21, 26)>
+    Public Sub RowWithoutReadingsKeepsItsHeader(ByVal excelFormat As Boolean, ByVal col As Integer, ByVal first As Integer, ByVal second As Integer, ByVal reading As Integer)
+        Open("CRensato", False)
+        f.oBuild.dtSettingData.Rows.Add(2, 0, "PT02", 0, 0, 0, 10, 50, 3, "W2", "2", 0, "")
+        f.oBuild.dtSettingData.Rows.Add(1, 0, "PT01", 0, 0, 0, 10, 50, 3, "W1", "1", 0, "")
+        If excelFormat Then f.oBuild.WriteExcelFormat() Else f.oBuild.WriteCsvFormat()
+        Dim ws = Shown().Worksheet(1)
+        Assert.Equal(New Object() {"PT02", "PT01", 55.0}, {ws.Cell(first, col).Value, ws.Cell(second, col).Value, ws.Cell(reading, 2).Value})
+    End Sub
+
     ' Without settings rows the whole memory is listed from row 9.
     <Theory>
     <InlineData("CRensato")>
