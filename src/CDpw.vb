@@ -617,12 +617,6 @@ Public Class CDpw
                         i = 0
                         j = 2
                         For Each datarow As DataRow In dra
-                            ' strPt keeps the point of the last reading processed, and that is
-                            ' what labels each block in column A.
-                            strPt = datarow.Item("pt")
-                            ' DateTime.Parse uses the current culture, so shimetime must be
-                            ' readable in it or the export stops in the Catch.
-                            dtDateTime = DateTime.Parse(datarow.Item("shimetime"))
                             ' Each block holds 50 readings across columns B to AY (j runs from 2
                             ' to 51). At the 51st reading (i = 50), the finished block gets its
                             ' point and date in column A. Then k moves down by the block height (5
@@ -640,6 +634,12 @@ Public Class CDpw
                                 End Select
                                 j = 2
                             End If
+                            ' strPt keeps the point of the last reading processed, and that is
+                            ' what labels each block in column A.
+                            strPt = datarow.Item("pt")
+                            ' DateTime.Parse uses the current culture, so shimetime must be
+                            ' readable in it or the export stops in the Catch.
+                            dtDateTime = DateTime.Parse(datarow.Item("shimetime"))
                             .Cells(k + intHeadderLen, j).Value = i + 1
                             .Cells(k + intHeadderLen + 1, j).Value = datarow.Item("meadata")
                             ' The reading is read back from the cell, so both sides of the
@@ -696,13 +696,16 @@ Public Class CDpw
                         '********************************************************************************
                         '　測定点取得
                         '********************************************************************************
-                        .Cells(k + intHeadderLen, 1).Value = strPt
-                        Select Case wrenchMode
-                            Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
-                                .Cells(k + intHeadderLen + 3, 1).Value = dtDateTime.ToShortDateString
-                            Case Else
-                                .Cells(k + intHeadderLen + 2, 1).Value = dtDateTime.ToShortDateString
-                        End Select
+                        ' A settings row with no readings gets no point or date.
+                        If dra.Length > 0 Then
+                            .Cells(k + intHeadderLen, 1).Value = strPt
+                            Select Case wrenchMode
+                                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
+                                    .Cells(k + intHeadderLen + 3, 1).Value = dtDateTime.ToShortDateString
+                                Case Else
+                                    .Cells(k + intHeadderLen + 2, 1).Value = dtDateTime.ToShortDateString
+                            End Select
+                        End If
                         ' Moves k past this settings row's output. With a second value it moves 19
                         ' rows: the last used row is k+19, so the next header starts right below
                         ' it. Without one it moves 18 rows: the last used row is k+17, so one row

@@ -530,12 +530,6 @@ Public Class CRensato
                     rowCnt = 2
                     For Each r As DataRow In dr
 
-                        test = r("pt")
-                        ' Date.Parse uses the current culture. A value it cannot read raises into
-                        ' the Catch, which ends the whole export with a message box before the
-                        ' workbook is made visible.
-                        dt_shimetime = Date.Parse(r("shimetime"))
-
                         ' Every 50 readings the data wraps to a new band of rows. The caption
                         ' cells in column 1 are written, columnCnt moves down by the band height
                         ' (5 rows with the rnddata row, 4 without) and data restarts at column 2.
@@ -543,9 +537,8 @@ Public Class CRensato
                         ' columns 2–51, and reading 51 starts rows 18–21.
                         If i > 0 And i Mod 50 = 0 Then
                             With xlsSheet
-                                ' test and dt_shimetime were already set from the record that
-                                ' opens the new band, so the caption for the band just filled
-                                ' comes from that record.
+                                ' test and dt_shimetime still hold the last record of the band
+                                ' just filled, so the caption comes from that record.
                                 .Cells(columnCnt + itemCount + 0, 1).Value = test
                                 Select Case wrenchMode
                                     Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
@@ -558,6 +551,12 @@ Public Class CRensato
                             End With
                             rowCnt = 2
                         End If
+
+                        test = r("pt")
+                        ' Date.Parse uses the current culture. A value it cannot read raises into
+                        ' the Catch, which ends the whole export with a message box before the
+                        ' workbook is made visible.
+                        dt_shimetime = Date.Parse(r("shimetime"))
 
                         ' From columnCnt + itemCount down, a band holds: sequence number, measured
                         ' value, rnddata in the three angle-type modes, time, free word.
@@ -645,17 +644,20 @@ Public Class CRensato
                     Next
 
 
-                    With xlsSheet
-                        .Cells(columnCnt + itemCount, 1).Value = test
+                    ' A settings row with no record gets no caption.
+                    If dr.Length > 0 Then
+                        With xlsSheet
+                            .Cells(columnCnt + itemCount, 1).Value = test
 
-                        Select Case wrenchMode
-                            Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
-                                .Cells(columnCnt + itemCount + 3, 1).Value = dt_shimetime.ToShortDateString
-                            Case Else
-                                .Cells(columnCnt + itemCount + 2, 1).Value = dt_shimetime.ToShortDateString
-                        End Select
+                            Select Case wrenchMode
+                                Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
+                                    .Cells(columnCnt + itemCount + 3, 1).Value = dt_shimetime.ToShortDateString
+                                Case Else
+                                    .Cells(columnCnt + itemCount + 2, 1).Value = dt_shimetime.ToShortDateString
+                            End Select
 
-                    End With
+                        End With
+                    End If
 
                     ' The next settings row starts dataItemCount + 1 rows below this block's first
                     ' data row. In torque mode: header rows 1–13, data rows 14–17, next header at
