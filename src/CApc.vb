@@ -395,7 +395,7 @@ Public Class CApc
         '*************************************************
         'EXCELエクセルへの出力
         '*************************************************
-        Dim oExcel As Object = New Object
+        Dim oExcel As Object = Nothing
         Dim oBook As Object
 
         Dim xlsOutSheet As Object
@@ -583,6 +583,11 @@ Public Class CApc
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
 
         Finally
 

@@ -233,7 +233,7 @@ Public Class CApc2
     ''' <remarks></remarks>
     Public Overrides Sub WriteExcelFormat()
 
-        Dim xlApp As Object = New Object
+        Dim xlApp As Object = Nothing
         Dim xlBookSheet1 As Object
         Dim s, r As Integer
         Dim e, f As Integer
@@ -408,6 +408,11 @@ Public Class CApc2
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+            End If
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default

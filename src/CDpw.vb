@@ -459,7 +459,7 @@ Public Class CDpw
     ''' workbook is shown, not saved.
     ''' </summary>
     Public Overrides Sub WriteExcelFormat()
-        Dim objOpnFile As New Object
+        Dim objOpnFile As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
         Dim i As Integer = 0
@@ -723,13 +723,18 @@ Public Class CDpw
             objSheets.Columns("B:B").ColumnWidth = (18 - 1.5)
 
             ' Excel is shown only when every step succeeded. After an exception, the instance
-            ' created above is not made visible.
+            ' created above is not made visible but quit in the Catch.
             objOpnFile.visible = True
             '********************************************************************************
             '　Excel出現処理例外発生時処理
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If objOpnFile IsNot Nothing Then
+                objOpnFile.DisplayAlerts = False
+                objOpnFile.Quit()
+            End If
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -745,7 +750,7 @@ Public Class CDpw
     ''' and one reading per row, sorted by total count and then time.
     ''' </summary>
     Public Overrides Sub WriteCsvFormat()
-        Dim objOpnFile As New Object
+        Dim objOpnFile As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
         Dim i As Integer = 0
@@ -905,6 +910,11 @@ Public Class CDpw
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If objOpnFile IsNot Nothing Then
+                objOpnFile.DisplayAlerts = False
+                objOpnFile.Quit()
+            End If
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -920,7 +930,7 @@ Public Class CDpw
     ''' settings row, and without the free word column.
     ''' </summary>
     Public Overrides Sub WriteCsvMemory()
-        Dim objOpnFile As New Object
+        Dim objOpnFile As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
         Dim i As Integer = 0
@@ -1005,6 +1015,11 @@ Public Class CDpw
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If objOpnFile IsNot Nothing Then
+                objOpnFile.DisplayAlerts = False
+                objOpnFile.Quit()
+            End If
         Finally
             '********************************************************************************
             '　プログレスバーの終了

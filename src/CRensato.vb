@@ -353,7 +353,7 @@ Public Class CRensato
 
     Public Overrides Sub WriteExcelFormat()
 
-        Dim xlsApp As Object = New Object
+        Dim xlsApp As Object = Nothing
 
         Dim rowCnt As Integer = 0
         Dim columnCnt As Integer = 0
@@ -677,6 +677,11 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If xlsApp IsNot Nothing Then
+                xlsApp.DisplayAlerts = False
+                xlsApp.Quit()
+            End If
         Finally
             ' Runs whether the export finished or stopped early, so the progress bar and cursor
             ' are always restored.
@@ -688,7 +693,7 @@ Public Class CRensato
 
     Public Overrides Sub WriteCsvFormat()
 
-        Dim xlsApp As Object = New Object
+        Dim xlsApp As Object = Nothing
 
         Dim rowCnt As Integer = 0
         Dim columnCnt As Integer = 0
@@ -849,6 +854,11 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If xlsApp IsNot Nothing Then
+                xlsApp.DisplayAlerts = False
+                xlsApp.Quit()
+            End If
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -858,7 +868,7 @@ Public Class CRensato
 
     Public Overrides Sub WriteCsvMemory()
 
-        Dim xlsApp As Object = New Object
+        Dim xlsApp As Object = Nothing
 
         Dim rowCnt As Integer = 0
         Dim justStartRow As Integer = 0
@@ -944,6 +954,11 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If xlsApp IsNot Nothing Then
+                xlsApp.DisplayAlerts = False
+                xlsApp.Quit()
+            End If
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default

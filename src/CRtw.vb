@@ -367,7 +367,7 @@ Public Class CRtw
         Dim logWorkbook As Object
         Dim logWorkSheet As Object
 
-        logXls = New Object
+        logXls = Nothing
         j = 0
         iZokusei = 0
         iPDFLine = 0
@@ -447,6 +447,11 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If logXls IsNot Nothing Then
+                logXls.DisplayAlerts = False
+                logXls.Quit()
+            End If
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -476,7 +481,7 @@ Public Class CRtw
         Dim logWorkbook As Object
         Dim logWorkSheet As Object
 
-        logXls = New Object
+        logXls = Nothing
         j = 0
         iZokusei = 0
         iPDFLine = 0
@@ -534,6 +539,11 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If logXls IsNot Nothing Then
+                logXls.DisplayAlerts = False
+                logXls.Quit()
+            End If
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -642,6 +652,7 @@ Public Class CRtw
     ''' </summary>
     Public Sub CalcCsvData(ByVal strPath As String)
 
+        Dim myXls As Object = Nothing
         Try
             Dim strSelectPath As String = strPath
             Dim strFile() As String = System.IO.Directory.GetFiles(strSelectPath, "脱線防止ガード敷設.xls*", System.IO.SearchOption.TopDirectoryOnly)
@@ -695,7 +706,6 @@ Public Class CRtw
                 Next
 
                 'データテーブルから重複しないデータ抽出
-                Dim myXls As Object = New Object()
                 Dim myWorkBook As Object
                 Dim myWorkSheet As Object
                 myXls = CreateObject("Excel.Application")
@@ -809,6 +819,11 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The hidden Excel started above is quit, so no invisible instance keeps running.
+            If myXls IsNot Nothing Then
+                myXls.DisplayAlerts = False
+                myXls.Quit()
+            End If
         Finally
         End Try
 

@@ -27,6 +27,17 @@ Namespace Excel
             End Set
         End Property
 
+        ' No alert is ever shown here.
+        Public WriteOnly Property DisplayAlerts As Boolean
+            Set(ByVal value As Boolean)
+            End Set
+        End Property
+
+        ' No Excel process runs here; as Excel does with DisplayAlerts False, workbooks not yet
+        ' saved are left unsaved.
+        Public Sub Quit()
+        End Sub
+
         ' Excel takes paths with backslashes.
         Friend Shared Function MapPath(ByVal fileName As String) As String
             Return fileName.Replace("\"c, Path.DirectorySeparatorChar)
