@@ -16,8 +16,8 @@ Public Class frmEntrySetting
         Select Case iTab
             Case tbIndex.tbPtName
                 If frmOwner.xmlSetting.SavePtName <> "" Then
-                    ' Names are stored as one comma-joined string, which is why btnAdd refuses
-                    ' names containing a comma.
+                    ' Names are stored as one comma-joined string, which is why btnAdd and
+                    ' btnUpdate refuse names containing a comma.
                     Dim aData() As String = Split(frmOwner.xmlSetting.SavePtName, ",")
                     For Each strLine As String In aData
                         lstArea.Items.Add(strLine)
@@ -117,6 +117,8 @@ Public Class frmEntrySetting
 
         If txtAreaName.Text = "" Then
             MsgBox(My.Resources.msgNameNotEnter)
+        ElseIf txtAreaName.Text.IndexOf(",") > -1 Then
+            MsgBox(My.Resources.msgNotUseComma)
         Else
             lstArea.Items(lstArea.SelectedIndex) = txtAreaName.Text
             SaveData()
@@ -143,7 +145,7 @@ Public Class frmEntrySetting
         Dim strtmp As String = ""
         For Each strLine As String In lstArea.Items
             If strtmp <> "" Then
-                strtmp = String.Format(strtmp & ",{0}", strLine)
+                strtmp = strtmp & "," & strLine
             Else
                 strtmp = strLine
             End If

@@ -207,6 +207,24 @@ Public Class DialogTests
         Assert.Equal("Y", data.Rows(0)("ptno"))
     End Sub
 
+    ' An edited name with a comma is refused as an added one is; a name with braces is saved as typed.
+    <Fact>
+    Public Sub J26_PointNamesCommaAndBraces()
+        Dim m = NewMain()
+        m.xmlSetting.SavePtName = "{A}"
+        Dim f As New frmEntrySetting With {.iTab = 0}
+        f.Show(m)
+        f.lstArea.SelectedIndex = 0
+        f.txtAreaName.Text = "C,D"
+        Assert.Single(Boxes(Sub() f.btnUpdate.PerformClick()))
+        f.txtAreaName.Text = "B"
+        f.btnAdd.PerformClick()
+        Assert.Contains("<SavePtName>{A},B</SavePtName>", SavedXml(m))
+        f = New frmEntrySetting With {.iTab = 0}
+        f.Show(m)
+        Assert.Equal({"{A}", "B"}, f.lstArea.Items.Cast(Of String))
+    End Sub
+
     <Fact>
     Public Sub J26_WorkerOfTheClickedRow()
         Dim m = NewMain()
