@@ -380,8 +380,8 @@ Partial Public MustInherit Class CBuildClass
                                 DirectCast(obj(0), ucOutput16).pnlAngleData.Visible = False
                         End Select
 
-                        DirectCast(obj(0), ucOutput16).lblMeaData.Text = Me.ConvertRndData(rensato.txtMeaData(id))
-                        DirectCast(obj(0), ucOutput16).lblAngleMeaData.Text = Me.ConvertRndData(rensato.txtMeaData(id))
+                        DirectCast(obj(0), ucOutput16).lblMeaData.Text = Me.ConvertMeaData(rensato.txtMeaData(id))
+                        DirectCast(obj(0), ucOutput16).lblAngleMeaData.Text = Me.ConvertMeaData(rensato.txtMeaData(id))
                         DirectCast(obj(0), ucOutput16).lblAngleRndData.Text = Me.ConvertRndData(rensato.txtMeaRnd(id))
 
                         Dim dbl_Mea As Single
@@ -414,6 +414,8 @@ Partial Public MustInherit Class CBuildClass
                                     DirectCast(obj(0), ucOutput16).lblAngleMeaData.BackColor = Me.dispOutputColorNormal
                                     DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorNormal
                                 End If
+                            Case 2
+                                DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorNormal
                             Case 3
                                 If rensato.dataOnlineRndHi(id) <> 0 And rensato.dataOnlineRndHi(id) < rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorUpper
