@@ -99,6 +99,7 @@ Public Class frmMenu
             Me.Close()
 
         Else
+            objForm04.Dispose()
             '動作条件のリアルタイムモニタ起動モード確認処理
             Dim strLogoPath As String = String.Empty
             Dim strRmt As String = String.Empty
@@ -204,6 +205,7 @@ Public Class frmMenu
 
         ' This blocks the UI thread, so the menu does not respond until the monitor exits.
         p.WaitForExit()
+        p.Dispose()
 
     End Sub
 
@@ -224,10 +226,12 @@ Public Class frmMenu
             ' Select a file dialog returns OK
             If ofd.SafeFileName <> "リアルタイムモニタ.exe" Then
                 MsgBox("リアルタイムモニタの実行ファイルではありません。", MsgBoxStyle.Exclamation, "選択エラー")
+                ofd.Dispose()
                 Exit Sub
             End If
             iRet = CBuildClass.WritePrivateProfileString("setting", "RealTimeMonitorPath", ofd.FileName, iniFilePath)
         End If
+        ofd.Dispose()
 
     End Sub
 
