@@ -220,9 +220,11 @@ Public Class DialogTests
         f.txtAreaName.Text = "B"
         f.btnAdd.PerformClick()
         Assert.Contains("<SavePtName>{A},B</SavePtName>", SavedXml(m))
+        f.Close()
         f = New frmEntrySetting With {.iTab = 0}
         f.Show(m)
         Assert.Equal({"{A}", "B"}, f.lstArea.Items.Cast(Of String))
+        f.Close()
     End Sub
 
     <Fact>
