@@ -1,8 +1,8 @@
 Public Class ucOutput8
     Private Sub lblTani_TextChanged(sender As System.Object, e As System.EventArgs) Handles lblTani.TextChanged, lblAngleTani.TextChanged
-        If lblTani.Text = "KN" Then
+        If sender.Text = "KN" Then
             ' Reassigning raises TextChanged again; "kN" fails the check, so recursion stops.
-            lblTani.Text = "kN"
+            sender.Text = "kN"
         End If
     End Sub
 End Class
