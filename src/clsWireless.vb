@@ -340,8 +340,8 @@ Public Class clsWireless
     '******************************
     Private Sub DataRecieve() Handles sp.DataReceived
         ' This runs on a SerialPort worker thread, not the UI thread, so handlers must marshal
-        ' before touching forms. Any exception, including an empty or short read or non-numeric
-        ' digits, raises ConnectError and leaves the port open until the timer closes it.
+        ' before touching forms. Any exception, including non-numeric digits, raises
+        ' ConnectError and leaves the port open until the timer closes it.
         Try
             Dim RXD() As Byte
             Dim Cmd As String
@@ -352,8 +352,9 @@ Public Class clsWireless
             Dim NodeID As String
             Dim Mode As String
 
-            ' Only bytes already buffered are read. A frame split across two events is decoded
-            ' from its first part alone.
+            ' A frame split across two events is read whole at the event that completes its
+            ' 8 bytes; if the rest never comes, the timer ends the wait.
+            If sp.BytesToRead < 8 Then Exit Sub
             ReDim RXD(0 To sp.BytesToRead - 1)
             sp.Read(RXD, 0, RXD.GetLength(0))
 
