@@ -108,9 +108,12 @@ Partial Public Class frmMain
 
 		oBuild.rensato = rensato
 
-		' Exits before PortOpen, leaving cM.bConnect and the menus as they were.
+		' Exits before PortOpen, marking the link as not connected since the old port is closed.
 		If xmlSetting.CableWrenchPortNo = 0 Then
 			MsgBox(My.Resources.msgNotSettingWireline, MsgBoxStyle.OkOnly, assemblyName)
+			cM.bConnect = "NG"
+			cM.ConnectChangeMenu(Me)
+			bConnect = False
 			Exit Sub
 		End If
 

@@ -68,6 +68,17 @@ Public Class WrenchTests
     End Sub
 
     <Fact>
+    Public Sub J4_ReconnectWithoutCablePort()
+        Connect()
+        f.xmlSetting.CableWrenchPortNo = "0"
+        f.mnConnect.PerformClick()
+        Assert.Equal(Res.msgNotSettingWireline, seen.Single())
+        ' The old port is closed, so nothing is offered as connected.
+        Assert.Equal(Res.ConFailure, f.tsText.Text)
+        Assert.False(f.mnReadData.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub J15_ReadShowsTheWrenchAsItIsNow()
         Connect()
         File.WriteAllText(cable, ReadShared(cable).Replace("txtName=LINE1", "txtName=LINE2"))
