@@ -246,11 +246,13 @@ Partial Public Class frmMain
 
 	Private Sub cmbID_Leave(sender As System.Object, e As System.EventArgs) Handles cmbID.Leave
 		Dim iValue As Integer
-		' Text that is not a number is cleared without changing the current ID.
-		If Not Integer.TryParse(cmbID.Text, iValue) Then
+		' Text that is not a wireless ID (1 to 255) is cleared without changing the current ID.
+		If Not Integer.TryParse(cmbID.Text, iValue) OrElse iValue < 1 OrElse iValue > bWireless.Length Then
 			cmbID.Text = ""
 			Exit Sub
 		End If
+		' Settings read from another wrench can't be written to this one.
+		If iValue <> rensato.comID Then cM.bRead = False
 		changeCmbID()
 	End Sub
 

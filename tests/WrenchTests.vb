@@ -294,6 +294,29 @@ Public Class WrenchTests
     End Sub
 
     <Fact>
+    Public Sub J5_TypedWirelessId()
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 0
+        WaitFor(Function() f.tsReadData.Enabled)
+        f.mnReadData.PerformClick()
+        WaitFor(Function() f.txtSetWrenchName.Text = "WL1" AndAlso f.mnWriteData.Enabled)
+        ' Wrench 2 typed ("02": a text equal to an item would select it, which typing doesn't):
+        ' wrench 1's settings can't be written to it.
+        TypeId("02")
+        Assert.False(f.mnWriteData.Enabled)
+        ' 0 is no wireless ID.
+        TypeId("0")
+        Assert.Equal("", f.cmbID.Text)
+    End Sub
+
+    ' Types text into the ID combo and leaves it.
+    Private Sub TypeId(text As String)
+        f.cmbID.Focus()
+        f.cmbID.Text = text
+        f.txtSetWrenchName.Focus()
+    End Sub
+
+    <Fact>
     Public Sub J6_ModeChange()
         f.mnChangeMode.PerformClick()
         Assert.Equal({RENSATO.NET.My.Resources.msgNotConnect}, seen)
