@@ -427,6 +427,8 @@ Partial Public Class frmMain
 
 		Catch ex As Exception
 			MsgBox(ex.Message)
+			ToolStrip1.Enabled = True
+			MenuStrip1.Enabled = True
 		End Try
 
 	End Sub
