@@ -42,9 +42,16 @@ Partial Public Class frmMain
 			btnPrfCsvOutput.Text = My.Resources.csvStop
 			oBuild.blnPrfCsvOutput = True
 			'ファイル作成
-			Using fsw As New StreamWriter(txtPrfCsv.Text, False, System.Text.Encoding.GetEncoding("Shift_Jis"))
-				fsw.WriteLine("A/D,測定値, ｼﾞｬｲﾛ, 角度")
-			End Using
+			Try
+				Using fsw As New StreamWriter(txtPrfCsv.Text, False, System.Text.Encoding.GetEncoding("Shift_Jis"))
+					fsw.WriteLine("A/D,測定値, ｼﾞｬｲﾛ, 角度")
+				End Using
+			Catch ex As Exception
+				' A file that can't be made leaves logging off.
+				MsgBox(ex.Message)
+				btnPrfCsvOutput.Text = My.Resources.csvStart
+				oBuild.blnPrfCsvOutput = False
+			End Try
 		Else
 			btnPrfCsvOutput.Text = My.Resources.csvStart
 			oBuild.blnPrfCsvOutput = False

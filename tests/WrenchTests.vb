@@ -285,6 +285,17 @@ Public Class WrenchTests
     End Sub
 
     <Fact>
+    Public Sub J37_CalibrationCsvInMissingFolder()
+        Connect()
+        f.tsProofreadOpe.PerformClick()
+        f.txtPrfCsv.Text = Path.Combine(dir, "missing", "prf.csv")
+        f.btnPrfCsvOutput.PerformClick()
+        Assert.Single(seen)
+        Assert.Equal(RENSATO.NET.My.Resources.csvStart, f.btnPrfCsvOutput.Text)
+        Assert.False(f.oBuild.blnPrfCsvOutput)
+    End Sub
+
+    <Fact>
     Public Sub J5_WirelessWrenchesAnnounceAndOneIsPicked()
         ConnectWireless()
         f.cmbID.SelectedIndex = 1
