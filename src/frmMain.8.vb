@@ -433,15 +433,19 @@ Partial Public Class frmMain
 
                 Me.oBuild.dtSettingDataView.RowFilter = String.Format("comid = {0}", Me.cmbID.Text)
 
-                ' This filter needs a current row in dgvOutSettings.
-                Me.oBuild.dtOutputDataView.RowFilter = String.Format("address = {0} AND comid = {1}", Me.dgvOutSettings.CurrentRow.Cells("clmAddress").Value, Me.cmbID.Text)
+                ' With no settings row for this ID there is no current row, and the output view is
+                ' narrowed to the ID alone.
+                If Me.dgvOutSettings.CurrentRow Is Nothing Then
+                    Me.oBuild.dtOutputDataView.RowFilter = String.Format("comid = {0}", Me.cmbID.Text)
+                Else
+                    Me.oBuild.dtOutputDataView.RowFilter = String.Format("address = {0} AND comid = {1}", Me.dgvOutSettings.CurrentRow.Cells("clmAddress").Value, Me.cmbID.Text)
+                End If
 
             End If
 
             If 0 < Me.dgvOutSettings.RowCount Then
                 Me.dgvOutSettings.Rows(0).Selected = True
-                ' This assumes dgvOutMeaData has a row whenever dgvOutSettings does.
-                Me.dgvOutMeaData.Rows(0).Selected = True
+                If 0 < Me.dgvOutMeaData.RowCount Then Me.dgvOutMeaData.Rows(0).Selected = True
             End If
 
         End If

@@ -229,6 +229,22 @@ Public Class WrenchTests
     End Sub
 
     <Fact>
+    Public Sub J22_WirelessDownloadWithNothingStored()
+        ConnectWireless()
+        f.cmbID.SelectedIndex = 0
+        WaitFor(Function() f.tsReadData.Enabled)
+        ' Wrench 1 answers each record with NACK; the test's handler goes ahead of the form's.
+        Dim port = f.rensato
+        f.rensato = Nothing
+        AddHandler port.OutReadRcv, Sub(ByRef id As Integer, ByRef cmd As Integer, ByRef stus As Integer, ByRef ack As String) ack = "NACK"
+        f.rensato = port
+        Download()
+        ' The end of the load resets the progress bar and gives the menus back.
+        WaitFor(Function() f.ProgressBar1.Maximum = 0 AndAlso f.ToolStrip1.Enabled AndAlso f.lblStatus.Text = Res.msgReadEnd)
+        Assert.Equal(0, f.dgvOutSettings.Rows.Count + f.dgvOutMeaData.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub J27_ClearEmptiesTheOutputScreen()
         Connect()
         Download()
