@@ -583,11 +583,7 @@ Public Class CApc
         Catch ex As Exception
 
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            End If
+            QuitExcel(oExcel)
 
         Finally
 

@@ -408,11 +408,7 @@ Public Class CApc2
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If xlApp IsNot Nothing Then
-                xlApp.DisplayAlerts = False
-                xlApp.Quit()
-            End If
+            QuitExcel(xlApp)
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default

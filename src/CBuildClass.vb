@@ -358,6 +358,17 @@ Partial Public MustInherit Class CBuildClass
 #End Region
 
     ''' <summary>
+    ''' Quits the hidden Excel that a failed export started, so no invisible instance keeps
+    ''' running; alerts are off so that no unseen save prompt keeps it alive.
+    ''' </summary>
+    Protected Shared Sub QuitExcel(ByVal xls As Object)
+        If xls IsNot Nothing Then
+            xls.DisplayAlerts = False
+            xls.Quit()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' DataSource関連付け
     ''' </summary>
     ''' <remarks></remarks>

@@ -730,11 +730,7 @@ Public Class CDpw
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If objOpnFile IsNot Nothing Then
-                objOpnFile.DisplayAlerts = False
-                objOpnFile.Quit()
-            End If
+            QuitExcel(objOpnFile)
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -910,11 +906,7 @@ Public Class CDpw
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If objOpnFile IsNot Nothing Then
-                objOpnFile.DisplayAlerts = False
-                objOpnFile.Quit()
-            End If
+            QuitExcel(objOpnFile)
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -1015,11 +1007,7 @@ Public Class CDpw
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If objOpnFile IsNot Nothing Then
-                objOpnFile.DisplayAlerts = False
-                objOpnFile.Quit()
-            End If
+            QuitExcel(objOpnFile)
         Finally
             '********************************************************************************
             '　プログレスバーの終了

@@ -677,11 +677,7 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If xlsApp IsNot Nothing Then
-                xlsApp.DisplayAlerts = False
-                xlsApp.Quit()
-            End If
+            QuitExcel(xlsApp)
         Finally
             ' Runs whether the export finished or stopped early, so the progress bar and cursor
             ' are always restored.
@@ -854,11 +850,7 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If xlsApp IsNot Nothing Then
-                xlsApp.DisplayAlerts = False
-                xlsApp.Quit()
-            End If
+            QuitExcel(xlsApp)
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -954,11 +946,7 @@ Public Class CRensato
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If xlsApp IsNot Nothing Then
-                xlsApp.DisplayAlerts = False
-                xlsApp.Quit()
-            End If
+            QuitExcel(xlsApp)
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default

@@ -447,11 +447,7 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If logXls IsNot Nothing Then
-                logXls.DisplayAlerts = False
-                logXls.Quit()
-            End If
+            QuitExcel(logXls)
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -539,11 +535,7 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If logXls IsNot Nothing Then
-                logXls.DisplayAlerts = False
-                logXls.Quit()
-            End If
+            QuitExcel(logXls)
         Finally
             fMain.ProgressBar1.Visible = False
             fMain.Cursor = Cursors.Default
@@ -819,11 +811,7 @@ Public Class CRtw
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            ' The hidden Excel started above is quit, so no invisible instance keeps running.
-            If myXls IsNot Nothing Then
-                myXls.DisplayAlerts = False
-                myXls.Quit()
-            End If
+            QuitExcel(myXls)
         Finally
         End Try
 
