@@ -168,22 +168,20 @@ Partial Public Class frmMain
         frontCmb = TryCast(gYokoku.Controls("cmbYokoku" & iYokokuNo - 1), ComboBox)
 
         ' Each slot is checked against the slot before it and the slot after it.
-        If 1 <= iYokokuNo Then
-            If cmb.SelectedIndex = 0 Then Exit Sub
-            ' Slots must not decrease from front to back. Equal values were already caught as
-            ' duplicates. An empty front slot (0) lets any value pass.
-            If frontCmb IsNot Nothing AndAlso cmb.SelectedIndex < frontCmb.SelectedIndex Then
+        If cmb.SelectedIndex = 0 Then Exit Sub
+        ' Slots must not decrease from front to back. Equal values were already caught as
+        ' duplicates. An empty front slot (0) lets any value pass.
+        If frontCmb IsNot Nothing AndAlso cmb.SelectedIndex < frontCmb.SelectedIndex Then
+            MsgBox(My.Resources.valAdvanceAlerm3)
+            Exit Sub
+        End If
+
+        If iYokokuNo < iYokokuCnt Then
+            Dim backYokoku As ComboBox = TryCast(gYokoku.Controls("cmbYokoku" & iYokokuNo + 1), ComboBox)
+            ' The next slot is compared only when it is set (index 1 or more).
+            If 1 <= backYokoku.SelectedIndex AndAlso backYokoku.SelectedIndex < cmb.SelectedIndex Then
                 MsgBox(My.Resources.valAdvanceAlerm3)
                 Exit Sub
-            End If
-
-            If iYokokuNo < iYokokuCnt Then
-                Dim backYokoku As ComboBox = TryCast(gYokoku.Controls("cmbYokoku" & iYokokuNo + 1), ComboBox)
-                ' The next slot is compared only when it is set (index 1 or more).
-                If 1 <= backYokoku.SelectedIndex AndAlso backYokoku.SelectedIndex < cmb.SelectedIndex Then
-                    MsgBox(My.Resources.valAdvanceAlerm3)
-                    Exit Sub
-                End If
             End If
         End If
     End Sub
