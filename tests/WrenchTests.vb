@@ -317,19 +317,10 @@ Public Class WrenchTests
         f.cmbID.SelectedIndex = 1
         WaitFor(Function() f.tsReadData.Enabled)
         f.mnReadData.PerformClick()
-        WaitFor(Function() f.txtSetWrenchName.Text = "WL2")
-    End Sub
-
-    <Fact>
-    Public Sub J5_TypedWirelessId()
-        ConnectWireless()
-        f.cmbID.SelectedIndex = 0
-        WaitFor(Function() f.tsReadData.Enabled)
-        f.mnReadData.PerformClick()
-        WaitFor(Function() f.txtSetWrenchName.Text = "WL1" AndAlso f.mnWriteData.Enabled)
-        ' Wrench 2 typed ("02": a text equal to an item would select it, which typing doesn't):
-        ' wrench 1's settings can't be written to it.
-        TypeId("02")
+        WaitFor(Function() f.txtSetWrenchName.Text = "WL2" AndAlso f.mnWriteData.Enabled)
+        ' Wrench 1 typed ("01": a text equal to an item would select it, which typing doesn't):
+        ' wrench 2's settings can't be written to it.
+        TypeId("01")
         Assert.False(f.mnWriteData.Enabled)
         ' 0 is no wireless ID.
         TypeId("0")
