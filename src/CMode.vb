@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Holds the current screen and read or connection flags, and rewrites the enabled and visible
 ''' state of frmMain's menu and toolbar items from them; set these fields before calling any method
@@ -37,7 +35,7 @@ Public Class CMode
     ''' <summary>
     ''' Compared as a string with "OK" and "NG"; it starts as Nothing, which matches neither.
     ''' </summary>
-    Public bConnect As String                               'ワイヤレス接続済み
+    Public strConnect As String                             'ワイヤレス接続済み
     Public strWindow As String                              'タイトル名
 
     Public Sub New()
@@ -100,7 +98,7 @@ Public Class CMode
             End If
 
             'トルクPT-03設定時
-            If .startWrenchMode = 999 Then
+            If .startWrenchMode = CBuildClass.wrenchMode.master Then
                 .btnSleepOn.Visible = True
                 .btnSleepOff.Visible = True
                 .btnRead4.Visible = True
@@ -169,7 +167,7 @@ Public Class CMode
                     ' Only an exact "OK" touches the device commands; otherwise they keep their
                     ' earlier state, and ConnectChangeMenu is what disables them when not
                     ' connected.
-                    If bConnect = "OK" Then
+                    If strConnect = "OK" Then
                         .tsReadData.Enabled = True          'データ読込
                         .mnReadData.Enabled = True          'データ読込
                         ' Writing is allowed only after data has been read over the connection.
@@ -238,10 +236,10 @@ Public Class CMode
                     .tsWriteData.Enabled = False          'データ書込
                     .mnWriteData.Enabled = False          'データ書込
 
-                    If bConnect = "OK" Then
+                    If strConnect = "OK" Then
 
                         'トルクレンチモード変更制御
-                        If .startWrenchMode = 999 Then
+                        If .startWrenchMode = CBuildClass.wrenchMode.master Then
                             .tsChangeMode.Visible = True            'トルクレンチモード変更
                             .tsChangeMode.Enabled = True           'トルクレンチモード変更
                             .mnChangeMode.Enabled = True           'トルクレンチモード変更
@@ -303,7 +301,7 @@ Public Class CMode
                     .tsDassenCsv.Enabled = False     '抜線データ出力
                     .mnDassenCsv.Enabled = False     '抜線データ出力
 
-                    If bConnect = "OK" Then
+                    If strConnect = "OK" Then
                         .tsChangeMode.Enabled = True        'トルクレンチモード変更
                         .mnChangeMode.Enabled = True        'トルクレンチモード変更
 
@@ -384,7 +382,7 @@ Public Class CMode
         With f
 
             'ワイヤレス接続側矩ボタンはスタンドアローンの場合は押せない
-            If bConnect <> "OK" Then
+            If strConnect <> "OK" Then
 
                 .tsOpen.Enabled = False             '開く（データ読込）
                 .mnOpen.Enabled = False             '開く（データ読込）
@@ -568,7 +566,7 @@ Public Class CMode
                 .mnDassenCsv.Enabled = True     '抜線データ出力
 
 
-                If bConnect = "OK" Then
+                If strConnect = "OK" Then
 
                     Dim inti As Integer
 

@@ -9,7 +9,7 @@ Public Class clsWireless
     ''' <summary>
     ''' Every command method sets this before sending, and only ChangeMode picks a different rate.
     ''' </summary>
-    Private iBaundRate As Integer = 115200
+    Private iBaundRate As Integer = serial.BaundRate
 
     ''' <summary>
     ''' This mixes byte codes, baud rates, a timeout in milliseconds and reply offsets. In a reply
@@ -40,8 +40,8 @@ Public Class clsWireless
         Cmd = 1
         Result = 3
 
-        Int16 = 5
-        Int32 = 3
+        Channel = 5
+        Value = 3
     End Enum
 
     ''' <summary>
@@ -121,7 +121,7 @@ Public Class clsWireless
 
         Dim TXD(7) As Byte
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         TXD(0) = serial.STX
 
@@ -133,8 +133,8 @@ Public Class clsWireless
 
         ' The channel is sent as two ASCII digits, so only 0 to 99 encode correctly. For 25,
         ' Int(2.5) gives 2 and sends "2", and 25 Mod 10 sends "5".
-        TXD(5) = Int(Me.intChannel / 10) + &H30
-        TXD(6) = (Me.intChannel Mod 10) + &H30
+        TXD(5) = Int(Me.intChannel / 10) + serial.Zero
+        TXD(6) = (Me.intChannel Mod 10) + serial.Zero
 
         TXD(7) = serial.ETX
 
@@ -148,7 +148,7 @@ Public Class clsWireless
 
         Dim TXD(7) As Byte
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         TXD(0) = serial.STX
 
@@ -174,7 +174,7 @@ Public Class clsWireless
         Dim TXD(7) As Byte
         Dim byteString As Byte()
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         'PANIDを10bit文字列にする
         byteString = System.Text.Encoding.GetEncoding(932).GetBytes(Me.intPANID.ToString("0000"))
@@ -204,7 +204,7 @@ Public Class clsWireless
 
         Dim TXD(7) As Byte
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         TXD(0) = serial.STX
 
@@ -230,7 +230,7 @@ Public Class clsWireless
         Dim TXD(7) As Byte
         Dim byteString As Byte()
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         'Nodeを10bit文字列にする
         byteString = System.Text.Encoding.GetEncoding(932).GetBytes(Me.intNode.ToString("0000"))
@@ -258,7 +258,7 @@ Public Class clsWireless
 
         Dim TXD(7) As Byte
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         TXD(0) = serial.STX
 
@@ -284,7 +284,7 @@ Public Class clsWireless
         Dim TXD(7) As Byte
         Dim byteString As Byte()
 
-        iBaundRate = 115200
+        iBaundRate = serial.BaundRate
 
         'Dstを10bit文字列にする
         byteString = System.Text.Encoding.GetEncoding(932).GetBytes(Me.intDstid.ToString("0000"))
@@ -359,9 +359,9 @@ Public Class clsWireless
             sp.Read(RXD, 0, RXD.GetLength(0))
 
             'コマンドを文字列に変換
-            Cmd = System.Text.Encoding.ASCII.GetString(RXD, serial.Cmd, serial.Int16 - 3).TrimEnd(vbNullChar)
+            Cmd = System.Text.Encoding.ASCII.GetString(RXD, serial.Cmd, serial.Channel - 3).TrimEnd(vbNullChar)
             '戻り値を文字列に変換
-            RsltStr = System.Text.Encoding.ASCII.GetString(RXD, serial.Result, serial.Int32 - 2).TrimEnd(vbNullChar)
+            RsltStr = System.Text.Encoding.ASCII.GetString(RXD, serial.Result, serial.Value - 2).TrimEnd(vbNullChar)
             '戻り値を判定
             Rslt = False
             ' The result byte "0" means success, and anything else means failure.
@@ -387,7 +387,7 @@ Public Class clsWireless
 
                 Case "CC"
                     '戻り値を文字列に変換
-                    Ch = System.Text.Encoding.ASCII.GetString(RXD, serial.Int16, serial.Int16 - 3).TrimEnd(vbNullChar)
+                    Ch = System.Text.Encoding.ASCII.GetString(RXD, serial.Channel, serial.Channel - 3).TrimEnd(vbNullChar)
                     ' The property is updated before the event, so handlers read the new value.
                     intChannel = Integer.Parse(Ch)
 
@@ -395,21 +395,21 @@ Public Class clsWireless
 
                 Case "PC"
                     '戻り値を文字列に変換
-                    PanID = System.Text.Encoding.ASCII.GetString(RXD, serial.Int32, serial.Int32 + 1).TrimEnd(vbNullChar)
+                    PanID = System.Text.Encoding.ASCII.GetString(RXD, serial.Value, serial.Value + 1).TrimEnd(vbNullChar)
                     intPANID = Integer.Parse(PanID)
 
                     RaiseEvent ReadPanRcv(Rslt)
 
                 Case "NC"
                     '戻り値を文字列に変換
-                    NodeID = System.Text.Encoding.ASCII.GetString(RXD, serial.Int32, serial.Int32 + 1).TrimEnd(vbNullChar)
+                    NodeID = System.Text.Encoding.ASCII.GetString(RXD, serial.Value, serial.Value + 1).TrimEnd(vbNullChar)
                     intNode = Integer.Parse(NodeID)
 
                     RaiseEvent ReadNodeRcv(Rslt)
 
                 Case "MS"
                     '戻り値を文字列に変換
-                    Mode = System.Text.Encoding.ASCII.GetString(RXD, serial.Int32, serial.Int32 + 1).TrimEnd(vbNullChar)
+                    Mode = System.Text.Encoding.ASCII.GetString(RXD, serial.Value, serial.Value + 1).TrimEnd(vbNullChar)
 
                     RaiseEvent ChangeModeRcv(Rslt)
             End Select

@@ -1,7 +1,7 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "定期、定期似"
+#Region "設定画面処理"
     ''' <summary>
     ''' Column visibility depends on the tab's Name, so these Case strings must match the TabPage
     ''' names. The angle tab hides the advance-notice group and disables G-lock off.
@@ -120,22 +120,22 @@ Partial Public Class frmMain
     Private Sub cmbYokoku_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbYokoku1.SelectedIndexChanged, cmbYokoku2.SelectedIndexChanged, cmbYokoku3.SelectedIndexChanged, cmbYokoku4.SelectedIndexChanged, cmbYokoku5.SelectedIndexChanged
         Const iYokokuCnt As Integer = 5         'コントロール集合
         Dim frontCmb As ComboBox                '予告の1つ前側のコンボボックス
-        Dim backCmb As ComboBox                 'パターンのコンボボックス
+        Dim pattrnCmb As ComboBox               'パターンのコンボボックス
 
         Dim cmb As ComboBox = TryCast(sender, ComboBox) '変更したコントロール
         ' The pattern combo is found by the last character of this combo's name, so the pair must
         ' share the same single-digit suffix (cmbYokoku3 goes with cmbYokokuPattrn3).
-        backCmb = TryCast(gYokoku.Controls("cmbYokokuPattrn" & cmb.Name.Last), ComboBox)
+        pattrnCmb = TryCast(gYokoku.Controls("cmbYokokuPattrn" & cmb.Name.Last), ComboBox)
 
         Select Case cmb.SelectedIndex
             Case 0  '初期化
                 ' Clearing the slot also clears its pattern. The pattern handler then sets this
                 ' combo to 0 again, which is its current value, so no further event fires and the
                 ' two handlers do not loop.
-                backCmb.SelectedIndex = 0
+                pattrnCmb.SelectedIndex = 0
             Case Is > 0
                 'まだ表示未設定テンプレートで連番の場合はパターンを連番
-                If backCmb.SelectedIndex <= 0 Then backCmb.SelectedIndex = 1
+                If pattrnCmb.SelectedIndex <= 0 Then pattrnCmb.SelectedIndex = 1
 
         End Select
 
@@ -188,15 +188,15 @@ Partial Public Class frmMain
 
     ''' <summary>共通パターンプルダウン変更処理</summary>
     Private Sub cmbYokokuPattrn_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbYokokuPattrn1.SelectedIndexChanged, cmbYokokuPattrn2.SelectedIndexChanged, cmbYokokuPattrn3.SelectedIndexChanged, cmbYokokuPattrn4.SelectedIndexChanged, cmbYokokuPattrn5.SelectedIndexChanged
-        Dim backCmb As ComboBox             '予告のコンボボックス
+        Dim yokokuCmb As ComboBox           '予告のコンボボックス
         Dim cmb As ComboBox = TryCast(sender, ComboBox) '変更したコントロール
-        backCmb = TryCast(gYokoku.Controls("cmbYokoku" & cmb.Name.Last), ComboBox)
+        yokokuCmb = TryCast(gYokoku.Controls("cmbYokoku" & cmb.Name.Last), ComboBox)
 
         ' Emptying a pattern empties its slot. The slot handler then sets this combo to 0, which
         ' it already is, so no further event fires.
         Select Case cmb.SelectedIndex
             Case 0  'パターンが空なら直前の設定項目を空にする
-                backCmb.SelectedIndex = 0
+                yokokuCmb.SelectedIndex = 0
         End Select
     End Sub
 #End Region

@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Reflection
-Imports RENSATO.NET.clsList
-Imports System.Threading
 Imports System.Text
 
 Partial Public Class frmMain
@@ -57,10 +54,10 @@ Partial Public Class frmMain
 
         Dim strFolderPath As String
         Dim strSettingfile As String
-        Dim intTimeout As Integer
+        Dim intLength As Integer
         Dim strSection As String
         Dim stbuild As StringBuilder
-        Dim StartWrenchMode1 As String
+        Dim strKey As String
 
 
         strFolderPath = Directory.GetCurrentDirectory
@@ -68,8 +65,8 @@ Partial Public Class frmMain
 
         stbuild = New StringBuilder()    'StringBufferクラスの初期化（初期値＝"default"）
         strSection = "setting"           'セクション[Section]
-        StartWrenchMode1 = "BuildClass"     'セッコウ名=Key
-        intTimeout = CBuildClass.GetPrivateProfileString(strSection, StartWrenchMode1, "default", stbuild, stbuild.Capacity, strSettingfile)  '指定されたKeyの値をstbuild（Outパラメータ）に格納する
+        strKey = "BuildClass"     'セッコウ名=Key
+        intLength = CBuildClass.GetPrivateProfileString(strSection, strKey, "default", stbuild, stbuild.Capacity, strSettingfile)  '指定されたKeyの値をstbuild（Outパラメータ）に格納する
 
         strBuildClass = stbuild.ToString                    'バリエーションクラス名称をStringBufferクラスから文字列型の変数に格納
 
@@ -85,22 +82,22 @@ Partial Public Class frmMain
 
         stbuild = New StringBuilder()    'StringBufferクラスの初期化（初期値＝"default"）
         strSection = "setting"           'セクション[Section]
-        StartWrenchMode1 = "ViewPattern"    'セッコウ名=Key
-        intTimeout = CBuildClass.GetPrivateProfileString(strSection, StartWrenchMode1, "default", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
+        strKey = "ViewPattern"    'セッコウ名=Key
+        intLength = CBuildClass.GetPrivateProfileString(strSection, strKey, "default", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
 
         strViewPattern = stbuild.ToString
 
         stbuild = New StringBuilder()    'StringBufferクラスの初期化（初期値＝"default"）
         strSection = "setting"           'セクション[Section]
-        StartWrenchMode1 = "MainteMode"    'セッコウ名=Key
-        intTimeout = CBuildClass.GetPrivateProfileString(strSection, StartWrenchMode1, "User", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
+        strKey = "MainteMode"    'セッコウ名=Key
+        intLength = CBuildClass.GetPrivateProfileString(strSection, strKey, "User", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
 
         strMainteMode = stbuild.ToString
 
         stbuild = New StringBuilder()    'StringBufferクラスの初期化（初期値＝"default"）
         strSection = "setting"           'セクション[Section]
-        StartWrenchMode1 = "Oem"    'セッコウ名=Key
-        intTimeout = CBuildClass.GetPrivateProfileString(strSection, StartWrenchMode1, "OFF", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
+        strKey = "Oem"    'セッコウ名=Key
+        intLength = CBuildClass.GetPrivateProfileString(strSection, strKey, "OFF", stbuild, stbuild.Capacity, strSettingfile)  'CASE#10 保守モード対応 20171025
 
         strOEM = stbuild.ToString
 
@@ -133,9 +130,9 @@ Partial Public Class frmMain
             ' 999 marks the master view with no wrench-mode choice; it is forced by holding
             ' Ctrl+Shift at start or by ViewPattern PT99, and it hides the mode panel further
             ' down.
-            startWrenchMode = 999
+            startWrenchMode = CBuildClass.wrenchMode.master
         ElseIf strViewPattern = "PT1" Then
-            startWrenchMode = 0
+            startWrenchMode = CBuildClass.wrenchMode.torque
         End If
 
         Dim strOemTitle As String = String.Empty
@@ -145,9 +142,9 @@ Partial Public Class frmMain
             strOemTitle = "[Adrec.NET]"
         End If
 
-        ' 65536 is the value of Keys.Shift, so startKey holds Shift if it was down at the earlier
-        ' check; Shift at either moment, or mode 999, opens the master view.
-        If (Control.ModifierKeys And Keys.Shift) = Keys.Shift Or startKey = 65536 Or startWrenchMode = 999 Then
+        ' startKey holds Keys.Shift if Shift was down at the earlier check; Shift at either
+        ' moment, or mode 999, opens the master view.
+        If (Control.ModifierKeys And Keys.Shift) = Keys.Shift Or startKey = Keys.Shift Or startWrenchMode = CBuildClass.wrenchMode.master Then
             cM.strWindow = String.Format("{0} {1} MASTER", oBuild.txtForm, strOemTitle)   'タイトル
             cM.bStartMode = True    'マスターモード時の処理
         Else
@@ -159,17 +156,17 @@ Partial Public Class frmMain
         cM.ChangeDefaultMode(Me)
         oBuild.bStartMode = cM.bStartMode
 
-        Dim intKount As Integer
+        Dim iLayoutMode As Integer
         ' Mode 999 has no column layout of its own, so the torque layout (0) is used for the item
         ' names while the real mode is still passed as well.
-        If startWrenchMode = 999 Then
-            intKount = 0
+        If startWrenchMode = CBuildClass.wrenchMode.master Then
+            iLayoutMode = CBuildClass.wrenchMode.torque
         Else
-            intKount = startWrenchMode
+            iLayoutMode = startWrenchMode
         End If
 
         'CASE#44 言語IDの種類による項目名の表示崩れの対応 20181118
-        oBuild.ChangeKoumokuName(intKount, startWrenchMode)
+        oBuild.ChangeKoumokuName(iLayoutMode, startWrenchMode)
 
         'CASE#5 アイコン変更 20170526
         If IsNothing(oBuild.meicon) = False Then
@@ -182,22 +179,22 @@ Partial Public Class frmMain
         memomode.Items.Add(My.Resources.Invalid)
 
         tb1 = t1
-        ' The ID page is taken out of the tab control but kept in tTab so it can be put back
-        ' later.
-        tTab = tbView                                       'IDタブページの削除
+        ' The ID page is taken out of the tab control but kept in removedIdTab so it can be put
+        ' back later.
+        removedIdTab = tbView                               'IDタブページの削除
         tabOut.TabPages.Remove(tbView)
 
         _tabPageManager = New TabPageManager(tabWrenchMode)
 
         'レンチモードの設定
         Select Case startWrenchMode
-            Case 0
+            Case CBuildClass.wrenchMode.torque
                 rdoTorque.Checked = True
-            Case 1
+            Case CBuildClass.wrenchMode.angle
                 rdoAngle.Checked = True
-            Case 2
+            Case CBuildClass.wrenchMode.nidojime
                 rdoNidojime.Checked = True
-            Case 3
+            Case CBuildClass.wrenchMode.nejiShime
                 rdoNejiShime.Checked = True
             Case Else
                 pnlSetWrenchMode.Visible = False
@@ -205,9 +202,7 @@ Partial Public Class frmMain
 
         ChangePanel()
 
-        Dim asm As [Assembly]
-        asm = Me.GetType().Assembly                         '初期表示用
-        assemblyName = asm.GetName().Name
+        assemblyName = Me.GetType().Assembly.GetName().Name     '初期表示用
 
         'ツールチップ
         ToolTip1.SetToolTip(lblWarning, My.Resources.tooltip1)
@@ -370,7 +365,7 @@ Partial Public Class frmMain
 
                     ' Data read from an output file is shown offline, so the link is marked NG,
                     ' the ID box is locked and the port is closed.
-                    cM.bConnect = "NG"
+                    cM.strConnect = "NG"
                     cM.ConnectChangeMenu(Me)
 
                     tsText.Text = String.Empty

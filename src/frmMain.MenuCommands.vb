@@ -1,10 +1,3 @@
-Imports System.IO                           'テキストWrite時に必要
-Imports System.Text                         'Encoding指定時に必要
-Imports System.Xml.Serialization            'シリアル化時に必要
-
-Imports System.IO.Ports
-Imports AdrecClassLibrary
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -312,7 +305,7 @@ Partial Public Class frmMain
         'メンテナンス時の通信対応
         If Not rensato.comMode Then
             '画面上は未接続
-            cM.bConnect = "NG"
+            cM.strConnect = "NG"
             cM.ConnectChangeMenu(Me)
             tsText.Text = String.Empty
             tsText.BackColor = System.Drawing.Color.White
@@ -349,8 +342,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnChangeMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnChangeMode.Click, tsChangeMode.Click
-        ' bConnect on cM is a string flag: only "OK" counts as connected.
-        If cM.bConnect <> "OK" Then
+        ' cM.strConnect holds the connect reply: only "OK" counts as connected.
+        If cM.strConnect <> "OK" Then
             MsgBox(My.Resources.msgNotConnect, , assemblyName)
             Exit Sub
         Else
@@ -397,7 +390,7 @@ Partial Public Class frmMain
         lblStatus.Text = String.Empty
         WrenchWriteData()
     End Sub
-    Private Sub mnWrite4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite4.Click
+    Private Sub btnWrite4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite4.Click
         '状態初期化
         lblStatus.Text = String.Empty
         WrenchWriteData4()
@@ -438,15 +431,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnInfo.Click
-        Dim vAsmInfo As System.Reflection.Assembly
-        Dim anmName As System.Reflection.AssemblyName
-        vAsmInfo = System.Reflection.Assembly.GetExecutingAssembly()
-        anmName = vAsmInfo.GetName
-        MsgBox("Ver." & anmName.Version.ToString, , My.Resources.VersionInfo)
+        MsgBox("Ver." & System.Reflection.Assembly.GetExecutingAssembly().GetName.Version.ToString, , My.Resources.VersionInfo)
     End Sub
 
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
-        If cM.bConnect <> "OK" Then
+        If cM.strConnect <> "OK" Then
             MsgBox(My.Resources.msgNotConnect)
             Exit Sub
         Else
@@ -497,12 +486,12 @@ Partial Public Class frmMain
                     ' Modes 999, 1, 2 and 3 get the angle header with the default date format.
                     ' Other modes get the plain header with hundredths of a second after the
                     ' seconds.
-                    If startWrenchMode = 999 Then
+                    If startWrenchMode = CBuildClass.wrenchMode.master Then
                         sw.WriteLine(Now & My.Resources.csvHedderAngle)
                         oBuild.timeStartTime = Now
                     Else
                         Select Case startWrenchMode
-                            Case 1, 2, 3
+                            Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
                                 sw.WriteLine(Now & My.Resources.csvHedderAngle)
                                 oBuild.timeStartTime = Now
                             Case Else
@@ -551,13 +540,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ChangeTabWrenchMode(ByVal inWrenchMode As Integer)
-        Dim iMode As Integer
-        If Not Integer.TryParse(CStr(inWrenchMode), iMode) Then Exit Sub
-
         ' Only modes 0 to 3 map to tab pages 0 to 3. Any other value leaves the visible tabs and
         ' selection unchanged.
         Select Case inWrenchMode
-            Case 0
+            Case CBuildClass.wrenchMode.torque
                 _tabPageManager.ChangeTabPageVisible(0, True)
                 _tabPageManager.ChangeTabPageVisible(1, False)
                 _tabPageManager.ChangeTabPageVisible(2, False)
@@ -566,21 +552,21 @@ Partial Public Class frmMain
                 ' Called directly because setting SelectedTab raises Selected only when the
                 ' selection actually changes. The handler must accept Nothing for sender and e.
                 tabWrenchMode_Selected(Nothing, Nothing)
-            Case 1
+            Case CBuildClass.wrenchMode.angle
                 _tabPageManager.ChangeTabPageVisible(1, True)
                 _tabPageManager.ChangeTabPageVisible(0, False)
                 _tabPageManager.ChangeTabPageVisible(2, False)
                 _tabPageManager.ChangeTabPageVisible(3, False)
                 tabWrenchMode.SelectedTab = tabPAngle
                 tabWrenchMode_Selected(Nothing, Nothing)
-            Case 2
+            Case CBuildClass.wrenchMode.nidojime
                 _tabPageManager.ChangeTabPageVisible(2, True)
                 _tabPageManager.ChangeTabPageVisible(0, False)
                 _tabPageManager.ChangeTabPageVisible(1, False)
                 _tabPageManager.ChangeTabPageVisible(3, False)
                 tabWrenchMode.SelectedTab = tabPNidojime
                 tabWrenchMode_Selected(Nothing, Nothing)
-            Case 3
+            Case CBuildClass.wrenchMode.nejiShime
                 _tabPageManager.ChangeTabPageVisible(3, True)
                 _tabPageManager.ChangeTabPageVisible(0, False)
                 _tabPageManager.ChangeTabPageVisible(1, False)

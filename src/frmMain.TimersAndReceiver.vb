@@ -113,7 +113,7 @@ Partial Public Class frmMain
     End Sub
 
 
-#Region "chb"
+#Region "親機設定"
 
 
     Private Sub btnSetChannel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSetChannel.Click

@@ -1,13 +1,9 @@
-Imports System.Text
 Imports System.IO
 Imports AdrecClassLibrary
-Imports System.Resources
-Imports RENSATO.NET.cM.DataGridViewRowsIndex
-Imports RENSATO.NET.cM.TypeLimit
 
 Partial Public Class frmMain
 
-#Region "rfset"
+#Region "校正画面処理"
 
 	Private Sub btnFolderOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolderOpen.Click
 		Dim ofd As New OpenFileDialog
@@ -72,7 +68,7 @@ Partial Public Class frmMain
 		End If
 	End Sub
 
-	Private Sub txtPrfSpan_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrfTorque.KeyPress, txtPrfZero.KeyPress, txtPrfGyroZero.KeyPress
+	Private Sub txtSigned_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrfTorque.KeyPress, txtPrfZero.KeyPress, txtPrfGyroZero.KeyPress
 		' Digits, "-" and Backspace are accepted anywhere in the text.
 		If e.KeyChar < "0"c OrElse "9"c < e.KeyChar Then
 			If CType(e.KeyChar, String) <> "-" AndAlso e.KeyChar <> ChrW(Keys.Back) Then
@@ -118,7 +114,7 @@ Partial Public Class frmMain
 		' Exits before PortOpen, marking the link as not connected since the old port is closed.
 		If xmlSetting.CableWrenchPortNo = 0 Then
 			MsgBox(My.Resources.msgNotSettingWireline, MsgBoxStyle.OkOnly, assemblyName)
-			cM.bConnect = "NG"
+			cM.strConnect = "NG"
 			cM.ConnectChangeMenu(Me)
 			bConnect = False
 			Exit Sub
@@ -141,7 +137,7 @@ Partial Public Class frmMain
 		cmbID.Enabled = False
 		' Holds the PortOpen result text. Read and write calls go ahead only when it is exactly
 		' "OK".
-		cM.bConnect = comcheck
+		cM.strConnect = comcheck
 		If comcheck <> "OK" Then
 			MsgBox(comcheck)
 			Dim f As New frmConnectionSettings
@@ -149,7 +145,7 @@ Partial Public Class frmMain
 			f.ShowDialog(Me)
 			f.Dispose()
 			' Set after the settings dialog so that any error text is replaced by "NG".
-			cM.bConnect = "NG"
+			cM.strConnect = "NG"
 			cM.ConnectChangeMenu(Me)
 			bConnect = False
 			Me.Enabled = True
@@ -193,7 +189,7 @@ Partial Public Class frmMain
 		oBuild.rensato = rensato
 		If xmlSetting.WirelessWrenchPortNo = 0 Then
 			MsgBox(My.Resources.msgNotSettingWireless, MsgBoxStyle.OkOnly)
-			cM.bConnect = "NG"
+			cM.strConnect = "NG"
 			cM.ConnectChangeMenu(Me)
 			bConnect = False
 			Me.Enabled = True
@@ -216,7 +212,7 @@ Partial Public Class frmMain
 
 		comcheck = rensato.PortOpen()
 
-		cM.bConnect = comcheck
+		cM.strConnect = comcheck
 		If comcheck <> "OK" Then
 			MsgBox(comcheck)
 
@@ -224,7 +220,7 @@ Partial Public Class frmMain
 			oBuild.ChangeKoumokuConnectionSettings(f)
 			f.ShowDialog(Me)
 			f.Dispose()
-			cM.bConnect = "NG"
+			cM.strConnect = "NG"
 			cM.ConnectChangeMenu(Me)
 			bConnect = False
 			Me.Enabled = True
@@ -244,7 +240,7 @@ Partial Public Class frmMain
 
 	End Sub
 
-	Private Sub cmbCh_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbID.SelectedIndexChanged
+	Private Sub cmbID_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbID.SelectedIndexChanged
 		cM.bRead = False
 		If cmbID.SelectedIndex > -1 Then
 			changeCmbID()
@@ -375,7 +371,7 @@ Partial Public Class frmMain
 
 		Try
 
-			If cM.bConnect <> "OK" Then
+			If cM.strConnect <> "OK" Then
 				MsgBox(My.Resources.msgNotConnect)
 				Exit Sub
 			End If
@@ -443,7 +439,7 @@ Partial Public Class frmMain
 	'''レンチ一斉送信
 	Private Sub WrenchWriteData()
 
-		If cM.bConnect <> "OK" Then
+		If cM.strConnect <> "OK" Then
 			MsgBox(My.Resources.msgNotConnect)
 			Exit Sub
 		End If
@@ -456,9 +452,7 @@ Partial Public Class frmMain
 				' Writing requires a prior read in this mode.
 				If cM.bRead Then '読込済の場合、書き込み
 					' A True result means validation failed, so nothing is written.
-					Dim valid_result As Boolean = False
-					valid_result = oBuild.validationSettingsData
-					If valid_result = True Then
+					If oBuild.validationSettingsData = True Then
 						ToolStrip1.Enabled = True
 						MenuStrip1.Enabled = True
 						Exit Sub
@@ -481,9 +475,7 @@ Partial Public Class frmMain
 			Case "mante"
 				If cM.bManteRead Then  '読込済の場合、書き込み
 
-					Dim valid_result As Boolean = False
-					valid_result = oBuild.validationManteData()
-					If valid_result = True Then
+					If oBuild.validationManteData() = True Then
 						ToolStrip1.Enabled = True
 						MenuStrip1.Enabled = True
 						Exit Sub
@@ -521,7 +513,7 @@ Partial Public Class frmMain
 	'''レンチ一斉送信
 	Private Sub WrenchWriteData4()
 
-		If cM.bConnect <> "OK" Then
+		If cM.strConnect <> "OK" Then
 			MsgBox(My.Resources.msgNotConnect)
 			Exit Sub
 		End If
@@ -533,9 +525,7 @@ Partial Public Class frmMain
 		Select Case cM.strNowMode
 			Case "settings" '設定画面
 				If cM.bRead Then '読込済の場合、書き込み
-					Dim valid_result As Boolean = False
-					valid_result = oBuild.validationSettingsData
-					If valid_result = True Then
+					If oBuild.validationSettingsData = True Then
 						ToolStrip1.Enabled = True
 						MenuStrip1.Enabled = True
 						Exit Sub
@@ -577,11 +567,10 @@ Partial Public Class frmMain
 		' Only a drop while connected is handled. Any reply other than "OK" ("NG", "ENG" or other
 		' text) counts as a disconnect and clears every read flag, so a write needs a fresh read.
 		If bConnect AndAlso ack <> "OK" Then
-			cM.bConnect = ack
+			cM.strConnect = ack
 			cM.ConnectChangeMenu(Me)
 			cM.bRead = False
 			cM.bManteRead = False
-			cM.bPrfRead = False
 			cM.bPrfRead = False
 
 			ToolStrip1.Enabled = True

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports System.Runtime.InteropServices
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 #Region "RENSATO Envet"
@@ -51,7 +50,6 @@ Partial Public Class frmMain
         bWireless(id - 1) = False
         cM.bRead = False
         cM.bManteRead = False
-        cM.bPrfRead = False
         cM.bPrfRead = False
     End Sub
     Private Sub rensato_MeaGetUpRcv(ByRef id As Integer, ByRef ack As String) Handles rensato.MeaGetUpRcv
@@ -195,24 +193,24 @@ Partial Public Class frmMain
             Me.lblStatus.Text = My.Resources.msgWriteEnd
             Dim iWrenchMode As Integer = Me.oBuild.ConfWrenchMode
             '電動機超工具名称変更 20190305
-            Dim strMure As String = String.Empty
+            Dim strConnectWrench As String = String.Empty
             If rensato.txtType.Length > 0 Then
                 Select Case iWrenchMode
-                    Case 0
+                    Case WrenchModeNo.WrenchModeNmSeihan
                         ' Only the first three characters of txtType are used, so a type shorter
                         ' than three characters throws. Mode 0 shows that part alone.
-                        strMure = String.Format("{0}", rensato.txtType.Substring(0, 3))
-                    Case 1
-                        strMure = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmAngle)
+                        strConnectWrench = String.Format("{0}", rensato.txtType.Substring(0, 3))
+                    Case WrenchModeNo.WrenchModeNmAngle
+                        strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmAngle)
 
-                    Case 2
-                        strMure = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmPokayoke)
+                    Case WrenchModeNo.WrenchModeNmPokayoke
+                        strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmPokayoke)
 
-                    Case 3
-                        strMure = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmNejikensa)
+                    Case WrenchModeNo.WrenchModeNmNejikensa
+                        strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmNejikensa)
                 End Select
             End If
-            Me.txtConnectWrench.Text = strMure
+            Me.txtConnectWrench.Text = strConnectWrench
             Me.txtOutWrenchType.Text = ""
             Me.txtOutControlNo.Text = ""
             Me.txtOutLowerTorque.Text = ""
@@ -324,13 +322,10 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub MeaManteWrite(ByVal ack As String)
-        Dim flgPass As Boolean
         If ack = "ACK" Then
             Me.lblStatus.Text = My.Resources.msgWriteEnd
-            flgPass = True
         ElseIf ack = "TOUT" Then
             Me.lblStatus.Text = My.Resources.msgTimeout
-            flgPass = False
         Else
             ' An unknown reply is shown as it is.
             VB.MsgBox(ack)

@@ -7,7 +7,7 @@ Partial Public Class frmMain
   Private cM As New CMode
   Private strMeaMode As String = ""
   Private bConnect As Boolean = False
-  Private tTab As New TabPage
+  Private removedIdTab As New TabPage
   Private tb1 As New TabPage
   Private bOut As Boolean = False
   Private autoSaveTime1, autoSaveTime2, autoSaveTime3, autoSaveTimeRun As Date

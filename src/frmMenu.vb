@@ -1,6 +1,5 @@
 Imports AdrecClassLibrary
 Imports System.Text
-Imports System.IO.Ports
 Public Class frmMenu
 
     'iniファイルのパス
@@ -78,7 +77,7 @@ Public Class frmMenu
             'フォーム04を表示
             objForm04.strBuildClass = lblBuildClass.Text
             ' 999 is set only on the Ctrl+Shift or PT99 path; the mode buttons pass 0 to 3.
-            objForm04.startWrenchMode = 999
+            objForm04.startWrenchMode = CBuildClass.wrenchMode.master
             objForm04.strMainteMode = strMainteMode
             objForm04.rensato = New clsAdrec
             objForm04.ShowDialog(Me)
@@ -91,7 +90,7 @@ Public Class frmMenu
 
             'フォーム04を表示
             objForm04.strBuildClass = lblBuildClass.Text
-            objForm04.startWrenchMode = 0
+            objForm04.startWrenchMode = CBuildClass.wrenchMode.torque
             objForm04.strMainteMode = strMainteMode
             objForm04.rensato = New clsAdrec
             objForm04.ShowDialog(Me)
@@ -136,7 +135,7 @@ Public Class frmMenu
         objForm04.startKey = startKey
         objForm04.strBuildClass = lblBuildClass.Text
         objForm04.strMainteMode = strMainteMode
-        objForm04.startWrenchMode = 0        'フォーム04を表示
+        objForm04.startWrenchMode = CBuildClass.wrenchMode.torque        'フォーム04を表示
         objForm04.strViewPattern = strViewPattern
         objForm04.rensato = New clsAdrec
         objForm04.ShowDialog(Me)
@@ -148,7 +147,7 @@ Public Class frmMenu
         objForm04.startKey = startKey
         objForm04.strBuildClass = lblBuildClass.Text
         objForm04.strMainteMode = strMainteMode
-        objForm04.startWrenchMode = 1        'フォーム04を表示
+        objForm04.startWrenchMode = CBuildClass.wrenchMode.angle        'フォーム04を表示
         objForm04.strViewPattern = strViewPattern
         objForm04.rensato = New clsAdrec
         objForm04.ShowDialog(Me)
@@ -160,7 +159,7 @@ Public Class frmMenu
         objForm04.startKey = startKey
         objForm04.strBuildClass = lblBuildClass.Text
         objForm04.strMainteMode = strMainteMode
-        objForm04.startWrenchMode = 2        'フォーム04を表示
+        objForm04.startWrenchMode = CBuildClass.wrenchMode.nidojime        'フォーム04を表示
         objForm04.strViewPattern = strViewPattern
         objForm04.rensato = New clsAdrec
         objForm04.ShowDialog(Me)
@@ -172,7 +171,7 @@ Public Class frmMenu
         objForm04.startKey = startKey
         objForm04.strBuildClass = lblBuildClass.Text
         objForm04.strMainteMode = strMainteMode
-        objForm04.startWrenchMode = 3        'フォーム04を表示
+        objForm04.startWrenchMode = CBuildClass.wrenchMode.nejiShime        'フォーム04を表示
         objForm04.strViewPattern = strViewPattern
         objForm04.rensato = New clsAdrec
         objForm04.ShowDialog(Me)
