@@ -57,7 +57,7 @@ Partial Public MustInherit Class CBuildClass
     ' Exit Function returns 0, which equals torque.
     If fMain.dgvOutSettings.RowCount = 0 Then Exit Function
 
-    Dim mode As Integer = 0
+    Dim mode As Integer = WrenchMode.torque
 
     With fMain
       ' Only the first row is checked; with no visible column the result stays 0, which is
@@ -84,7 +84,7 @@ Partial Public MustInherit Class CBuildClass
 
     If dr.Length = 0 Then Exit Function
 
-    Dim mode As Integer = 0
+    Dim mode As Integer = WrenchMode.torque
 
     If dr(0)("clmRnd") <> 0 Then
       mode = WrenchMode.angle
@@ -230,7 +230,7 @@ Partial Public MustInherit Class CBuildClass
   ''' Reverse of ChangePanID: 4660 (&amp;H1234) becomes 1234. Only hex digits 0 to 9 map back one
   ''' to one.
   ''' </summary>
-  Private Function ChangePanID2(ByVal inPanId As Integer) As Integer
+  Private Function ReverseChangePanID(ByVal inPanId As Integer) As Integer
 
     Dim srcPanId As Integer = inPanId
     Dim dstPanId As Integer = 0

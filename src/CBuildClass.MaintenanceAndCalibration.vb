@@ -1,11 +1,4 @@
-Imports NationalInstruments
-Imports NationalInstruments.Net
-Imports System.Threading
 Imports System.Math
-Imports Excel = Microsoft.Office.Interop.Excel
-Imports System.Text
-Imports System.Net.NetworkInformation
-Imports AdrecClassLibrary
 
 Partial Public MustInherit Class CBuildClass
 
@@ -138,28 +131,28 @@ Partial Public MustInherit Class CBuildClass
         Try
             ' A short file yields Nothing for the missing lines: text boxes become empty and both
             ' gyro options fall to off.
-            Using sw As New System.IO.StreamReader(strFilename, System.Text.Encoding.GetEncoding("shift_jis"))
+            Using sr As New System.IO.StreamReader(strFilename, System.Text.Encoding.GetEncoding("shift_jis"))
                 With fMain
-                    .txtPrfSpan.Text = sw.ReadLine()
-                    .txtPrfTorque.Text = sw.ReadLine()
-                    .txtPrfZero.Text = sw.ReadLine()
-                    .txtPrfAdjst.Text = sw.ReadLine()
-                    .txtPrfCw.Text = sw.ReadLine()
-                    .txtPrfCcw.Text = sw.ReadLine()
-                    .txtPrfGyroZero.Text = sw.ReadLine()
-                    If sw.ReadLine() = "True" Then
+                    .txtPrfSpan.Text = sr.ReadLine()
+                    .txtPrfTorque.Text = sr.ReadLine()
+                    .txtPrfZero.Text = sr.ReadLine()
+                    .txtPrfAdjst.Text = sr.ReadLine()
+                    .txtPrfCw.Text = sr.ReadLine()
+                    .txtPrfCcw.Text = sr.ReadLine()
+                    .txtPrfGyroZero.Text = sr.ReadLine()
+                    If sr.ReadLine() = "True" Then
                         .rdoGyroZero_on.Checked = True
                     Else
                         .rdoGyroZero_off.Checked = True
                     End If
-                    If sw.ReadLine() = "True" Then
+                    If sr.ReadLine() = "True" Then
                         .chkPrfGyroZero.Checked = True
                     Else
                         .chkPrfGyroZero.Checked = False
                     End If
-                    .txtPrfSpanApc1.Text = sw.ReadLine()
-                    .txtPrfSpanApc2.Text = sw.ReadLine()
-                    .txtPrfSpanApc3.Text = sw.ReadLine()
+                    .txtPrfSpanApc1.Text = sr.ReadLine()
+                    .txtPrfSpanApc2.Text = sr.ReadLine()
+                    .txtPrfSpanApc3.Text = sr.ReadLine()
                 End With
             End Using
         Catch ex As Exception
@@ -173,7 +166,6 @@ Partial Public MustInherit Class CBuildClass
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub SetManteData()
-        Dim strLimit As String
         Try
             With fMain
                 ' Clears the unit selection before the device value is applied.
@@ -210,19 +202,18 @@ Partial Public MustInherit Class CBuildClass
                 ' number follow a selection made in code.
                 .cmbModNoChild_SelectionChangeCommitted(Nothing, Nothing)
 
-                ' Shown through ChangePanID2. The value written back in SetManteDataToRensato goes
+                ' Shown through ReverseChangePanID. The value written back in SetManteDataToRensato goes
                 ' through ChangePanID instead.
-                .txtPanId.Text = ChangePanID2(rensato.intPANID)
+                .txtPanId.Text = ReverseChangePanID(rensato.intPANID)
                 .txtDstid.Text = rensato.intDstid
                 .lblSpan.Text = rensato.intSpan
                 .lblTorque.Text = rensato.intTorque
                 .lblZero.Text = rensato.intZero
                 .lblAdjst.Text = rensato.intAdjst
-                strLimit = rensato.optLimit.ToString
                 ' The button is found by name from optLimit, e.g. 2 selects r_gRengeOutWarninng_2.
                 ' A value with no matching button throws, and every field after this one stays as
                 ' it was.
-                CType(.gRengeOutWarninng.Controls("r_gRengeOutWarninng_" & strLimit), RadioButton).Checked = True
+                CType(.gRengeOutWarninng.Controls("r_gRengeOutWarninng_" & rensato.optLimit.ToString), RadioButton).Checked = True
                 If rensato.optAdjst = True Then
                     .r_gOutRengeCount_on.Checked = True
                 Else
@@ -257,8 +248,8 @@ Partial Public MustInherit Class CBuildClass
 
                 ' The first character of the model is parsed as a number. A non-digit throws here,
                 ' so encryption, display time and buzzer fields are not updated.
-                If CDbl(.rensato.txtModel.Substring(0, 1)) = 4 Then
-                    If Not .startWrenchMode.Equals(999) Then    'IO-GC4011をパルスモード以外で起動している場合、メンテナンス初期設定より定格点検以降の設定を削除する
+                If CDbl(.rensato.txtModel.Substring(0, 1)) = WrenchModeCd.Angle Then
+                    If Not .startWrenchMode.Equals(wrenchMode.master) Then    'IO-GC4011をパルスモード以外で起動している場合、メンテナンス初期設定より定格点検以降の設定を削除する
                         ' The controls are only hidden. Their values are still set below and still
                         ' copied back by SetManteDataToRensato.
                         .cmbMainteInspection.Visible = False
@@ -577,7 +568,7 @@ Partial Public MustInherit Class CBuildClass
             Dim decData As Double
             ' Pattern number to buzzer code: Pattern 4 gives 4 × 62.5 + 1187.5 = 1437.5.
             decData = CDbl(Replace(s, My.Resources.Pattern, "")) * 62.5 + 1187.5
-            rensato.intAlmBuzz(i) = Round(Round(decData))
+            rensato.intAlmBuzz(i) = Round(decData)
         End If
     End Sub
 
@@ -617,7 +608,7 @@ Partial Public MustInherit Class CBuildClass
             ' Math.Round rounds halves to even: pattern 4 gives 1437.5 and stores 1438, pattern 8
             ' stores 1688, pattern 2 gives 1312.5 and stores 1312, pattern 0 stores 1188.
             ' iBuzzPattern maps all of these back to the same pattern.
-            rensato.intBuzz(i) = Round(Round(decData, 0))
+            rensato.intBuzz(i) = Round(decData, 0)
         End If
     End Sub
 
@@ -626,7 +617,7 @@ Partial Public MustInherit Class CBuildClass
         ' With one wrench the shared timer is used, otherwise the timer of the wrench currently
         ' displayed. ViewTime is in seconds, e.g. "3" gives 3000 ms.
         If fMain.xmlSetting.NumberOfWrench = "1" Then
-            t.Interval = CDbl(fMain.xmlSetting.ViewTime) * 1000
+            tmrSingleOutput.Interval = CDbl(fMain.xmlSetting.ViewTime) * 1000
         Else
             tmrOutput(GetDispIndexOfMultiWrench()).Interval = CDbl(fMain.xmlSetting.ViewTime) * 1000
         End If

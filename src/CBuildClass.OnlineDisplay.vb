@@ -1,4 +1,3 @@
-Imports AdrecClassLibrary
 Imports System.IO
 
 Partial Public MustInherit Class CBuildClass
@@ -11,10 +10,10 @@ Partial Public MustInherit Class CBuildClass
     Public Sub SetOnlineData1(ByVal id As Integer)
 
         If fMain.xmlSetting.NumberOfWrench = "1" Then
-            t.Stop()
+            tmrSingleOutput.Stop()
             ' ViewTime is in seconds, so "2.5" gives 2500 ms. Timer.Interval must be at least 1,
             ' so a ViewTime that comes to less than 1 ms throws here.
-            t.Interval = CDbl(fMain.xmlSetting.ViewTime) * 1000
+            tmrSingleOutput.Interval = CDbl(fMain.xmlSetting.ViewTime) * 1000
         Else
             ' In multi-wrench layouts the timer is picked by GetDispIndexOfMultiWrench, while the
             ' output control further down is picked from OrderWrenchId.
@@ -31,13 +30,13 @@ Partial Public MustInherit Class CBuildClass
             ' mode outside 0 to 3 leaves the connected-wrench text blank.
             If rensato.txtOnlineType(id).Length > 0 Then
                 Select Case nowMode
-                    Case 0
+                    Case wrenchMode.torque
                         typeName = String.Format("{0}", rensato.txtOnlineType(id).Substring(0, 3))
-                    Case 1
+                    Case wrenchMode.angle
                         typeName = String.Format("{0} {1}", rensato.txtOnlineType(id).Substring(0, 3), My.Resources.WrenchModeNmAngle)
-                    Case 2
+                    Case wrenchMode.nidojime
                         typeName = String.Format("{0} {1}", rensato.txtOnlineType(id).Substring(0, 3), My.Resources.WrenchModeNmPokayoke)
-                    Case 3
+                    Case wrenchMode.nejiShime
                         typeName = String.Format("{0} {1}", rensato.txtOnlineType(id).Substring(0, 3), My.Resources.WrenchModeNmNejikensa)
                 End Select
             End If
@@ -67,7 +66,7 @@ Partial Public MustInherit Class CBuildClass
 
             If fMain.xmlSetting.NumberOfWrench = "1" Then
                 Select Case nowMode
-                    Case 1, 2, 3
+                    Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
                         .pnlMeaData.Visible = False
                         .pnlAngleData.Visible = True
                     Case Else
@@ -90,32 +89,32 @@ Partial Public MustInherit Class CBuildClass
                         ' With startWrenchMode 999 every row carries torque and angle. Otherwise
                         ' only angle modes 1 to 3 add the angle column, so a row has either three
                         ' or two fields.
-                        If frm.startWrenchMode = 999 Then
-                            Dim tmp1Time As DateTime
-                            tmp1Time = timeStartTime
+                        If frm.startWrenchMode = wrenchMode.master Then
+                            Dim prevTime As DateTime
+                            prevTime = timeStartTime
                             ' timeStartTime is replaced on every logged row, so the first column
                             ' is the seconds since the previous row, not since logging began. It
                             ' is rounded to 2 places away from zero, so 1.235 s is written as
                             ' 1.24.
                             timeStartTime = DateTime.Now
-                            Dim diffTime As TimeSpan = timeStartTime - tmp1Time
+                            Dim diffTime As TimeSpan = timeStartTime - prevTime
                             'csv行を書き込む
                             sw.WriteLine(String.Format("{0},{1},{2}", Math.Round(diffTime.TotalSeconds, 2, MidpointRounding.AwayFromZero), rensato.txtMeaData(id), rensato.txtMeaRnd(id)))
                         Else
                             Select Case nowMode
-                                Case 1, 2, 3
-                                    Dim tmp1Time As DateTime
-                                    tmp1Time = timeStartTime
+                                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
+                                    Dim prevTime As DateTime
+                                    prevTime = timeStartTime
                                     timeStartTime = DateTime.Now
-                                    Dim diffTime As TimeSpan = timeStartTime - tmp1Time
+                                    Dim diffTime As TimeSpan = timeStartTime - prevTime
                                     'csv行を書き込む
                                     sw.WriteLine(String.Format("{0},{1},{2}", Math.Round(diffTime.TotalSeconds, 2, MidpointRounding.AwayFromZero), rensato.txtMeaData(id), rensato.txtMeaRnd(id)))
 
                                 Case Else
-                                    Dim tmp1Time As DateTime
-                                    tmp1Time = timeStartTime
+                                    Dim prevTime As DateTime
+                                    prevTime = timeStartTime
                                     timeStartTime = DateTime.Now
-                                    Dim diffTime As TimeSpan = timeStartTime - tmp1Time
+                                    Dim diffTime As TimeSpan = timeStartTime - prevTime
                                     sw.WriteLine(String.Format("{0},{1}", Math.Round(diffTime.TotalSeconds, 2, MidpointRounding.AwayFromZero), rensato.txtMeaData(id)))
 
                             End Select
@@ -151,7 +150,7 @@ Partial Public MustInherit Class CBuildClass
                 ' reaching a nonzero dataOnlineLow turns them normal. A zero limit switches that
                 ' check off.
                 Select Case nowMode
-                    Case 1
+                    Case wrenchMode.angle
                         If rensato.dataOnlineHi(id) <> 0 And rensato.dataOnlineHi(id) <= rensato.meaOnlineRnd(id) Then
                             .txtMeaData.BackColor = Me.dispOutputColorUpper
                             .txtAngleMeaData.BackColor = Me.dispOutputColorUpper
@@ -161,10 +160,10 @@ Partial Public MustInherit Class CBuildClass
                             .txtAngleMeaData.BackColor = Me.dispOutputColorNormal
                             .txtAngleRndData.BackColor = Me.dispOutputColorNormal
                         End If
-                    Case 2
+                    Case wrenchMode.nidojime
                         '角度型では弱点警報の場合は回転角度の色分けをOK帯色へ戻し、ロック感知角度の外側で弱点警報鳴動を行う
                         .txtAngleRndData.BackColor = Me.dispOutputColorNormal
-                    Case 3
+                    Case wrenchMode.nejiShime
                         ' The box turns upper only when the angle is strictly above a nonzero
                         ' dataOnlineRndHi. An equal angle counts as normal, and a zero limit
                         ' switches the check off.
@@ -197,8 +196,8 @@ Partial Public MustInherit Class CBuildClass
                 ' as exact text with no trimming. If it is not listed, the slot ends up one past
                 ' the list. Unless a control with that name exists, Find then returns an empty
                 ' array and obj(0) throws.
-                For Each if_str As String In arrOrder
-                    If if_str = rensato.comID.ToString Then
+                For Each orderId As String In arrOrder
+                    If orderId = rensato.comID.ToString Then
                         Exit For
                     End If
                     intDispindex += 1
@@ -226,7 +225,7 @@ Partial Public MustInherit Class CBuildClass
                         DirectCast(obj(0), ucOutput4).lblAngleTani.Text = rensato.txtOnLineTani(id)
 
                         Select Case nowMode
-                            Case 1, 2, 3
+                            Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
                                 DirectCast(obj(0), ucOutput4).pnlMeaData.Visible = False
                                 DirectCast(obj(0), ucOutput4).pnlAngleData.Visible = True
                             Case Else
@@ -258,7 +257,7 @@ Partial Public MustInherit Class CBuildClass
                         End If
 
                         Select Case nowMode
-                            Case 1
+                            Case wrenchMode.angle
                                 If rensato.dataOnlineHi(id) <> 0 And rensato.dataOnlineHi(id) <= rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput4).lblMeaData.BackColor = Me.dispOutputColorUpper
                                     DirectCast(obj(0), ucOutput4).lblAngleMeaData.BackColor = Me.dispOutputColorUpper
@@ -268,10 +267,10 @@ Partial Public MustInherit Class CBuildClass
                                     DirectCast(obj(0), ucOutput4).lblAngleMeaData.BackColor = Me.dispOutputColorNormal
                                     DirectCast(obj(0), ucOutput4).lblAngleRndData.BackColor = Me.dispOutputColorNormal
                                 End If
-                            Case 2
+                            Case wrenchMode.nidojime
                                 '角度型では弱点警報の場合は回転角度の色分けをOK帯色へ戻し、ロック感知角度の外側で弱点警報鳴動を行う
                                 DirectCast(obj(0), ucOutput4).lblAngleRndData.BackColor = Me.dispOutputColorNormal
-                            Case 3
+                            Case wrenchMode.nejiShime
                                 If rensato.dataOnlineRndHi(id) <> 0 And rensato.dataOnlineRndHi(id) < rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput4).lblAngleRndData.BackColor = Me.dispOutputColorUpper
                                 Else
@@ -301,7 +300,7 @@ Partial Public MustInherit Class CBuildClass
 
 
                         Select Case nowMode
-                            Case 1, 2, 3
+                            Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
                                 DirectCast(obj(0), ucOutput8).pnlMeaData.Visible = False
                                 DirectCast(obj(0), ucOutput8).pnlAngleData.Visible = True
                             Case Else
@@ -333,7 +332,7 @@ Partial Public MustInherit Class CBuildClass
                         End If
 
                         Select Case nowMode
-                            Case 1
+                            Case wrenchMode.angle
                                 If rensato.dataOnlineHi(id) <> 0 And rensato.dataOnlineHi(id) <= rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput8).lblMeaData.BackColor = Me.dispOutputColorUpper
                                     DirectCast(obj(0), ucOutput8).lblAngleMeaData.BackColor = Me.dispOutputColorUpper
@@ -344,10 +343,10 @@ Partial Public MustInherit Class CBuildClass
                                     DirectCast(obj(0), ucOutput8).lblAngleRndData.BackColor = Me.dispOutputColorNormal
                                 End If
 
-                            Case 2
+                            Case wrenchMode.nidojime
                                 '角度型では弱点警報の場合は回転角度の色分けをOK帯色へ戻し、ロック感知角度の外側で弱点警報鳴動を行う
                                 DirectCast(obj(0), ucOutput8).lblAngleRndData.BackColor = Me.dispOutputColorNormal
-                            Case 3
+                            Case wrenchMode.nejiShime
                                 If rensato.dataOnlineRndHi(id) <> 0 And rensato.dataOnlineRndHi(id) < rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput8).lblAngleRndData.BackColor = Me.dispOutputColorUpper
                                 Else
@@ -372,7 +371,7 @@ Partial Public MustInherit Class CBuildClass
 
 
                         Select Case nowMode
-                            Case 1, 2, 3
+                            Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
                                 DirectCast(obj(0), ucOutput16).pnlMeaData.Visible = False
                                 DirectCast(obj(0), ucOutput16).pnlAngleData.Visible = True
                             Case Else
@@ -404,7 +403,7 @@ Partial Public MustInherit Class CBuildClass
                         End If
 
                         Select Case nowMode
-                            Case 1
+                            Case wrenchMode.angle
                                 If rensato.dataOnlineHi(id) <> 0 And rensato.dataOnlineHi(id) <= rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput16).lblMeaData.BackColor = Me.dispOutputColorUpper
                                     DirectCast(obj(0), ucOutput16).lblAngleMeaData.BackColor = Me.dispOutputColorUpper
@@ -414,9 +413,9 @@ Partial Public MustInherit Class CBuildClass
                                     DirectCast(obj(0), ucOutput16).lblAngleMeaData.BackColor = Me.dispOutputColorNormal
                                     DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorNormal
                                 End If
-                            Case 2
+                            Case wrenchMode.nidojime
                                 DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorNormal
-                            Case 3
+                            Case wrenchMode.nejiShime
                                 If rensato.dataOnlineRndHi(id) <> 0 And rensato.dataOnlineRndHi(id) < rensato.meaOnlineRnd(id) Then
                                     DirectCast(obj(0), ucOutput16).lblAngleRndData.BackColor = Me.dispOutputColorUpper
                                 Else
@@ -433,7 +432,7 @@ Partial Public MustInherit Class CBuildClass
 
             .txtOutWrenchID.Text = id
             ' Id 0 leaves the ID box empty.
-            .cmbID.Text = IIf(CDbl(id.ToString()) = 0, "", id.ToString())
+            .cmbID.Text = IIf(id = 0, "", id.ToString())
             setTani(rensato.txtOnLineTani(id))
 
             Me.rensatoOnlineOut(id).txtType = rensato.txtOnlineType(id)
@@ -502,7 +501,7 @@ Partial Public MustInherit Class CBuildClass
 
             If fMain.xmlSetting.NumberOfWrench = "1" Then
                 ' Restarting here begins the ViewTime countdown from this reading.
-                Me.t.Start()
+                Me.tmrSingleOutput.Start()
             Else
                 tmrOutput(Me.GetDispIndexOfMultiWrench).Start()
             End If
@@ -512,10 +511,10 @@ Partial Public MustInherit Class CBuildClass
     End Sub
 
     ''' <summary>
-    ''' Resets the single-wrench display for rensato.comID to zero and stops t, so the reset happens
-    ''' once per reading until SetOnlineData1 starts the timer again.
+    ''' Resets the single-wrench display for rensato.comID to zero and stops tmrSingleOutput, so the
+    ''' reset happens once per reading until SetOnlineData1 starts the timer again.
     ''' </summary>
-    Private Sub t_Tick() Handles t.Tick
+    Private Sub tmrSingleOutput_Tick() Handles tmrSingleOutput.Tick
         Dim meaVal As String = ConvertMeaData(rensato.txtMeaData(rensato.comID))
 
         Dim strMeaDatas() As String = meaVal.Split(".")
@@ -555,7 +554,7 @@ Partial Public MustInherit Class CBuildClass
 
         Me.txtMea2(rensato.comID).BackColor = Color.White
         Me.txtRnd(rensato.comID).BackColor = Color.White
-        Me.t.Stop()
+        Me.tmrSingleOutput.Stop()
         Return
     End Sub
 

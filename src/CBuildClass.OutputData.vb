@@ -1,11 +1,6 @@
 Imports System.IO
 Imports System.Text
 
-Imports System.Data.OleDb
-Imports System.Runtime.InteropServices
-Imports System.Threading
-Imports AdrecClassLibrary
-
 Partial Public MustInherit Class CBuildClass
 
     Private Sub tmrOutput_Tick(ByVal myObject As Object, ByVal e As EventArgs)
@@ -13,7 +8,6 @@ Partial Public MustInherit Class CBuildClass
         Dim id As Integer
         Dim tmrNo As Integer
         tmrNo = CType(myObject, TimerEx).Index
-        id = 1
         id = tmrNo
         ' The decimal count comes from the reading at rensato.comID, not from the timer's own index.
         Dim initData As String = ConvertMeaData(rensato.txtMeaData(rensato.comID))
@@ -69,8 +63,8 @@ Partial Public MustInherit Class CBuildClass
     End Sub
 
     Public Sub stopTime()
-        t.Stop()
-        t = Nothing
+        tmrSingleOutput.Stop()
+        tmrSingleOutput = Nothing
         tmrOutput(GetDispIndexOfMultiWrench()).Stop()
         tmrOutput(GetDispIndexOfMultiWrench()) = Nothing
     End Sub
@@ -91,8 +85,8 @@ Partial Public MustInherit Class CBuildClass
     End Sub
 
     Public Sub OutPutDataInsert(ByVal id As Integer)
-        Dim MenCode As Integer
-        MenCode = ConfWrenchMode(id)
+        Dim mode As Integer
+        mode = ConfWrenchMode(id)
 
         Dim r As DataRow
         r = dtOutputData.NewRow
@@ -101,15 +95,10 @@ Partial Public MustInherit Class CBuildClass
             ' The log is reopened in append mode for every reading and written in Shift_JIS. An
             ' open failure is not caught here.
             Using objWriter As New StreamWriter(strOutCsvFileName, True, System.Text.Encoding.GetEncoding("Shift_Jis"))
-                Select Case MenCode
-                    Case 1, 2, 3
-                        Dim tsPt As TimeSpan
-
-                        Dim ptOld As Date
-                        ptOld = timeStartTime
+                Select Case mode
+                    Case WrenchMode.angle, WrenchMode.nidojime, WrenchMode.nejiShime
                         ' timeStartTime moves to now on every write, written on the 24-hour clock.
                         timeStartTime = DateTime.Now
-                        tsPt = timeStartTime - ptOld
 
                         objWriter.WriteLine(String.Format("{0},{1},{2}",
                                         timeStartTime.ToString("HH:mm:ss.ff"),
@@ -117,11 +106,7 @@ Partial Public MustInherit Class CBuildClass
                                          rensato.meaOnlineRnd(id)))
 
                     Case Else
-                        Dim tsPt As TimeSpan
-                        Dim ptOld As Date
-                        ptOld = timeStartTime
                         timeStartTime = DateTime.Now
-                        tsPt = timeStartTime - ptOld
 
                         objWriter.WriteLine(String.Format("{0},{1}",
                                                              timeStartTime.ToString("HH:mm:ss.ff"),
@@ -138,7 +123,7 @@ Partial Public MustInherit Class CBuildClass
 
         'Insert datatable lines
         Dim rs() As DataRow
-        Dim rediort As DataRow
+        Dim settingRow As DataRow
         Dim lineCount As Integer
         Try
             ' PtName must hold exactly 10 names. Here the online pattern number indexes the list
@@ -157,21 +142,21 @@ Partial Public MustInherit Class CBuildClass
                     If OutSettingsPt(id) = True Then OutSettingsPt(id) = False
                     rensatoOnlineOut(id).iAddress += 1
 
-                    rediort = dtSettingData.NewRow
-                    rediort.Item("clmAddress") = rensatoOnlineOut(id).iAddress
-                    rediort.Item("clmName") = strArray(rensato.intOnlinePt(id))
-                    rediort.Item("clmRnd") = rensato.dataOnlineRnd(id)
-                    rediort.Item("clmRndLow") = rensato.dataOnlineRndLow(id)
-                    rediort.Item("clmRndHi") = rensato.dataOnlineRndHi(id)
-                    rediort.Item("clmChangeValue") = rensato.dataOnlineRnd(id)
-                    rediort.Item("clmShimeLow1") = rensato.dataOnlineLow(id)
-                    rediort.Item("clmShimeHi1") = rensato.dataOnlineHi(id)
-                    rediort.Item("clmShimeCnt") = rensato.dataOnlineCnt(id)
-                    rediort.Item("clmPt") = strArray(rensato.intOnlinePt(id))
-                    rediort.Item("comid") = id
-                    rediort.Item("clmCnnectWrench") = fMain.txtConnectWrench.Text
+                    settingRow = dtSettingData.NewRow
+                    settingRow.Item("clmAddress") = rensatoOnlineOut(id).iAddress
+                    settingRow.Item("clmName") = strArray(rensato.intOnlinePt(id))
+                    settingRow.Item("clmRnd") = rensato.dataOnlineRnd(id)
+                    settingRow.Item("clmRndLow") = rensato.dataOnlineRndLow(id)
+                    settingRow.Item("clmRndHi") = rensato.dataOnlineRndHi(id)
+                    settingRow.Item("clmChangeValue") = rensato.dataOnlineRnd(id)
+                    settingRow.Item("clmShimeLow1") = rensato.dataOnlineLow(id)
+                    settingRow.Item("clmShimeHi1") = rensato.dataOnlineHi(id)
+                    settingRow.Item("clmShimeCnt") = rensato.dataOnlineCnt(id)
+                    settingRow.Item("clmPt") = strArray(rensato.intOnlinePt(id))
+                    settingRow.Item("comid") = id
+                    settingRow.Item("clmCnnectWrench") = fMain.txtConnectWrench.Text
 
-                    dtSettingData.Rows.Add(rediort)
+                    dtSettingData.Rows.Add(settingRow)
                 End If
 
                 .Rows(.Rows.Count - 1).Selected = True
@@ -185,7 +170,7 @@ Partial Public MustInherit Class CBuildClass
             End If
             '満了した場合+１を行う。
             If rensato.intOnlineCnt(id) > 0 And rensato.dataOnlineCnt(id) = rensato.intOnlineCnt(id) Then OutSettingsPt(id) = True
-            ChangeGridColumn(MenCode)
+            ChangeGridColumn(mode)
             r.Item("address") = rensatoOnlineOut(id).iAddress
             ' A pattern value of 255 means no pattern. The pattern columns stay DBNull, and the
             ' CSV writes them as blanks.
@@ -227,7 +212,7 @@ Partial Public MustInherit Class CBuildClass
                     End If
                 End If
             End With
-            SetFormat(MenCode)
+            SetFormat(mode)
             intOutputMode = 0
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -241,14 +226,14 @@ Partial Public MustInherit Class CBuildClass
     ''' reading without touching the settings rows.
     ''' </summary>
     Public Sub OutPutDataInsertOfAll(ByVal id As Integer, ByVal cmd As Integer)
-        Dim MenCode As Integer
+        Dim mode As Integer
 
         ' With blnAllOutput set, mode 1000 is passed to ChangeGridColumn and SetFormat instead of
         ' the tool's own mode.
         If blnAllOutput = True Then
-            MenCode = 1000
+            mode = WrenchMode.outputAll
         Else
-            MenCode = ConfWrenchMode()
+            mode = ConfWrenchMode()
         End If
 
         Dim r As DataRow
@@ -316,7 +301,7 @@ Partial Public MustInherit Class CBuildClass
                 End If
             End If
 
-            ChangeGridColumn(MenCode)
+            ChangeGridColumn(mode)
             r = dtWorkOutput.NewRow
 
 
@@ -351,7 +336,7 @@ Partial Public MustInherit Class CBuildClass
                     End If
                 End If
             End With
-            SetFormat(MenCode)
+            SetFormat(mode)
             intOutputMode = 0
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -421,12 +406,11 @@ Partial Public MustInherit Class CBuildClass
         Dim rsInputLine As DataRow
         Dim rsOutputLine As DataRow
         Dim stCsvLine As New StringBuilder
-        Dim wrenchType As Integer
+        Dim mode As Integer
         Dim rsSortOutputLine() As DataRow
         Dim rsSortInputLine() As DataRow
 
-        wrenchType = 0
-        wrenchType = ConfWrenchMode(inComid)
+        mode = ConfWrenchMode(inComid)
 
 
         inSw.WriteLine(NulltoBlank(rensatoOnlineOut(inComid).txtType)) '装置種別
@@ -438,7 +422,7 @@ Partial Public MustInherit Class CBuildClass
         inSw.WriteLine(NulltoBlank(rensatoOnlineOut(inComid).txtModel) & "-" & NulltoBlank(rensatoOnlineOut(inComid).txtModelSub)) '製造番号
         ' The header records the save time, not the reading time.
         inSw.WriteLine(Now())
-        inSw.WriteLine(wrenchType)
+        inSw.WriteLine(mode)
 
         rsSortInputLine = dtSettingData.Select(String.Format("comid = {0}", inComid))
 
@@ -451,14 +435,14 @@ Partial Public MustInherit Class CBuildClass
 
                 ' Only modes 1 to 3 add a settings value, one column each, so the column count
                 ' depends on the mode written in the last header line.
-                Select Case wrenchType
-                    Case 1
+                Select Case mode
+                    Case WrenchMode.angle
                         stCsvLine.Append(",")
                         stCsvLine.Append(rsInputLine.Item("clmRnd"))
-                    Case 2
+                    Case WrenchMode.nidojime
                         stCsvLine.Append(",")
                         stCsvLine.Append(rsInputLine.Item("clmRndLow"))
-                    Case 3
+                    Case WrenchMode.nejiShime
                         stCsvLine.Append(",")
                         stCsvLine.Append(rsInputLine.Item("clmRndHi"))
                 End Select
@@ -489,8 +473,8 @@ Partial Public MustInherit Class CBuildClass
             stCsvLine.Append(",")
             stCsvLine.Append(rsOutputline.Item("meadata"))
 
-            Select Case wrenchType
-                Case 1, 2, 3
+            Select Case mode
+                Case WrenchMode.angle, WrenchMode.nidojime, WrenchMode.nejiShime
                     stCsvLine.Append(",")
                     stCsvLine.Append(rsOutputline.Item("rnddata"))
             End Select

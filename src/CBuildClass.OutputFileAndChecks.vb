@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Text
-Imports AdrecClassLibrary
 
 Partial Public MustInherit Class CBuildClass
 
@@ -97,8 +96,8 @@ Partial Public MustInherit Class CBuildClass
                     If IsDBNull(r.Item("shimetime")) Then
                         sb.Append("")
                     Else
-                        Dim strDate As DateTime = DateTime.Parse(r.Item("shimetime"))
-                        sb.Append(strDate)
+                        Dim dtShimeTime As DateTime = DateTime.Parse(r.Item("shimetime"))
+                        sb.Append(dtShimeTime)
                     End If
 
                     sb.Append(",")
@@ -132,7 +131,7 @@ Partial Public MustInherit Class CBuildClass
 
     Public Sub ReadCsvData(ByVal strFilename As String)
 
-        Dim intsheiki As Integer = 0
+        Dim intWrenchMode As Integer = 0
         Using sr As New StreamReader(strFilename, System.Text.Encoding.GetEncoding("shift_jis"))
             Try
                 With fMain
@@ -157,7 +156,7 @@ Partial Public MustInherit Class CBuildClass
                     '--------------------------------------------------
                     'メンテナンス情報取得
                     '--------------------------------------------------
-                    intsheiki = CInt(sr.ReadLine)
+                    intWrenchMode = CInt(sr.ReadLine)
 
                     dtSettingDataView.RowFilter = Nothing
 
@@ -174,16 +173,15 @@ Partial Public MustInherit Class CBuildClass
 
                         dr = dtSettingData.NewRow
 
-                        Dim cntRow As Integer = .dgvOutSettings.Rows.Count
                         ' This is overwritten for each settings row, so it ends up holding the
                         ' last address in the file.
                         rensatoOnlineOut(rensato.comID).iAddress = s(0)
 
                         dr("clmAddress") = (s(0))
                         dr("clmName") = (s(1))
-                        Select Case intsheiki
+                        Select Case intWrenchMode
                             Case 1, 2, 3
-                                Select Case intsheiki
+                                Select Case intWrenchMode
                                     Case 1
                                         dr("clmRnd") = (s(2))
                                     Case 2
@@ -223,8 +221,6 @@ Partial Public MustInherit Class CBuildClass
                     While Not sr.EndOfStream
                         drw = dt.NewRow
 
-                        Dim iPtno As Integer = 0
-
                         strshime = Split(sr.ReadLine, ",")
 
                         If Not (IsNothing(strshime)) Then
@@ -232,7 +228,7 @@ Partial Public MustInherit Class CBuildClass
                             drw("ptno") = strshime(1)
                             drw("meadata") = strshime(2)
                             drw("comid") = 0
-                            Select Case intsheiki
+                            Select Case intWrenchMode
                                 Case 1, 2, 3
                                     drw("rnddata") = strshime(3)
                                     drw("shimetime") = strshime(4)
@@ -274,11 +270,11 @@ Partial Public MustInherit Class CBuildClass
                 End With
 
 
-                SetFormat(intsheiki)
+                SetFormat(intWrenchMode)
 
                 ' Remembers the mode of the loaded file for later saving and display.
                 intOutputMode = 1
-                intBeforeWrenchMode = intsheiki
+                intBeforeWrenchMode = intWrenchMode
 
             Catch ex As Exception
                 ' A malformed line stops the load with a message. Rows added before that point
@@ -321,12 +317,12 @@ Partial Public MustInherit Class CBuildClass
     ''' magnitude must be at least 10% of the rated torque. For a rating of 50 the minimum is 5, so
     ''' 4.9 fails.
     ''' </summary>
-    Private Function Check10(ByVal inValue As String, ByVal inLabel As String, ByVal inType As Double, ByRef outSS As String) As Boolean
+    Private Function Check10(ByVal inValue As String, ByVal inLabel As String, ByVal inRatedTorque As Double, ByRef outSS As String) As Boolean
         If inValue = "" Or Not IsNumeric(inValue) Then
             Return True
         End If
         Dim d As Double = CDbl(inValue)
-        If Math.Abs(inType * 10 / 100) > Math.Abs(d) Then
+        If Math.Abs(inRatedTorque * 10 / 100) > Math.Abs(d) Then
             outSS &= String.Format(My.Resources.ValOverRange, inLabel) & vbCrLf
             Return False
         End If
@@ -337,12 +333,12 @@ Partial Public MustInherit Class CBuildClass
     ''' Passes blank or non-numeric input. Otherwise the magnitude must not exceed the rated torque.
     ''' For a rating of 50, 50.1 fails and -50 passes.
     ''' </summary>
-    Private Function Check100(ByVal inValue As String, ByVal inLabel As String, ByVal inType As Double, ByRef outSS As String) As Boolean
+    Private Function Check100(ByVal inValue As String, ByVal inLabel As String, ByVal inRatedTorque As Double, ByRef outSS As String) As Boolean
         If inValue = "" Or Not IsNumeric(inValue) Then
             Return True
         End If
         Dim d As Double = CDbl(inValue)
-        If Math.Abs(inType) < Math.Abs(d) Then
+        If Math.Abs(inRatedTorque) < Math.Abs(d) Then
             outSS &= String.Format(My.Resources.ValOverRange, inLabel) & vbCrLf
             Return False
         End If
@@ -384,7 +380,7 @@ Partial Public MustInherit Class CBuildClass
     ''' </summary>
     Public Function strSettingValidation(ByVal f As frmSetting) As String
         Dim sTypeSplit() As String
-        Dim sTypeO As Double
+        Dim ratedTorque As Double
         Dim d As Double
         Dim sSS As String = ""
         Dim sFocus As String = ""
@@ -394,7 +390,7 @@ Partial Public MustInherit Class CBuildClass
         ' and "k" is removed. For example, "X-50k" gives 50. A type with no hyphen throws here.
         sTypeSplit = Split(fMain.txtSetWrenchType.Text.Replace("i", "").Replace("k", ""), "-")
         d = 0
-        sTypeO = Double.Parse(sTypeSplit(1))
+        ratedTorque = Double.Parse(sTypeSplit(1))
         ' Blank fields are written back to the form as 0 before any check. Later CDbl calls and
         ' the range checks therefore always see a number in these fields.
         If f.txt1.Text = "" Then
@@ -440,12 +436,12 @@ Partial Public MustInherit Class CBuildClass
         End If
         Select Case f.strTabPageSelectedName
             Case "tabPRensato"
-                If Not Check10(f.txt1.Text, f.lbl1.Text, CDbl(sTypeO), sSS) Then
+                If Not Check10(f.txt1.Text, f.lbl1.Text, ratedTorque, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt1"
                     End If
                 End If
-                If Not Check100(f.txt2.Text, f.lbl2.Text, CDbl(sTypeO), sSS) Then
+                If Not Check100(f.txt2.Text, f.lbl2.Text, ratedTorque, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt2"
                     End If
@@ -465,9 +461,9 @@ Partial Public MustInherit Class CBuildClass
                 ' SnugTorque is a percentage of the rated torque. For example, 30 with a rating of
                 ' 50 means txt6 must be at least 15 in magnitude, and Check100 below caps it at
                 ' 50.
-                Dim batch As Double = Double.Parse(fMain.xmlSetting.SnugTorque) / 100
+                Dim snugRatio As Double = Double.Parse(fMain.xmlSetting.SnugTorque) / 100
 
-                If Math.Abs(CDbl(sTypeO) * batch) > Math.Abs(rangeValue) Then
+                If Math.Abs(ratedTorque * snugRatio) > Math.Abs(rangeValue) Then
 
                     sSS &= String.Format(My.Resources.ValOverRange, f.lbl6.Text) & vbCrLf
                     If sFocus = "" Then
@@ -476,7 +472,7 @@ Partial Public MustInherit Class CBuildClass
                 End If
 
 
-                If Not Check100(f.txt6.Text, f.lbl6.Text, CDbl(sTypeO), sSS) Then
+                If Not Check100(f.txt6.Text, f.lbl6.Text, ratedTorque, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt6"
                     End If
@@ -499,12 +495,12 @@ Partial Public MustInherit Class CBuildClass
                         sFocus = ",txt6"
                     End If
                 End If
-                If Not Check10(f.txt1.Text, f.lbl1.Text, CDbl(sTypeO), sSS) Then
+                If Not Check10(f.txt1.Text, f.lbl1.Text, ratedTorque, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt1"
                     End If
                 End If
-                If Not Check100(f.txt2.Text, f.lbl2.Text, CDbl(sTypeO), sSS) Then
+                If Not Check100(f.txt2.Text, f.lbl2.Text, ratedTorque, sSS) Then
                     If sFocus = "" Then
                         sFocus = ",txt2"
                     End If

@@ -1,10 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Data.OleDb
-Imports AdrecClassLibrary
-Imports System.Net.Sockets
-
 Partial Public MustInherit Class CBuildClass
 
     ''' <summary>
@@ -19,32 +15,31 @@ Partial Public MustInherit Class CBuildClass
 
                 '2013/10/29
                 '本番モードで表示する
-                Dim startWrenchNum As Integer = ConfWrenchMode()
-                ' The brackets are needed because Set is a keyword.
-                Dim [set] As String = String.Empty
+                Dim nowMode As Integer = ConfWrenchMode()
+                Dim strConnectWrench As String = String.Empty
 
                 ' An empty type leaves the connect text empty. Otherwise the first three
                 ' characters are used, so a non-empty type must be at least three long.
                 If rensato.txtType.Length > 0 Then
                     ' Modes not listed here, such as pattern setting, leave the connect text
                     ' empty.
-                    Select Case startWrenchNum
+                    Select Case nowMode
                         Case WrenchModeNo.WrenchModeNmSeihan
-                            [set] = String.Format("{0}", rensato.txtType.Substring(0, 3))
+                            strConnectWrench = String.Format("{0}", rensato.txtType.Substring(0, 3))
 
                         Case WrenchModeNo.WrenchModeNmAngle
-                            [set] = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmAngle)
+                            strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmAngle)
 
                             '   2018/12/19
                         Case WrenchModeNo.WrenchModeNmPokayoke
-                            [set] = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmPokayoke)
+                            strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmPokayoke)
 
                         Case WrenchModeNo.WrenchModeNmNejikensa
-                            [set] = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmNejikensa)
+                            strConnectWrench = String.Format("{0} {1}", rensato.txtType.Substring(0, 3), My.Resources.WrenchModeNmNejikensa)
                     End Select
                 End If
                 '2013/10/29
-                .txtConnectWrench.Text = [set]
+                .txtConnectWrench.Text = strConnectWrench
 
                 '・機種
                 .txtSetWrenchType.Text = rensato.txtType
@@ -142,7 +137,7 @@ Partial Public MustInherit Class CBuildClass
                 ' Lock, Reset and Sleep unless startWrenchMode is 999, which matches the forced
                 ' values written back in SetSettingsDataToRensato.
                 If CDbl(.rensato.txtModel.Substring(0, 1)) = WrenchModeCd.Angle Then  'Add 2015/12/12 Pattern設定の値を保存しないよう修正
-                    If Not .startWrenchMode.Equals(999) Then
+                    If Not .startWrenchMode.Equals(wrenchMode.master) Then
                         .gLock.Visible = False
                         .lblLock.Visible = False
                         .gReset.Visible = False
@@ -207,7 +202,7 @@ Partial Public MustInherit Class CBuildClass
                 SetAlermCombo(0, 0, .cmbYokoku4, .cmbYokokuPattrn4)
                 SetAlermCombo(0, 0, .cmbYokoku5, .cmbYokokuPattrn5)
 
-                Select Case startWrenchNum
+                Select Case nowMode
 
                     'パターンモード
                     Case WrenchModeNo.WrenchModePatternSetting
@@ -407,7 +402,7 @@ Partial Public MustInherit Class CBuildClass
                 rensato.txtAria = .txtSetShimetsukeHani.Text
 
                 '2015/12/12 Patternモード以外の場合は強制設定
-                If .startWrenchMode.Equals(999) = False AndAlso CDbl(.rensato.txtModel.Substring(0, 1)) = WrenchModeCd.Angle Then  'Add 2015/12/12 Pattern設定の値を保存しないよう修正)
+                If .startWrenchMode.Equals(wrenchMode.master) = False AndAlso CDbl(.rensato.txtModel.Substring(0, 1)) = WrenchModeCd.Angle Then  'Add 2015/12/12 Pattern設定の値を保存しないよう修正)
 
                     rensato.optLock = True
                     rensato.optCont = True
@@ -566,7 +561,7 @@ Partial Public MustInherit Class CBuildClass
                 End Select
 
                 'トルク値
-                For Index6 As Integer = 0 To .dgvSetSettings.Rows.Count - 1
+                For i As Integer = 0 To .dgvSetSettings.Rows.Count - 1
                     ' A non-numeric cell throws here, and that row's remaining fields are skipped.
                     ' Fields already written for the row stay updated, and the loop continues.
                     Try
@@ -580,75 +575,75 @@ Partial Public MustInherit Class CBuildClass
                                 '締付けモード用
                             Case "tabPRensato"
                                 ' CApc2 keeps its displacement (snug) in dataRnd.
-                                rensato.dataRnd(Index6) = IIf(fMain.strBuildClass = "CApc2", CSng(.dgvSetSettings.Rows(Index6).Cells("snug").Value), 0)
-                                rensato.dataRndLow(Index6) = 0
-                                rensato.dataRndHi(Index6) = 0
+                                rensato.dataRnd(i) = IIf(fMain.strBuildClass = "CApc2", CSng(.dgvSetSettings.Rows(i).Cells("snug").Value), 0)
+                                rensato.dataRndLow(i) = 0
+                                rensato.dataRndHi(i) = 0
 
-                                rensato.dataLow(Index6) =
-                                                CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukelow").Value)
-                                rensato.dataHi(Index6) =
-                                               CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukehi").Value)
+                                rensato.dataLow(i) =
+                                                CSng(.dgvSetSettings.Rows(i).Cells("shimetukelow").Value)
+                                rensato.dataHi(i) =
+                                               CSng(.dgvSetSettings.Rows(i).Cells("shimetukehi").Value)
 
-                                .dgvSetSettings.Rows(Index6).Cells("snug").Value = rensato.dataRnd(Index6)
-                                .dgvSetSettings.Rows(Index6).Cells("rndlow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("rndhi").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglelow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglehi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("snug").Value = rensato.dataRnd(i)
+                                .dgvSetSettings.Rows(i).Cells("rndlow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("rndhi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglelow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglehi").Value = 0
                                 '角度モード用
                             Case "tabPAngle"
-                                rensato.dataRnd(Index6) =
-                                                CSng(.dgvSetSettings.Rows(Index6).Cells("snug").Value)
-                                rensato.dataRndLow(Index6) = 0
-                                rensato.dataRndHi(Index6) = 0
+                                rensato.dataRnd(i) =
+                                                CSng(.dgvSetSettings.Rows(i).Cells("snug").Value)
+                                rensato.dataRndLow(i) = 0
+                                rensato.dataRndHi(i) = 0
 
-                                rensato.dataLow(Index6) =
-                                                CSng(.dgvSetSettings.Rows(Index6).Cells("anglelow").Value)
-                                rensato.dataHi(Index6) =
-                                               CSng(.dgvSetSettings.Rows(Index6).Cells("anglehi").Value)
+                                rensato.dataLow(i) =
+                                                CSng(.dgvSetSettings.Rows(i).Cells("anglelow").Value)
+                                rensato.dataHi(i) =
+                                               CSng(.dgvSetSettings.Rows(i).Cells("anglehi").Value)
 
-                                .dgvSetSettings.Rows(Index6).Cells("rndlow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("rndhi").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("shimetukelow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("shimetukehi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("rndlow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("rndhi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("shimetukelow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("shimetukehi").Value = 0
 
                             Case "tabPNidojime"
-                                rensato.dataRnd(Index6) = 0
-                                rensato.dataRndLow(Index6) =
-                                                   CSng(.dgvSetSettings.Rows(Index6).Cells("rndlow").Value)
-                                rensato.dataRndHi(Index6) = 0
+                                rensato.dataRnd(i) = 0
+                                rensato.dataRndLow(i) =
+                                                   CSng(.dgvSetSettings.Rows(i).Cells("rndlow").Value)
+                                rensato.dataRndHi(i) = 0
 
-                                rensato.dataLow(Index6) =
-                                                CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukelow").Value)
-                                rensato.dataHi(Index6) =
-                                               CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukehi").Value)
+                                rensato.dataLow(i) =
+                                                CSng(.dgvSetSettings.Rows(i).Cells("shimetukelow").Value)
+                                rensato.dataHi(i) =
+                                               CSng(.dgvSetSettings.Rows(i).Cells("shimetukehi").Value)
 
-                                .dgvSetSettings.Rows(Index6).Cells("snug").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("rndhi").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglelow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglehi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("snug").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("rndhi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglelow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglehi").Value = 0
 
                             Case "tabPNejiKensa"
-                                rensato.dataRnd(Index6) = 0
-                                rensato.dataRndLow(Index6) = 0
-                                rensato.dataRndHi(Index6) =
-                                                  CSng(.dgvSetSettings.Rows(Index6).Cells("rndhi").Value)
+                                rensato.dataRnd(i) = 0
+                                rensato.dataRndLow(i) = 0
+                                rensato.dataRndHi(i) =
+                                                  CSng(.dgvSetSettings.Rows(i).Cells("rndhi").Value)
 
-                                rensato.dataLow(Index6) =
-                                                CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukelow").Value)
-                                rensato.dataHi(Index6) =
-                                               CSng(.dgvSetSettings.Rows(Index6).Cells("shimetukehi").Value)
+                                rensato.dataLow(i) =
+                                                CSng(.dgvSetSettings.Rows(i).Cells("shimetukelow").Value)
+                                rensato.dataHi(i) =
+                                               CSng(.dgvSetSettings.Rows(i).Cells("shimetukehi").Value)
 
-                                .dgvSetSettings.Rows(Index6).Cells("snug").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("rndlow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglelow").Value = 0
-                                .dgvSetSettings.Rows(Index6).Cells("anglehi").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("snug").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("rndlow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglelow").Value = 0
+                                .dgvSetSettings.Rows(i).Cells("anglehi").Value = 0
                         End Select
 
-                        rensato.dataCnt(Index6) =
-                                        CInt(.dgvSetSettings.Rows(Index6).Cells("shimetukekanri").Value)
-                        rensato.dataPt(Index6) = CInt(.dgvSetSettings.Rows(Index6).Cells("sendpt").Value)
-                        rensato.dataMemo(Index6) =
-                                         CInt(IIf(.dgvSetSettings.Rows(Index6).Cells("memomode").Value =
+                        rensato.dataCnt(i) =
+                                        CInt(.dgvSetSettings.Rows(i).Cells("shimetukekanri").Value)
+                        rensato.dataPt(i) = CInt(.dgvSetSettings.Rows(i).Cells("sendpt").Value)
+                        rensato.dataMemo(i) =
+                                         CInt(IIf(.dgvSetSettings.Rows(i).Cells("memomode").Value =
                                                   My.Resources.Valid, 1, 0))
 
                     Catch ex As Exception

@@ -1,12 +1,5 @@
 Option Explicit On
 Option Strict Off
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.Security.Permissions
-Imports System.Text
-Imports System.Xml.Serialization
-Imports RENSATO.NET.frmMain
-Imports System.Data.OleDb
 
 Partial Public MustInherit Class CBuildClass
 #Region "プロパティ"
@@ -143,7 +136,7 @@ Partial Public MustInherit Class CBuildClass
                     ' The row count is maxline + 1. That is ten rows normally, and one row for a
                     ' model whose first character is 4 when optPattern is off. An empty txtModel
                     ' makes Substring throw, which ends the save in the outer handler.
-                    If (.rensato.txtModel.Substring(0, 1) = 4) Then
+                    If (.rensato.txtModel.Substring(0, 1) = WrenchModeCd.Angle) Then
                         If (.rensato.optPattern = True) Then
                             maxline = 9 'pattN
                         Else
@@ -218,8 +211,8 @@ Partial Public MustInherit Class CBuildClass
             Using sr As New System.IO.StreamReader(strFilename,
                              System.Text.Encoding.GetEncoding("shift_jis"))
                 Dim linecnt As Integer
-                Dim playcolumns As String
-                Dim playline As String
+                Dim alarmLine As String
+                Dim lineText As String
                 Dim cnt As Integer
 
                 With fMain
@@ -280,29 +273,29 @@ Partial Public MustInherit Class CBuildClass
                     ' The date option is always set to off after loading, whatever was saved.
                     .r_gNichiji_off.Checked = True
                     'スリーブ
-                    playline = sr.ReadLine
+                    lineText = sr.ReadLine
                     ' The writer stores off as "0". Both "1" and "0" end up as "OFF" here, because
                     ' the first test feeds the second. The values 5, 10, 30 and 60 pass through
                     ' unchanged and select r_gSleep_ with that value.
-                    If (playline = 1) Then playline = "0"
-                    If (playline = 0) Then playline = "OFF"
+                    If (lineText = 1) Then lineText = "0"
+                    If (lineText = 0) Then lineText = "OFF"
                     ' If a value has no matching button, TryCast returns Nothing and .Checked
                     ' throws. The outer handler then ends the whole load, and every later field
                     ' keeps its old value.
-                    TryCast(.gSleep.Controls("r_gSleep_" & playline), RadioButton).Checked = True
+                    TryCast(.gSleep.Controls("r_gSleep_" & lineText), RadioButton).Checked = True
                     'オートオフ
-                    playline = sr.ReadLine
-                    TryCast(.gAutoOff.Controls("r_gAutoOff_" & playline), RadioButton).Checked = True
+                    lineText = sr.ReadLine
+                    TryCast(.gAutoOff.Controls("r_gAutoOff_" & lineText), RadioButton).Checked = True
                     ''間歇タイマ・予告
-                    playcolumns = sr.ReadLine
+                    alarmLine = sr.ReadLine
                     ' A tabPAngle save writes the trackbar value on this line and "0%" on the next
                     ' four lines, while other modes write a percentage here, so a "%" tells which
                     ' kind this is. A line that is neither kind throws in CInt.
-                    If (playcolumns.IndexOf("%") >= 0) Then
+                    If (alarmLine.IndexOf("%") >= 0) Then
                         .tkbIntervalTimer.Value = 2  '無段階の割合
-                        .cmbYokoku1.SelectedItem = playcolumns
+                        .cmbYokoku1.SelectedItem = alarmLine
                     Else
-                        .tkbIntervalTimer.Value = CInt(playcolumns)
+                        .tkbIntervalTimer.Value = CInt(alarmLine)
                         .cmbYokoku1.SelectedItem = "0%"
                     End If
 

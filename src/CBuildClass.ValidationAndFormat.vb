@@ -1,7 +1,3 @@
-Imports System.Convert
-Imports System.Data.SqlClient
-Imports RENSATO.NET.RENSATOCommon
-
 Partial Public MustInherit Class CBuildClass
 
 
@@ -448,16 +444,16 @@ Partial Public MustInherit Class CBuildClass
             ' The CApc build forces kN on every unit box and ignores inTani; other builds set only
             ' txtTani and txtAngleTani and leave the txtWTani boxes as they are.
             If fMain.strBuildClass = "CApc" Then
-                .txtTani.Text = CStr("kN")
-                .txtAngleTani.Text = CStr("kN")
-                .txtWTani1.Text = CStr("kN")
-                .txtWTani2.Text = CStr("kN")
-                .txtWTani3.Text = CStr("kN")
-                .txtWTani4.Text = CStr("kN")
-                .txtWTani21.Text = CStr("kN")
-                .txtWTani22.Text = CStr("kN")
-                .txtWTani23.Text = CStr("kN")
-                .txtWTani24.Text = CStr("kN")
+                .txtTani.Text = "kN"
+                .txtAngleTani.Text = "kN"
+                .txtWTani1.Text = "kN"
+                .txtWTani2.Text = "kN"
+                .txtWTani3.Text = "kN"
+                .txtWTani4.Text = "kN"
+                .txtWTani21.Text = "kN"
+                .txtWTani22.Text = "kN"
+                .txtWTani23.Text = "kN"
+                .txtWTani24.Text = "kN"
             Else
                 .txtTani.Text = inTani
                 .txtAngleTani.Text = inTani
@@ -474,7 +470,7 @@ Partial Public MustInherit Class CBuildClass
     Private Function ConvReadLine(ByRef inReadLine As String) As String
         ' In Visual Basic a string equal to Nothing also matches an empty string, so both null and
         ' empty input return "0".
-        If CStr(inReadLine) = Nothing Then
+        If inReadLine = Nothing Then
             Return "0"
         End If
         Return inReadLine

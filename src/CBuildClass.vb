@@ -4,8 +4,6 @@ Imports AdrecClassLibrary
 Imports System.IO
 Imports System.Text
 Imports System.Drawing
-Imports System.Runtime.InteropServices
-Imports System.Xml.Serialization
 
 ''' <summary>
 ''' CBuildClass
@@ -73,7 +71,7 @@ Partial Public MustInherit Class CBuildClass
     Public rensato As clsAdrec
 
     'タイマーインスタンス
-    Private WithEvents t As New Timer
+    Private WithEvents tmrSingleOutput As New Timer
     '出力グリッドタイマー(グリッド公開するので全部つくる)
     Dim tmrOutput(16) As Timer
     '計測データ
@@ -252,7 +250,7 @@ Partial Public MustInherit Class CBuildClass
         fMain.xmlSetting.AutoSaveMinute2 = ""
         fMain.xmlSetting.AutoSaveHour3 = ""
         fMain.xmlSetting.AutoSaveMinute3 = ""
-        fMain.xmlSetting.StartWrenchMode = CStr(0)
+        fMain.xmlSetting.StartWrenchMode = "0"
         fMain.xmlSetting.BackupTime = "5"
         fMain.xmlSetting.FreeWordUmu = "False"
         fMain.xmlSetting.FreeWord = My.Resources.Remark
