@@ -298,7 +298,7 @@ Public Class CApc
 
                 ' For these modes rnddata is shown as peak angle, which overrides the hiding done
                 ' in ChangeKoumokuName if this runs later.
-                Case 1, 2, 3, 1000       '測長式O型、L型、I型、KSHTE
+                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime, wrenchMode.outputAll       '測長式O型、L型、I型、KSHTE
 
                     .Columns("rnddata").HeaderText = "ピーク角度"
                     .Columns("rnddata").Visible = True
@@ -402,7 +402,6 @@ Public Class CApc
 
         Dim i As Integer = 0
         Dim meiRow As Integer = 0
-        Dim ptCount As Integer = 0
         ' With zero settings rows nothing is written, but column widths are still set and an empty
         ' Excel window still opens.
         Dim rowCount As Integer = fMain.dgvOutSettings.Rows.Count
@@ -422,8 +421,6 @@ Public Class CApc
             xlsOutSheet = oBook.WorkSheets(1)
 
             If rowCount > 0 Then
-
-                ptCount = 0
 
                 With xlsOutSheet
 
@@ -519,8 +516,7 @@ Public Class CApc
                     meiRow = 16
 
                     'エクセル用データをテーブルへ取込
-                    Dim dataView As DataView = TryCast(fMain.dgvOutMeaData.DataSource, DataView)
-                    Dim dtOutmea As DataTable = dataView.Table
+                    Dim dtOutmea As DataTable = TryCast(fMain.dgvOutMeaData.DataSource, DataView).Table
 
                     For i = 0 To dtOutmea.Rows.Count - 1
 

@@ -1,5 +1,3 @@
-Imports RENSATO.NET.AdrecClassLibrary
-
 ''' <summary>
 ''' Adapts the shared screens and the Excel export to the anchor pull-out tester.
 ''' </summary>
@@ -234,19 +232,18 @@ Public Class CApc2
     Public Overrides Sub WriteExcelFormat()
 
         Dim xlApp As Object = Nothing
-        Dim xlBookSheet1 As Object
-        Dim s, r As Integer
-        Dim e, f As Integer
+        Dim xlBook As Object
+        Dim s, rowCount As Integer
+        Dim meiRow As Integer
         Dim table As DataTable
-        Dim tmpAry(,) As String
-        Dim tmpList As ArrayList
+        Dim setStr(,) As String
+        Dim ptList As ArrayList
         Dim dv As DataView
 
         s = 0
-        e = 0
-        f = 0
+        meiRow = 0
 
-        r = fMain.dgvOutSettings.Rows.Count
+        rowCount = fMain.dgvOutSettings.Rows.Count
 
         Try
             fMain.Cursor = Cursors.WaitCursor
@@ -259,14 +256,13 @@ Public Class CApc2
             ' If Excel cannot be started, the exception is shown by the Catch block, and
             ' Finally still restores the cursor and progress bar.
             xlApp = CreateObject("Excel.Application")
-            xlBookSheet1 = xlApp.WorkBooks.Add
+            xlBook = xlApp.WorkBooks.Add
 
-            With xlBookSheet1.WorkSheets(1)
+            With xlBook.WorkSheets(1)
 
                 ' With no settings rows only the column widths are set, and an empty sheet is
                 ' shown.
-                If r > 0 Then
-                    f = 0
+                If rowCount > 0 Then
 
                     '設定値
                     .Name = fMain.t2.Text            '3段ラベル1
@@ -302,18 +298,18 @@ Public Class CApc2
                     ' Holds one row per settings grid row: index 0 is the load setting, 1 the
                     ' maximum load and 2 the worker. It must keep the grid's row order,
                     ' because measurements look it up by address.
-                    ReDim tmpAry(r - 1, 2)
-                    tmpList = New ArrayList
+                    ReDim setStr(rowCount - 1, 2)
+                    ptList = New ArrayList
                     Dim count As Integer = 0
 
-                    For s = 0 To r - 1
-                        tmpAry(s, 0) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeLow1").Value
-                        tmpAry(s, 1) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeHi1").Value
-                        tmpAry(s, 2) = fMain.dgvOutSettings.Rows(s).Cells("clmWorker").Value.ToString
+                    For s = 0 To rowCount - 1
+                        setStr(s, 0) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeLow1").Value
+                        setStr(s, 1) = fMain.dgvOutSettings.Rows(s).Cells("clmShimeHi1").Value
+                        setStr(s, 2) = fMain.dgvOutSettings.Rows(s).Cells("clmWorker").Value.ToString
                         ' A pattern number already seen is not written again, so the sheet
                         ' gets one column per distinct pattern, starting at B in first-seen
-                        ' order. tmpAry still receives every row.
-                        If tmpList.Contains(fMain.dgvOutSettings.Rows(s).Cells("clmPt").Value) = False Then
+                        ' order. setStr still receives every row.
+                        If ptList.Contains(fMain.dgvOutSettings.Rows(s).Cells("clmPt").Value) = False Then
                             .Cells(10, 2 + count).Value = fMain.dgvOutSettings.Rows(s).Cells("clmPt").Value
                             .Cells(11, 2 + count).Value = fMain.dgvOutSettings.Rows(s).Cells("clmName").Value
                             .Cells(12, 2 + count).Value = fMain.dgvOutSettings.Rows(s).Cells("clmChangeValue").Value
@@ -323,7 +319,7 @@ Public Class CApc2
                         End If
                         ' Added after the check so only later rows with the same pattern are
                         ' skipped.
-                        tmpList.Add(fMain.dgvOutSettings.Rows(s).Cells("clmPt").Value)
+                        ptList.Add(fMain.dgvOutSettings.Rows(s).Cells("clmPt").Value)
                     Next
                     ' The bordered block is fixed at columns B to K, so it covers at most ten
                     ' distinct patterns. Any more are written past K without borders.
@@ -345,7 +341,7 @@ Public Class CApc2
 
                     .Range("A16:K16").Interior.ColorIndex = 6
 
-                    e = 17
+                    meiRow = 17
                     ' The grid must be bound to a DataView. Any other source gives Nothing
                     ' here, and the next line throws into the Catch block.
                     dv = TryCast(fMain.dgvOutMeaData.DataSource, DataView)
@@ -354,38 +350,38 @@ Public Class CApc2
                     table = dv.Table
 
                     For s = 0 To table.Rows.Count - 1
-                        .Cells(e + s, 1).Value = table.Rows(s).Item("totalshimecnt")
-                        .Cells(e + s, 2).Value = table.Rows(s).Item("ptno")
-                        Me.SetMerge(.range(.Cells(e + s, 2), .Cells(e + s, 3)))
+                        .Cells(meiRow + s, 1).Value = table.Rows(s).Item("totalshimecnt")
+                        .Cells(meiRow + s, 2).Value = table.Rows(s).Item("ptno")
+                        Me.SetMerge(.range(.Cells(meiRow + s, 2), .Cells(meiRow + s, 3)))
 
                         ' Each measurement's address picks its settings row as address - 1, so
-                        ' address 1 reads settings row 0. An address outside 1 to r throws,
+                        ' address 1 reads settings row 0. An address outside 1 to rowCount throws,
                         ' which ends the export in the Catch block.
-                        .Cells(e + s, 4).Value = tmpAry(table.Rows(s).Item("address") - 1, 0)
-                        .Cells(e + s, 5).Value = table.Rows(s).Item("rnddata")
-                        .Cells(e + s, 6).Value = table.Rows(s).Item("meadata")
-                        Me.SetMerge(.range(.Cells(e + s, 6), .Cells(e + s, 7)))
+                        .Cells(meiRow + s, 4).Value = setStr(table.Rows(s).Item("address") - 1, 0)
+                        .Cells(meiRow + s, 5).Value = table.Rows(s).Item("rnddata")
+                        .Cells(meiRow + s, 6).Value = table.Rows(s).Item("meadata")
+                        Me.SetMerge(.range(.Cells(meiRow + s, 6), .Cells(meiRow + s, 7)))
 
                         ' The measured value is taken from the table's third column by
                         ' position, not by name, so reordering the table's columns changes
                         ' what is judged. It passes ("良") when it is at least the load setting
                         ' for its address. For example, 25.0 against a setting of 24.0 gives
                         ' "良", and 23.5 gives "否".
-                        .Cells(e + s, 8).Value = IIf(table.Rows(s).Item(2) >= tmpAry(table.Rows(s).Item("address") - 1, 0), "良", "否")
+                        .Cells(meiRow + s, 8).Value = IIf(table.Rows(s).Item(2) >= setStr(table.Rows(s).Item("address") - 1, 0), "良", "否")
 
-                        .range(.Cells(e + s, 8), .Cells(e + s, 8)).HorizontalAlignment = xlCenter
+                        .range(.Cells(meiRow + s, 8), .Cells(meiRow + s, 8)).HorizontalAlignment = xlCenter
                         ' Reads the mark back from the cell so that only failures are
                         ' coloured.
-                        If .Cells(e + s, 8).Value = "否" Then
-                            .Cells(e + s, 8).Interior.ColorIndex = 22
+                        If .Cells(meiRow + s, 8).Value = "否" Then
+                            .Cells(meiRow + s, 8).Interior.ColorIndex = 22
                         End If
 
 
-                        .Cells(e + s, 9).Value = table.Rows(s).Item("shimetime")
-                        Me.SetMerge(.range(.Cells(e + s, 9), .Cells(e + s, 10)))
+                        .Cells(meiRow + s, 9).Value = table.Rows(s).Item("shimetime")
+                        Me.SetMerge(.range(.Cells(meiRow + s, 9), .Cells(meiRow + s, 10)))
 
-                        .Cells(e + s, 11).Value = tmpAry(table.Rows(s).Item("address") - 1, 2)
-                        .range(.Cells(e + s, 11), .Cells(e + s, 11)).HorizontalAlignment = xlCenter
+                        .Cells(meiRow + s, 11).Value = setStr(table.Rows(s).Item("address") - 1, 2)
+                        .range(.Cells(meiRow + s, 11), .Cells(meiRow + s, 11)).HorizontalAlignment = xlCenter
 
                         ' Advances once per table row. ProgressBar throws if Value exceeds
                         ' Maximum, so dtOutputData must have at least as many rows as this
@@ -467,7 +463,7 @@ Public Class CApc2
 
                 ' Modes 1 to 3 show rnddata as peak angle, replacing the "移動距離" header set in
                 ' ChangeKoumokuName. All other modes hide the column.
-                Case 1, 2, 3 'GREEN
+                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime 'GREEN
                     .Columns("rnddata").HeaderText = "ピーク角度"
                     .Columns("rnddata").Visible = True
 

@@ -88,7 +88,7 @@ Public Class CDpw
             '********************************************************************************
             '　各種ボタンのDPW表示設定
             '********************************************************************************
-            If Not .startWrenchMode.Equals(999) Then
+            If Not .startWrenchMode.Equals(wrenchMode.master) Then
 
                 .gLock.Visible = False
                 .lblLock.Visible = False
@@ -110,7 +110,7 @@ Public Class CDpw
             '********************************************************************************
             '　各種ボタンのDPW表示設定
             '********************************************************************************
-            If intStartWrenchMode = 999 Then
+            If intStartWrenchMode = wrenchMode.master Then
 
                 ' This block runs after the .startWrenchMode block and sets Lock, Reset and Sleep
                 ' again, so their final state follows intStartWrenchMode. Send is set only here.
@@ -141,7 +141,7 @@ Public Class CDpw
             Select Case inWrenchMode
                 ' Mode 1 puts angle wording on the limit labels; every other mode uses torque
                 ' wording.
-                Case 1
+                Case wrenchMode.angle
                     .lblOutLowerTorque.Text = My.Resources.LowerAngle
                     .lblOutUpperTorque.Text = My.Resources.UpperAngle
                 Case Else
@@ -209,7 +209,7 @@ Public Class CDpw
             .cmbMainteTani.Items.Add("kgf･cm")
             .cmbMainteTani.Items.Add("kgf･m")
             ' KN is offered only when intStartWrenchMode is 999, and it is appended last.
-            If intStartWrenchMode = 999 Then .cmbMainteTani.Items.Add("KN")
+            If intStartWrenchMode = wrenchMode.master Then .cmbMainteTani.Items.Add("KN")
 
             meIcon = My.Resources.elvilio
 
@@ -337,7 +337,7 @@ Public Class CDpw
             Select Case fMain.xmlSetting.NumberOfWrench
                 Case "1"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             .lblOutLowerTorque.Text = My.Resources.LowerAngle
                             .lblOutUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -346,7 +346,7 @@ Public Class CDpw
                     End Select
                 Case "4"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput4.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput4.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -355,7 +355,7 @@ Public Class CDpw
                     End Select
                 Case "8"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput8.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput8.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -364,7 +364,7 @@ Public Class CDpw
                     End Select
                 Case "16"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput16.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput16.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -382,13 +382,13 @@ Public Class CDpw
 
         With fMain.dgvOutMeaData
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     .Columns("rnddata").Visible = True
-                Case 2
+                Case wrenchMode.nidojime
                     .Columns("rnddata").Visible = True
-                Case 3
+                Case wrenchMode.nejiShime
                     .Columns("rnddata").Visible = True
-                Case 1000
+                Case wrenchMode.outputAll
                     .Columns("rnddata").Visible = True
                 Case Else
                     .Columns("rnddata").Visible = False
@@ -407,7 +407,7 @@ Public Class CDpw
             fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText = My.Resources.Lowertorque
             fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.Uppertorque
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText = My.Resources.LowerAngle
                     fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.UpperAngle
             End Select
@@ -423,7 +423,7 @@ Public Class CDpw
 
         With fMain
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     If inUcOutput4 IsNot Nothing Then
                         inUcOutput4.lblLowerTorque.Text = My.Resources.LowerAngle
                         inUcOutput4.lblUpperTorque.Text = My.Resources.UpperAngle
@@ -459,7 +459,7 @@ Public Class CDpw
     ''' workbook is shown, not saved.
     ''' </summary>
     Public Overrides Sub WriteExcelFormat()
-        Dim objOpnFile As Object = Nothing
+        Dim xlsApp As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
         Dim i As Integer = 0
@@ -485,8 +485,8 @@ Public Class CDpw
             '********************************************************************************
             '　Excelオブジェクト作成
             '********************************************************************************
-            objOpnFile = CreateObject("Excel.Application")
-            objBook = objOpnFile.WorkBooks.Add
+            xlsApp = CreateObject("Excel.Application")
+            objBook = xlsApp.WorkBooks.Add
             objSheets = objBook.WorkSheets(1)
             ' m is still 0 here, so the mode is read from the first settings row only and then
             ' used for every row exported below. With no settings rows this lookup raises an
@@ -720,17 +720,17 @@ Public Class CDpw
             '　Excel出力処理終了
             '********************************************************************************
             objSheets.Columns("A:A").ColumnWidth = 18
-            objSheets.Columns("B:B").ColumnWidth = (18 - 1.5)
+            objSheets.Columns("B:B").ColumnWidth = 16.5
 
             ' Excel is shown only when every step succeeded. After an exception, the instance
             ' created above is not made visible but quit in the Catch.
-            objOpnFile.visible = True
+            xlsApp.visible = True
             '********************************************************************************
             '　Excel出現処理例外発生時処理
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            QuitExcel(objOpnFile)
+            QuitExcel(xlsApp)
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -746,10 +746,9 @@ Public Class CDpw
     ''' and one reading per row, sorted by total count and then time.
     ''' </summary>
     Public Overrides Sub WriteCsvFormat()
-        Dim objOpnFile As Object = Nothing
+        Dim xlsApp As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
-        Dim i As Integer = 0
         Dim j As Integer = 0
         Dim k As Integer = 0
         Dim m As Integer
@@ -773,8 +772,8 @@ Public Class CDpw
             '********************************************************************************
             '　Excelオブジェクト作成
             '********************************************************************************
-            objOpnFile = CreateObject("Excel.Application")
-            objBook = objOpnFile.WorkBooks.Add
+            xlsApp = CreateObject("Excel.Application")
+            objBook = xlsApp.WorkBooks.Add
             objSheets = objBook.WorkSheets(1)
             ' As in WriteExcelFormat, m is 0 here, so the layout for all rows comes from the first
             ' settings row's column visibility.
@@ -855,7 +854,6 @@ Public Class CDpw
                             dra = dt.Select(String.Format("address = '{0}'", fMain.dgvOutSettings.Rows(m).Cells("clmAddress").Value), "totalshimecnt,shimetime")
                         End If
 
-                        i = 0
                         j = 1
                         For Each datarow As DataRow In dra
                             ' Each reading takes one row from column A: point, reading, second
@@ -899,14 +897,14 @@ Public Class CDpw
             '　Excel出力処理終了
             '********************************************************************************
             objSheets.Columns("A:A").ColumnWidth = 18
-            objOpnFile.visible = True
+            xlsApp.visible = True
 
             '********************************************************************************
             '　Excel出現処理例外発生時処理
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            QuitExcel(objOpnFile)
+            QuitExcel(xlsApp)
         Finally
             '********************************************************************************
             '　プログレスバーの終了
@@ -922,13 +920,12 @@ Public Class CDpw
     ''' settings row, and without the free word column.
     ''' </summary>
     Public Overrides Sub WriteCsvMemory()
-        Dim objOpnFile As Object = Nothing
+        Dim xlsApp As Object = Nothing
         Dim objBook As Object
         Dim objSheets As Object
         Dim i As Integer = 0
         Dim k As Integer = 0
         Dim intDgvOutMeaDataRowCount As Integer = fMain.dgvOutMeaData.Rows.Count
-        Dim wrenchMode As wrenchMode = wrenchMode.torque
         ' The header uses rows 1 to 7, row 8 stays empty, and readings start at row 9.
         Dim intHeadderLen As Integer = 9
         Try
@@ -944,8 +941,8 @@ Public Class CDpw
             '********************************************************************************
             '　Excelオブジェクト作成
             '********************************************************************************
-            objOpnFile = CreateObject("Excel.Application")
-            objBook = objOpnFile.WorkBooks.Add
+            xlsApp = CreateObject("Excel.Application")
+            objBook = xlsApp.WorkBooks.Add
             objSheets = objBook.WorkSheets(1)
 
             ' With an empty grid the sheet gets no name, header or data, and Excel is still shown.
@@ -1000,14 +997,14 @@ Public Class CDpw
             '　Excel出力処理終了
             '********************************************************************************
             objSheets.Columns("A:A").ColumnWidth = 18
-            objOpnFile.visible = True
+            xlsApp.visible = True
 
             '********************************************************************************
             '　Excel出現処理例外発生時処理
             '********************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)
-            QuitExcel(objOpnFile)
+            QuitExcel(xlsApp)
         Finally
             '********************************************************************************
             '　プログレスバーの終了

@@ -50,7 +50,7 @@ Public Class CRensato
 
             ' 999 is the only start mode that shows the send controls, and below it also adds "KN"
             ' to the units.
-            If intStartWrenchMode = 999 Then
+            If intStartWrenchMode = wrenchMode.master Then
                 .gSend.Visible = True
                 .lblSend.Visible = True
 
@@ -62,7 +62,7 @@ Public Class CRensato
             ' Mode 1 gets angle labels. Every other mode, including unknown values, gets torque
             ' labels.
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     .lblOutLowerTorque.Text = My.Resources.LowerAngle
                     .lblOutUpperTorque.Text = My.Resources.UpperAngle
                 Case Else
@@ -113,7 +113,7 @@ Public Class CRensato
             .cmbMainteTani.Items.Add("lbf･in")
             .cmbMainteTani.Items.Add("kgf･cm")
             .cmbMainteTani.Items.Add("kgf･m")
-            If intStartWrenchMode = 999 Then
+            If intStartWrenchMode = wrenchMode.master Then
                 .cmbMainteTani.Items.Add("KN")
             End If
 
@@ -234,7 +234,7 @@ Public Class CRensato
 
                 Case "1"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             .lblOutLowerTorque.Text = My.Resources.LowerAngle
                             .lblOutUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -244,7 +244,7 @@ Public Class CRensato
 
                 Case "4"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput4.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput4.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -254,7 +254,7 @@ Public Class CRensato
 
                 Case "8"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput8.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput8.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -264,7 +264,7 @@ Public Class CRensato
 
                 Case "16"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput16.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput16.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -283,7 +283,7 @@ Public Class CRensato
         With fMain.dgvOutMeaData
             Select Case inWrenchMode
                 ' Modes 1, 2, 3 and 1000 show the rnddata column. Every other mode hides it.
-                Case 1, 2, 3, 1000
+                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime, wrenchMode.outputAll
                     .Columns("rnddata").Visible = True
 
                 Case Else
@@ -304,7 +304,7 @@ Public Class CRensato
             fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.Uppertorque
 
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText = My.Resources.LowerAngle
                     fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.UpperAngle
             End Select
@@ -317,7 +317,7 @@ Public Class CRensato
 
         With fMain
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     ' Only the first non-Nothing control is updated, checked in the order 4, 8,
                     ' 16.
                     If Not inUcOutput4 Is Nothing Then
@@ -510,7 +510,7 @@ Public Class CRensato
                     End With
 
                     '測定データ書き込み
-                    Dim test As String = ""
+                    Dim strPt As String = ""
                     ' The grid's DataSource must be a DataView. Select runs on its whole
                     ' underlying table, so the view's own RowFilter and Sort do not apply here.
                     ' Records come back ordered by shimetime.
@@ -537,9 +537,9 @@ Public Class CRensato
                         ' columns 2–51, and reading 51 starts rows 18–21.
                         If i > 0 And i Mod 50 = 0 Then
                             With xlsSheet
-                                ' test and dt_shimetime still hold the last record of the band
+                                ' strPt and dt_shimetime still hold the last record of the band
                                 ' just filled, so the caption comes from that record.
-                                .Cells(columnCnt + itemCount + 0, 1).Value = test
+                                .Cells(columnCnt + itemCount + 0, 1).Value = strPt
                                 Select Case wrenchMode
                                     Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
                                         .Cells(columnCnt + itemCount + 3, 1).Value = dt_shimetime.ToShortDateString
@@ -552,7 +552,7 @@ Public Class CRensato
                             rowCnt = 2
                         End If
 
-                        test = r("pt")
+                        strPt = r("pt")
                         ' Date.Parse uses the current culture. A value it cannot read raises into
                         ' the Catch, which ends the whole export with a message box before the
                         ' workbook is made visible.
@@ -647,7 +647,7 @@ Public Class CRensato
                     ' A settings row with no record gets no caption.
                     If dr.Length > 0 Then
                         With xlsSheet
-                            .Cells(columnCnt + itemCount, 1).Value = test
+                            .Cells(columnCnt + itemCount, 1).Value = strPt
 
                             Select Case wrenchMode
                                 Case CBuildClass.wrenchMode.angle, CBuildClass.wrenchMode.nidojime, CBuildClass.wrenchMode.nejiShime
@@ -799,8 +799,6 @@ Public Class CRensato
                     End If
 
 
-                    Dim i As Integer = 0
-
                     rowCnt = 1
                     For Each r As DataRow In dr
 
@@ -867,7 +865,6 @@ Public Class CRensato
         ' This counts rows of the measurement grid, not the settings grid. If it is empty, the
         ' workbook is still shown, with nothing written.
         Dim dispRowCnt As Integer = fMain.dgvOutMeaData.Rows.Count
-        Dim wrenchMode As wrenchMode = CBuildClass.wrenchMode.torque
         Dim startRow As Integer = 9
 
         Try

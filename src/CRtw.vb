@@ -60,7 +60,7 @@ Public Class CRtw
             .pnlAngleData.Visible = False
             .pnlMeaData.Visible = True
 
-            If intStartWrenchMode = 999 Then
+            If intStartWrenchMode = wrenchMode.master Then
                 .gSend.Visible = True
                 .lblSend.Visible = True
             Else
@@ -69,7 +69,7 @@ Public Class CRtw
             End If
 
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     .lblOutLowerTorque.Text = My.Resources.LowerAngle
                     .lblOutUpperTorque.Text = My.Resources.UpperAngle
                 Case Else
@@ -231,7 +231,7 @@ Public Class CRtw
             Select Case .xmlSetting.NumberOfWrench
                 Case "1"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             .lblOutLowerTorque.Text = My.Resources.LowerAngle
                             .lblOutUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -241,7 +241,7 @@ Public Class CRtw
 
                 Case "4"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput4.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput4.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -251,7 +251,7 @@ Public Class CRtw
 
                 Case "8"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput8.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput8.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -261,7 +261,7 @@ Public Class CRtw
 
                 Case "16"
                     Select Case inWrenchMode
-                        Case 1
+                        Case wrenchMode.angle
                             inUcOutput16.lblLowerTorque.Text = My.Resources.LowerAngle
                             inUcOutput16.lblUpperTorque.Text = My.Resources.UpperAngle
                         Case Else
@@ -281,7 +281,7 @@ Public Class CRtw
 
         With fMain.dgvOutMeaData
             Select Case inWrenchMode
-                Case 1, 2, 3
+                Case wrenchMode.angle, wrenchMode.nidojime, wrenchMode.nejiShime
                     .Columns("rnddata").Visible = True
                 Case Else
                     .Columns("rnddata").Visible = False
@@ -300,7 +300,7 @@ Public Class CRtw
             fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText = My.Resources.Lowertorque
             fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.Uppertorque
             Select Case inWrenchMode
-                Case 1
+                Case wrenchMode.angle
                     fMain.dgvOutSettings.Columns("clmShimeLow1").HeaderText = My.Resources.LowerAngle
                     fMain.dgvOutSettings.Columns("clmShimeHi1").HeaderText = My.Resources.UpperAngle
             End Select
@@ -318,7 +318,7 @@ Public Class CRtw
 
         With fMain
             Select Case inWrenchMode
-                Case 1 '角度締結時
+                Case wrenchMode.angle '角度締結時
                     If inUcOutput4 IsNot Nothing Then
                         inUcOutput4.lblLowerTorque.Text = My.Resources.LowerAngle
                         inUcOutput4.lblUpperTorque.Text = My.Resources.UpperAngle
@@ -549,21 +549,17 @@ Public Class CRtw
     ''' </summary>
     Public Sub WriteDassenCsvFormat(ByVal fPath As String)
 
-        Dim i, j, k, iPDFLine, iZokusei As Integer
+        Dim i, j, k As Integer
         Dim fileNamePath As String
 
-        iPDFLine = 0
         k = fMain.dgvOutSettings.Rows.Count
         ' With fPath "out", wrench type "A" and serials "1" and "2", the file is out\A-1-2.csv; a
         ' second export with the same names replaces it.
         fileNamePath = String.Format("{0}\{1}-{2}-{3}.csv", fPath, fMain.txtOutMeiWrenchType.Text, fMain.txtOutMeiSeiban1.Text, fMain.txtOutMeiSeiban2.Text)
-        iZokusei = 0
 
         ' With no settings rows no file is created at all.
         If k > 0 Then
             Try
-                iPDFLine = 1
-
                 ' Shift_JIS matches the encoding CalcCsvData reads with; changing one without the
                 ' other garbles Japanese names and places.
                 Using sw As New IO.StreamWriter(fileNamePath, False, System.Text.Encoding.GetEncoding("shift_jis"))
@@ -582,7 +578,6 @@ Public Class CRtw
                         ' Mono keeps the earlier rows selected and raises no SelectionChanged for a selected row.
                         fMain.dgvOutSettings.ClearSelection()
                         fMain.dgvOutSettings.Rows(i).Selected = True
-                        iZokusei = 1
                         With fMain.dgvOutMeaData
                             For j = 0 To .RowCount - 1
                                 ' Parsed with the current culture; a time that does not parse
@@ -679,20 +674,20 @@ Public Class CRtw
                     ' Only top-level files are read; a CSV with no data lines adds nothing.
                     Using sr As System.IO.StreamReader = New System.IO.StreamReader(tmp, System.Text.Encoding.GetEncoding("shift_jis"))
                         sr.ReadLine()
-                        Dim reader2() As String = Split(sr.ReadLine, ",") 'Katashiki Split
-                        Dim reader3() As String = Split(sr.ReadLine, ",") '시리얼넘버 Split
+                        Dim typeFields() As String = Split(sr.ReadLine, ",") 'Katashiki Split
+                        Dim serialFields() As String = Split(sr.ReadLine, ",") '시리얼넘버 Split
                         sr.ReadLine()
 
-                        Dim Reader4() As String = Split(sr.ReadLine, ",")
+                        Dim dataFields() As String = Split(sr.ReadLine, ",")
                         ' Data rows have nine fields and the title line has seven; at end of file
                         ' ReadLine returns Nothing, which Split turns into one empty field, ending
                         ' the loop.
-                        While Reader4.Length >= 9
+                        While dataFields.Length >= 9
                             ' Fields 2 to 6 are date, place, judgement, lower and upper limit; the
                             ' date string becomes a DateTime here and one that does not convert
                             ' aborts the merge.
-                            dt.Rows.Add(Reader4(2), Reader4(3), Reader4(4), reader3(1), reader2(1), Reader4(5), Reader4(6))
-                            Reader4 = Split(sr.ReadLine, ",") '값 Split
+                            dt.Rows.Add(dataFields(2), dataFields(3), dataFields(4), serialFields(1), typeFields(1), dataFields(5), dataFields(6))
+                            dataFields = Split(sr.ReadLine, ",") '값 Split
                         End While
                     End Using
                 Next
@@ -725,9 +720,9 @@ Public Class CRtw
                     ' any cell is written.
                     myWorkSheet.Unprotect(Password:="jishin")
 
-                    Dim roww() As DataRow = dtp.Select(String.Format("sdate = '{0}'", row("sdate")))
-                    For Each rww As DataRow In roww
-                        Dim sItem As String = String.Format("sdate = '{0}' AND place = '{1}' AND hantei = '{2}'", row("sdate"), rww.Item("place"), rww.Item("hantei"))
+                    Dim placeRows() As DataRow = dtp.Select(String.Format("sdate = '{0}'", row("sdate")))
+                    For Each placeRow As DataRow In placeRows
+                        Dim sItem As String = String.Format("sdate = '{0}' AND place = '{1}' AND hantei = '{2}'", row("sdate"), placeRow.Item("place"), placeRow.Item("hantei"))
                         ' A place containing an apostrophe breaks this filter expression and the
                         ' exception aborts the merge.
                         Dim nCount As Integer = dt.Compute("COUNT(sdate)", sItem)
@@ -738,7 +733,7 @@ Public Class CRtw
                             ' 101, so the writes land below the range.
                             For i = 24 To 100
                                 If Not IsNothing(myWorkSheet.Range("B" & CStr(i)).value) Then
-                                    If myWorkSheet.Range("B" & CStr(i)).value.IndexOf(rww("place").ToString) >= 0 Then
+                                    If myWorkSheet.Range("B" & CStr(i)).value.IndexOf(placeRow("place").ToString) >= 0 Then
                                         Exit For
                                     End If
                                 End If
@@ -751,14 +746,14 @@ Public Class CRtw
                             ' limit goes in row i and the lower in row i + 1.
                             myWorkSheet.Range("H" & CStr(i + 1)).NumberFormatLocal = "G/標準"
 
-                            myWorkSheet.Range("H" & CStr(i)).value = rww("settingmax")
-                            myWorkSheet.Range("H" & CStr(i + 1)).value = rww("settingmin")
+                            myWorkSheet.Range("H" & CStr(i)).value = placeRow("settingmax")
+                            myWorkSheet.Range("H" & CStr(i + 1)).value = placeRow("settingmin")
 
                             '사번
                             Dim dtp2 As DataTable = dv.ToTable(True, {"sdate", "place", "Serialno", "katashiki"})
                             ' Model name and serial numbers for this date and place; the model
                             ' comes from the first match only.
-                            Dim foundRow() As DataRow = dtp2.Select(String.Format("sdate = '{0}' and place = '{1}'", row("sdate"), rww("place")))
+                            Dim foundRow() As DataRow = dtp2.Select(String.Format("sdate = '{0}' and place = '{1}'", row("sdate"), placeRow("place")))
                             Dim j As Integer = 0
                             If foundRow.Count > 0 Then
                                 'データを抽出する --------------------------------------------
@@ -773,7 +768,7 @@ Public Class CRtw
                             End If
                             '----------------------------------------------------------
 
-                            Select Case rww("hantei")
+                            Select Case placeRow("hantei")
                                 ' With the place in row 30, the PASS count goes to D31 and FAIL to
                                 ' D32; readings with no judgement set i to 0 and are not written.
                                 Case "PASS"

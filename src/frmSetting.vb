@@ -22,11 +22,11 @@ Public Class frmSetting
 
         ' Validation returns "message,controlName"; an empty message means every entry passed. The
         ' name must be a TextBox on this form.
-        Dim strShine() As String = Split(oBuild.strSettingValidation(Me), ",")
-        If Not (strShine(0) = "") Then
-            MsgBox(strShine(0))
-            Me.Controls.Item(strShine(1)).Focus()
-            TryCast(Me.Controls.Item(strShine(1)), TextBox).SelectAll()
+        Dim strValidation() As String = Split(oBuild.strSettingValidation(Me), ",")
+        If Not (strValidation(0) = "") Then
+            MsgBox(strValidation(0))
+            Me.Controls.Item(strValidation(1)).Focus()
+            TryCast(Me.Controls.Item(strValidation(1)), TextBox).SelectAll()
         Else
             oBuild.checkDataRnd(Me)
             oBuild.setSetting(Me)
