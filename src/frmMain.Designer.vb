@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports System.Threading
-Imports System.Text
-
 Partial Public Class frmMain
     Inherits Form
 
